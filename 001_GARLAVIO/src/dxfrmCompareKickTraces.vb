@@ -1,0 +1,6 @@
+''' <summary>
+''' Size, caption and Dispose come from the designer-generated partial class.
+''' </summary>
+Public Class dxfrmCompareKickTraces
+
+End Class

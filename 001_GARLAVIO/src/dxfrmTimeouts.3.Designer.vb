@@ -1,0 +1,4 @@
+Partial Class dxfrmTimeouts
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class
