@@ -4835,3 +4835,19 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+    
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.GARLAVIO.My.MySettings
+            Get
+                Return Global.GARLAVIO.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace

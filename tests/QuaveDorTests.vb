@@ -1,0 +1,6 @@
+Public Class QuaveDorTests
+    <Fact>
+    Public Sub Placeholder()
+        Assert.True(True)
+    End Sub
+End Class
