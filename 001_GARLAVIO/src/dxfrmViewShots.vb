@@ -12,7 +12,7 @@ Partial Public Class dxfrmViewShot
     Inherits DevExpress.XtraEditors.XtraForm
 
 
-    Private SignalTrace As modViewSignals.structAcousticSignal = Nothing
+    Friend SignalTrace As modViewSignals.structAcousticSignal = Nothing
     Private TotalSpacings As Integer = 0
     Private TenCollarSpacing As Integer = 0
     Private m_StripsPerPage As Integer = 4

@@ -7,6 +7,17 @@ Imports ChartFX.WinForms
 ''' bold titles docked at the top.
 ''' </summary>
 Module modGraphs
+    ' Chart titles. The main form passes one of these to dxfrmGraph, which picks its buttons by it.
+    Friend Const cCHART_SPvsT As String = "Surface Pressure vs. Time"
+    Friend Const cCHART_RTvsT As String = "Return Time vs. Time"
+    Friend Const cCHART_FDvsT As String = "Fluid Depth vs. Time"
+    Friend Const cCHART_TSPvT As String = "Temperature and Surface Pressure vs. Time"
+    Friend Const cCHART_SPRTvT As String = "Surface Pressure and Return Time vs. Time"
+    Friend Const cCHART_SPFDvT As String = "Surface Pressure and Fluid Depth vs. Time"
+    Friend Const cCHART_RTFDvT As String = "Return Time and Fluid Depth vs. Time"
+    Friend Const cCHART_AVFDvT As String = "Acoustic Velocity and Fluid Depth vs. Time"
+    Friend Const cCHART_ELFDvT As String = "Event Location and Fluid Depth vs. Time"
+
 #Region "Standard Drawing Procedures"
     ''' <summary>
     ''' Plots event location in seconds, return time and seven fluid-depth counts against hours

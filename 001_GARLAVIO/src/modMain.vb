@@ -38,7 +38,7 @@ Module modMain
     If (Not Microsoft.VisualBasic.Right(strApplicationDirectoryPath, 1) = "\") Then strApplicationDirectoryPath &= "\"
 
     ' Get the location of the software license file folder
-    strDestinationFolder = Global.GARLAVIO.QuaveDor.modCommonFunctions.DoesFolderExist("\Software License Files")
+    strDestinationFolder = modCommonFunctions.DoesFolderExist("\Software License Files")
 
     ' If there is those files then get the file information
     intLicenseFileCount = CUShort(My.Computer.FileSystem.GetFiles(strApplicationDirectoryPath, FileIO.SearchOption.SearchTopLevelOnly, "GARLAVIO.lf*").Count)
@@ -70,16 +70,16 @@ Module modMain
   End Sub
 
   Friend Function GetAuthorizedList() As String()
-    Dim objAuthentication As QuaveDor.TestS2S_CopyAuthentication
+    Dim objAuthentication As TestS2S_CopyAuthentication
     Dim sarrList() As String
 
     Dim strSoftwareLicenseFilesFolderPath As String
 
     ' Setup object with password, file name, and seed number
-    objAuthentication = New QuaveDor.TestS2S_CopyAuthentication(PPP_FILE_NAME, PPP_PASSWORD, PPP_SEED_NUMBER)
+    objAuthentication = New TestS2S_CopyAuthentication(PPP_FILE_NAME, PPP_PASSWORD, PPP_SEED_NUMBER)
 
     ' Get the location of the software license file folder
-    strSoftwareLicenseFilesFolderPath = GARLAVIO.QuaveDor.modCommonFunctions.DoesFolderExist("\Software License Files")
+    strSoftwareLicenseFilesFolderPath = modCommonFunctions.DoesFolderExist("\Software License Files")
 
     ' Read the license file
     sarrList = objAuthentication.GetAuthorizedDeviceList(strSoftwareLicenseFilesFolderPath)
@@ -91,14 +91,14 @@ Module modMain
 
   Friend Function IsApplicationAuthorized() As Boolean
     Dim blnReturnValue As Boolean = False
-    Dim objAuthentication As QuaveDor.TestS2S_CopyAuthentication
+    Dim objAuthentication As TestS2S_CopyAuthentication
     Dim strSoftwareLicenseFilesFolderPath As String
 
     ' Setup object with password, file name, and seed number
-    objAuthentication = New QuaveDor.TestS2S_CopyAuthentication(PPP_FILE_NAME, PPP_PASSWORD, PPP_SEED_NUMBER)
+    objAuthentication = New TestS2S_CopyAuthentication(PPP_FILE_NAME, PPP_PASSWORD, PPP_SEED_NUMBER)
 
     ' Get the location of the software license file folder
-    strSoftwareLicenseFilesFolderPath = GARLAVIO.QuaveDor.modCommonFunctions.DoesFolderExist("\Software License Files")
+    strSoftwareLicenseFilesFolderPath = modCommonFunctions.DoesFolderExist("\Software License Files")
 
     ' Read the license file
     If (Not objAuthentication.CheckLicenseFile(strSoftwareLicenseFilesFolderPath)) Then

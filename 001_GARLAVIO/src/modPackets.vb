@@ -40,6 +40,44 @@ Module modPackets
 		UNKNOWN_TYPE = &H8000
 		NONERASED = &HFFFE				'Flag value used to define what is NOT erased
 		ERASED = &HFFFF
+		' Other names that the code gives to the same block types. ReadBlockHeader (modRead) keeps
+		' the device's six block types under these names, so they carry the device's values.
+		DATA_BLANK = 0
+		DATA_WARMING_PATIENT = 1
+		DATA_OFFSET_CALIBRATION = 2
+		DATA_ASSAY_TIME = 3
+		DATA_CALIBRATION_CONSTANTS = 1001
+		DATA_REACTOR_POSITION = 2001
+		' ReadCalibrationLogHeader (modCalibrationShot) names the acoustic, pressure and calibration
+		' log types so.
+		ACOUSTIC_DATA = 0
+		PRESSURE_DATA = 1
+		CALIBRATION_DATA = 2
+		' Schedule segment shot types (modReadStatus): an acoustic shot is a compressed time series,
+		' a pressure/temperature query a plain time series.
+		COMPRESSED_TS_TYPE = 0
+		TIME_SERIES_TYPE = 2
+		' Types that no block of this device carries.
+		TEMPERATURE_DATA = 6
+		SEGY_TYPE = 7
+		RECALL_CD_TYPE = 8
+		RECALL_FD_TYPE = 9
+		CALIBRATION_POINTS = 1002
+		APPLICATION_IMAGE = 3001
+		PLATFORM_ROM_CODE_BLOCK = 3002
+		GENERAL_DEVICE_INFO_BLOCK = 3003
+		FFS_FILE_NOT_ALLOCATED = &HFFFD
+	End Enum
+
+	''' <summary>
+	''' Bits of the Flags word at byte 2 of every block header. Flash can only clear bits, so DIRTY
+	''' and FINALIZED are active-low (clear = sent / completed), while ALLOCATED is set while the
+	''' block is allocated and cleared when the block is freed.
+	''' </summary>
+	<Flags()> Friend Enum FFSFileFlag_Type As UShort
+		DIRTY = &H1
+		ALLOCATED = &H2
+		FINALIZED = &H4
 	End Enum
 
 	''' <summary>

@@ -23,6 +23,8 @@ Module modSchedule
         SCHEDULE_ACTIVE = &H1 'Schedule is valid
         SCHEDULE_UNKNOWN = &H8000  'Schedule is partially corrupt and is waiting for the next change.  At a power on this value should not happen. Value = 32768
         SCHEDULE_COMPLETED = &HFFFF 'Schedule completed. Value = 65535
+        SCHEDULE_IDLE = &H0 'Same value as SCHEDULE_NOTFOUND: no schedule to run
+        SCHEDULE_ACQUIRING = &H1 'Same value as SCHEDULE_ACTIVE: the schedule is taking its shots
         'The completed state happens with regard to the shooting schedule, not the use of the system.  Change of state is therefore reset to SCHELUDE_NOTFOUND by a new schedule
     End Enum
 

@@ -139,5 +139,113 @@ Namespace My.Resources
                 Return ResourceManager.GetString("CollarFilterMethod_Original_Method", resourceCulture)
             End Get
         End Property
+
+        Friend ReadOnly Property RawSignalMethod_Standard() As String
+            Get
+                Return ResourceManager.GetString("RawSignalMethod_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property AutoAveragedMethod_Standard() As String
+            Get
+                Return ResourceManager.GetString("AutoAveragedMethod_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property PeaksOnlyMethod_Standard() As String
+            Get
+                Return ResourceManager.GetString("PeaksOnlyMethod_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property StartFilterMethod_Standard() As String
+            Get
+                Return ResourceManager.GetString("StartFilterMethod_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property StartFilterMethod_Autogained() As String
+            Get
+                Return ResourceManager.GetString("StartFilterMethod_Autogained", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_Original() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_Original", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_Normal_Standard() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_Normal_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_Normal_Narrow() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_Normal_Narrow", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_Normal_Fine() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_Normal_Fine", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_CO2_Standard() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_CO2_Standard", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_CO2_Narrow() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_CO2_Narrow", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CollarFilterMethod_CO2_Fine() As String
+            Get
+                Return ResourceManager.GetString("CollarFilterMethod_CO2_Fine", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_Minimal() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_Minimal", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_1_Newer_Method() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_1_Newer_Method", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_2_Original_Method() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_2_Original_Method", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_Moderate() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_Moderate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_Aggressive() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_Aggressive", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property KickFilterMethod_Extreme() As String
+            Get
+                Return ResourceManager.GetString("KickFilterMethod_Extreme", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

@@ -96,11 +96,8 @@ Namespace DevExpress.Utils
 
     Public Class AppearanceOptions
         Public Property UseFont As Boolean
-        Public Property UseForeColor As Boolean
         Public Property UseBackColor As Boolean
-        Public Property UseBorderColor As Boolean
         Public Property UseTextOptions As Boolean
-        Public Property UseImage As Boolean
     End Class
 
     ' Appearance settings only: kept, not drawn.
@@ -111,7 +108,6 @@ Namespace DevExpress.Utils
         Public Property ForeColor As Color = Color.Empty
         Public Property BackColor As Color = Color.Empty
         Public Property BackColor2 As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
         Public Property GradientMode As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Horizontal
         Public Property Image As Image
         Public ReadOnly Property Options As AppearanceOptions
@@ -194,19 +190,6 @@ Namespace DevExpress.Utils
                 Return mImages
             End Get
         End Property
-
-        Public Function ToBytes() As Byte()
-            Using ms As New MemoryStream
-                For Each img As Image In mImages
-                    Using one As New MemoryStream
-                        img.Save(one, Imaging.ImageFormat.Png)
-                        ms.Write(BitConverter.GetBytes(CInt(one.Length)), 0, 4)
-                        one.WriteTo(ms)
-                    End Using
-                Next
-                Return ms.ToArray()
-            End Using
-        End Function
     End Class
 
     Public Class ImageCollectionStreamerConverter
@@ -216,18 +199,9 @@ Namespace DevExpress.Utils
             Return sourceType Is GetType(Byte()) OrElse MyBase.CanConvertFrom(context, sourceType)
         End Function
 
-        Public Overrides Function CanConvertTo(ByVal context As ITypeDescriptorContext, ByVal destinationType As Type) As Boolean
-            Return destinationType Is GetType(Byte()) OrElse MyBase.CanConvertTo(context, destinationType)
-        End Function
-
         Public Overrides Function ConvertFrom(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object) As Object
             If TypeOf value Is Byte() Then Return New ImageCollectionStreamer(DirectCast(value, Byte()))
             Return MyBase.ConvertFrom(context, culture, value)
-        End Function
-
-        Public Overrides Function ConvertTo(ByVal context As ITypeDescriptorContext, ByVal culture As CultureInfo, ByVal value As Object, ByVal destinationType As Type) As Object
-            If destinationType Is GetType(Byte()) AndAlso TypeOf value Is ImageCollectionStreamer Then Return DirectCast(value, ImageCollectionStreamer).ToBytes()
-            Return MyBase.ConvertTo(context, culture, value, destinationType)
         End Function
     End Class
 
@@ -263,10 +237,6 @@ Namespace DevExpress.Utils
                 If value IsNot Nothing Then mImages.AddRange(value.Images)
             End Set
         End Property
-
-        Public Sub AddImage(ByVal image As Image)
-            mImages.Add(image)
-        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -354,7 +324,6 @@ Namespace DevExpress.Utils
         Public Property Rounded As Boolean
         Public Property ShowBeak As Boolean
         Public Property ToolTipType As ToolTipType = ToolTipType.Default
-        Public Property Active As Boolean = True
     End Class
 
     ' One WinForms ToolTip shared by the controls' ToolTip/SuperTip properties.
