@@ -120,6 +120,8 @@ Public Class dxfrmFindDevicesS2S
                     WaitMilliSeconds(100)
                     MySerialPort.Write(vbCrLf)
                     WaitMilliSeconds(100)
+                    ' Mono's SerialPort never raises DataReceived: its handler is called here instead.
+                    If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso MySerialPort.BytesToRead > 0 Then MySerialPort_DataReceived(MySerialPort, Nothing)
 
                     ' The dongle counts as in command mode if its reply contains "CMD" anywhere or
                     ' starts with "?". InStr is 1-based and returns 0 when the text is absent, so
@@ -183,6 +185,8 @@ Public Class dxfrmFindDevicesS2S
                                     Exit Do
                                 End If
 
+                                ' Mono's SerialPort never raises DataReceived: its handler is called here instead.
+                                If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso MySerialPort.BytesToRead > 0 Then MySerialPort_DataReceived(MySerialPort, Nothing)
                                 If (InStr(SerialPortData, "Inquiry Done", CompareMethod.Text) <> 0) Then
                                     bDoneScanning = True
                                     Exit Do

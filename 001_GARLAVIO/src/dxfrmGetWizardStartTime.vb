@@ -37,7 +37,8 @@ Public Class dxfrmGetWizardStartTime
         SetSpeakerText(My.Settings.SmartShot_Wiz_Speaker_Enabled)
 
         ' A specific start time defaults to now, to the second.
-        Me.DateEditSpecificStartTime.DateTime = DateAdd(DateInterval.Second, -Now.Millisecond / 1000.0, Now)
+        Dim dtNow As DateTime = Now
+        Me.DateEditSpecificStartTime.DateTime = dtNow.AddTicks(-(dtNow.Ticks Mod TimeSpan.TicksPerSecond))
         Me.ceditUseCurrentTime.Checked = True
         Me.DateEditSpecificStartTime.Enabled = False
     End Sub

@@ -17,7 +17,8 @@ Module modBluetoothDongle
             .Parity = Parity.None
             .DataBits = 8
             .StopBits = StopBits.One
-            .ReceivedBytesThreshold = 1
+            ' Mono's SerialPort has no ReceivedBytesThreshold (it throws); 1 is the default anyway.
+            Try : .ReceivedBytesThreshold = 1 : Catch ex As NotImplementedException : End Try
             .ReadBufferSize = 32768
             .WriteBufferSize = 2048
             .Handshake = Handshake.RequestToSend
@@ -35,7 +36,8 @@ Module modBluetoothDongle
          If .IsOpen Then
             ' ReadExisting takes data the port has already decoded. The text is discarded, then
             ' both driver buffers are cleared.
-            Dim s As String = .ReadExisting()
+            ' Mono's ReadExisting waits for data (up to ReadTimeout) when none is there.
+            Dim s As String = If(.BytesToRead > 0, .ReadExisting(), "")
             .DiscardInBuffer()
             .DiscardOutBuffer()
          End If
@@ -646,7 +648,8 @@ Module modBluetoothDongle
                If .ElapsedMilliseconds >= TimeOutMilliseconds Then
 
                   If CommPort.BytesToRead >= 0 Then
-                     CommPort.Read(FlushBuffer, 0, CommPort.BytesToRead)
+                     ' Mono's Read waits for data even when asked for 0 bytes.
+                     If CommPort.BytesToRead > 0 Then CommPort.Read(FlushBuffer, 0, CommPort.BytesToRead)
                      strData = System.Text.Encoding.ASCII.GetString(FlushBuffer)
                      Exit Do
                   Else

@@ -42,9 +42,10 @@ Module modMainGrid
         '===============================================================================================================
         data.Clear()
 
-        ' Counts only top-level *.NRT files. The same search runs again for the loop, and this
+        ' Counts only top-level *.NRT files (either case: the shots are saved as .nrt, and file
+        ' names are case-sensitive under Mono). The same search runs again for the loop, and this
         ' count sets the progress maximum. It is held in UInt16, so at most 65,535.
-        Dim iFileCount As UInt16 = My.Computer.FileSystem.GetFiles(f.lcCurrentFolderPath.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.NRT").Count
+        Dim iFileCount As UInt16 = My.Computer.FileSystem.GetFiles(f.lcCurrentFolderPath.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.NRT", "*.nrt").Count
 
         ' With no files the grid stays empty because it was cleared above. The MRU list has
         ' already been updated, and the hidden form is shown again.
@@ -86,7 +87,7 @@ Module modMainGrid
             Dim strReason As String = ""
 
             f.DeltaTimeBase = Now
-            For Each strFileName In My.Computer.FileSystem.GetFiles(f.lcCurrentFolderPath.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.NRT")
+            For Each strFileName In My.Computer.FileSystem.GetFiles(f.lcCurrentFolderPath.Text, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "*.NRT", "*.nrt")
                 Dim ot As New ShotFileInfo_type
                 ot.FileName = strFileName
                 ot.Created = My.Computer.FileSystem.GetFileInfo(ot.FileName).CreationTime

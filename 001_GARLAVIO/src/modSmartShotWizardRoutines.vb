@@ -1713,7 +1713,7 @@ L0:
                                 ' The stamp counts seconds from the fixed base time used in this
                                 ' module. It is added as whole minutes and then the remaining
                                 ' seconds. Example: 3725 gives 62 minutes plus 5 seconds.
-                                ReadDateTime.DateTime = DateAdd(DateInterval.Minute, CType(ReadDateTime.Value, Long) \ 60, "January 01, 2006 12:00 AM")
+                                ReadDateTime.DateTime = DateAdd(DateInterval.Minute, CType(ReadDateTime.Value, Long) \ 60, CDate("January 01, 2006 12:00 AM"))
                                 ReadDateTime.DateTime = DateAdd(DateInterval.Second, CType((ReadDateTime.Value Mod 60), Double), ReadDateTime.DateTime)
                                 ' Pressure and then temperature follow the stamp in the same
                                 ' record. They are read in that order through the shared iByte

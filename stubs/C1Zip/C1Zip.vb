@@ -98,12 +98,6 @@ Namespace C1.C1Zip
             End Using
         End Sub
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return ReadDirectory().Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator(Of C1ZipEntry) Implements IEnumerable(Of C1ZipEntry).GetEnumerator
             Return ReadDirectory().GetEnumerator()
         End Function

@@ -103,7 +103,8 @@ Namespace SRS1Regression
             For i As Integer = 0 To m - 1
                 Dim d As Double = mX(lo + i) - x
                 Dim u As Double = If(bandwidth > 0, Math.Abs(d) / bandwidth, 0)
-                w(i) = If(u >= 1, 0, Math.Pow(1 - u * u * u, 3))
+                Dim v As Double = 1 - u * u * u
+                w(i) = If(u >= 1, 0, v * v * v)
                 If h > 0 Then t(i) = d / h Else t(i) = 0
                 yy(i) = mY(lo + i)
                 If w(i) > 0 Then used += 1

@@ -702,12 +702,8 @@ Namespace DevExpress.XtraBars
                 DirectCast(v, ToolStripMenuItem).ShortcutKeyDisplayString = If(mShortcut Is Nothing, Nothing, mShortcut.ToString())
                 v.DisplayStyle = ToolStripItemDisplayStyle.ImageAndText
             ElseIf TypeOf v Is ToolStripButton OrElse TypeOf v Is ToolStripDropDownButton Then
-                Select Case mPaintStyle
-                    Case BarItemPaintStyle.Caption, BarItemPaintStyle.CaptionGlyph
-                        v.DisplayStyle = If(img Is Nothing OrElse mPaintStyle = BarItemPaintStyle.Caption, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText)
-                    Case Else
-                        v.DisplayStyle = If(img Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.Image)
-                End Select
+                ' The caption always shows next to the image (the program's images are placeholders).
+                v.DisplayStyle = If(img Is Nothing OrElse mPaintStyle = BarItemPaintStyle.Caption, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.ImageAndText)
             End If
         End Sub
 

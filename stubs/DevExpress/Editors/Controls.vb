@@ -86,7 +86,6 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
-        Public Property AllowFormSkin As Boolean = True
     End Class
 
     Public Class XtraUserControl
@@ -199,8 +198,6 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Property LineVisible As Boolean
-        Public Property AllowHtmlString As Boolean
-        Public Property ImageAlignToText As Integer
 
         Public ReadOnly Property Appearance As AppearanceObject
             Get
@@ -261,9 +258,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property ContentImage As Image
-        Public Property ContentImageAlignment As ContentAlignment = ContentAlignment.MiddleCenter
-
         Public ReadOnly Property Appearance As AppearanceObject
             Get
                 Return mAppearance
@@ -315,10 +309,6 @@ Namespace DevExpress.XtraEditors
                 MyBase.Text = If(mShowCaption, mCaption, "")
             End Set
         End Property
-
-        Public Property CaptionLocation As Locations = Locations.Default
-        Public Property BorderStyle As BorderStyles = BorderStyles.Default
-        Public Property ContentImage As Image
 
         Public ReadOnly Property Appearance As AppearanceObject
             Get
@@ -415,8 +405,6 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Public Property StyleController As Object
-        Public Property ButtonStyle As BorderStyles = BorderStyles.Default
-        Public Property AllowFocus As Boolean = True
 
         Public ReadOnly Property Appearance As AppearanceObject
             Get
@@ -456,7 +444,6 @@ Namespace DevExpress.XtraEditors
         Inherits SimpleButton
 
         Public Property DropDownControl As Object
-        Public Property ActAsDropDown As Boolean
 
         Public Sub ShowDropDown()
             Dim pt As Point = PointToScreen(New Point(0, Height))
@@ -467,10 +454,6 @@ Namespace DevExpress.XtraEditors
             ElseIf DropDownControl IsNot Nothing Then
                 CallByName(DropDownControl, "ShowPopup", CallType.Method, pt)
             End If
-        End Sub
-
-        Public Sub HideDropDown()
-            If TypeOf DropDownControl Is ContextMenuStrip Then DirectCast(DropDownControl, ContextMenuStrip).Close()
         End Sub
     End Class
 
@@ -495,8 +478,6 @@ Namespace DevExpress.XtraEditors
 
     Public Class SplitGroupPanel
         Inherits Panel
-
-        Public Property ShowCaption As Boolean
     End Class
 
     ' Two panels and a splitter between them. Horizontal: side by side. SplitterPosition is the size of the
@@ -521,8 +502,6 @@ Namespace DevExpress.XtraEditors
         Private ReadOnly mLookAndFeel As New UserLookAndFeel
 
         Public Event SplitterPositionChanged As EventHandler
-        Public Event SplitterMoved As EventHandler
-        Public Event SplitGroupPanelCollapsed As EventHandler
 
         Public Sub New()
             SetStyle(ControlStyles.ResizeRedraw, True)
@@ -607,12 +586,9 @@ Namespace DevExpress.XtraEditors
                 If value = mCollapsed Then Return
                 mCollapsed = value
                 PerformLayout()
-                RaiseEvent SplitGroupPanelCollapsed(Me, EventArgs.Empty)
             End Set
         End Property
 
-        Public Property IsSplitterFixed As Boolean
-        Public Property ShowCaption As Boolean
         Public Property ContentImage As Image
 
         Public ReadOnly Property Appearance As AppearanceObject
@@ -681,7 +657,8 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Private Function OnSplitter(ByVal pt As Point) As Boolean
-            If ShownPanels() <> SplitPanelVisibility.Both OrElse IsSplitterFixed Then Return False
+            If ShownPanels() <> SplitPanelVisibility.Both Then Return False
+
             Dim p1 As Integer = Panel1Extent()
             Dim v As Integer = If(mHorizontal, pt.X, pt.Y)
             Return v >= p1 AndAlso v < p1 + SplitterWidth
@@ -710,7 +687,6 @@ Namespace DevExpress.XtraEditors
             If mDragging Then
                 mDragging = False
                 Capture = False
-                RaiseEvent SplitterMoved(Me, EventArgs.Empty)
             End If
         End Sub
 
@@ -776,17 +752,10 @@ Namespace DevExpress.XtraEditors
 
     ' Tiles (of the bars part's WindowsUI view): their text and image elements.
     Public Class TileItemElement
-        Private ReadOnly mAppearance As New TileItemAppearances
         Public Property Text As String = ""
         Public Property Image As Image
         Public Property ImageAlignment As TileItemContentAlignment = TileItemContentAlignment.Default
         Public Property ImageScaleMode As TileItemImageScaleMode = TileItemImageScaleMode.Default
-        Public Property TextAlignment As TileItemContentAlignment = TileItemContentAlignment.Default
-        Public ReadOnly Property Appearance As TileItemAppearances
-            Get
-                Return mAppearance
-            End Get
-        End Property
     End Class
 
     Public Class TileItemElementCollection
@@ -795,27 +764,9 @@ Namespace DevExpress.XtraEditors
 
     Public Class TileItemAppearances
         Private ReadOnly mNormal As New AppearanceObject
-        Private ReadOnly mHovered As New AppearanceObject
-        Private ReadOnly mSelected As New AppearanceObject
-        Private ReadOnly mPressed As New AppearanceObject
         Public ReadOnly Property Normal As AppearanceObject
             Get
                 Return mNormal
-            End Get
-        End Property
-        Public ReadOnly Property Hovered As AppearanceObject
-            Get
-                Return mHovered
-            End Get
-        End Property
-        Public ReadOnly Property Selected As AppearanceObject
-            Get
-                Return mSelected
-            End Get
-        End Property
-        Public ReadOnly Property Pressed As AppearanceObject
-            Get
-                Return mPressed
             End Get
         End Property
     End Class

@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraEditors editors (not the real library), written from the calls in
-' 001_GARLAVIO and 002_QuaveDor. Each BaseEdit is a Control that hosts a Windows Forms control (TextBox,
+' 001_GARLAVIO and 002_QuaveDor. Each BaseEdit is a UserControl that hosts a Windows Forms control (TextBox,
 ' NumericUpDown, DateTimePicker, ComboBox...) and keeps EditValue; EditValueChanging (cancelable) and
 ' EditValueChanged are raised whenever the value changes, from code or from the user.
 Imports System.ComponentModel
@@ -1159,6 +1159,7 @@ Namespace DevExpress.XtraEditors
         Public Property Value As Object
         Public Property Description As String
 
+        Public Property CheckState As CheckState
             Get
                 If Owner IsNot Nothing Then
                     Dim i As Integer = Owner.BaseItems.IndexOf(Me)

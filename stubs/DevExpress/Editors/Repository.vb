@@ -717,8 +717,6 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits RepositoryItem
 
         Private ReadOnly mItems As New RadioGroupItemCollection
-        Private mColumns As Integer
-
         Public Property GlyphAlignment As HorzAlignment = HorzAlignment.Default
 
         Public Sub New()
@@ -729,16 +727,6 @@ Namespace DevExpress.XtraEditors.Repository
             Get
                 Return mItems
             End Get
-        End Property
-
-        Public Property Columns As Integer
-            Get
-                Return mColumns
-            End Get
-            Set(ByVal value As Integer)
-                mColumns = value
-                OnPropertiesChanged()
-            End Set
         End Property
 
         Public Overrides Function GetDisplayText(ByVal value As Object) As String
@@ -808,9 +796,6 @@ Namespace DevExpress.XtraEditors.Repository
 
         Private mMin As Integer
         Private mMax As Integer = 10
-        Private mSmall As Integer = 1
-        Private mLarge As Integer = 5
-        Private mTick As Integer = 1
 
         Public Property Minimum As Integer
             Get
@@ -828,36 +813,6 @@ Namespace DevExpress.XtraEditors.Repository
             End Get
             Set(ByVal value As Integer)
                 mMax = value
-                OnPropertiesChanged()
-            End Set
-        End Property
-
-        Public Property SmallChange As Integer
-            Get
-                Return mSmall
-            End Get
-            Set(ByVal value As Integer)
-                mSmall = value
-                OnPropertiesChanged()
-            End Set
-        End Property
-
-        Public Property LargeChange As Integer
-            Get
-                Return mLarge
-            End Get
-            Set(ByVal value As Integer)
-                mLarge = value
-                OnPropertiesChanged()
-            End Set
-        End Property
-
-        Public Property TickFrequency As Integer
-            Get
-                Return mTick
-            End Get
-            Set(ByVal value As Integer)
-                mTick = value
                 OnPropertiesChanged()
             End Set
         End Property

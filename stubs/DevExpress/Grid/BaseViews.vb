@@ -232,12 +232,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim src As Object = If(GridControl Is Nothing, Nothing, GridControl.DataSource)
             If TypeOf src Is DataSet Then
                 Dim ds As DataSet = DirectCast(src, DataSet)
-                Dim member As String = GridControl.DataMember
-                If member.Length > 0 AndAlso ds.Tables.Contains(member) Then
-                    src = ds.Tables(member)
-                ElseIf ds.Tables.Count > 0 Then
-                    src = ds.Tables(0)
-                End If
+                If ds.Tables.Count > 0 Then src = ds.Tables(0)
             End If
             If TypeOf src Is DataTable Then
                 mDataView = New DataView(DirectCast(src, DataTable))
@@ -265,8 +260,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Case ListChangedType.ItemChanged
                     If Not mRowsDirty AndAlso e.NewIndex >= 0 AndAlso e.NewIndex < mDataView.Count Then
                         Dim h As Integer
-                        If mIndex.TryGetValue(mDataView(e.NewIndex).Row, h) AndAlso (mLock > 0 OrElse InOrder(h)) Then
-                            OnRowChanged(h)
+                        If mIndex.TryGetValue(mDataView(e.NewIndex).Row, h) Then
+                            If mLock > 0 OrElse InOrder(h) Then
+                                OnRowChanged(h)
+                            Else
+                                MoveRow(h)
+                            End If
                             Return
                         End If
                     End If
@@ -319,7 +318,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetFocus(h, False)
         End Sub
 
-        Private Function SortRows(ByVal rows As List(Of DataRow)) As List(Of DataRow)
+        ' The sort keys: each sorted column's field, with 1 (ascending) or -1 (descending).
+        Private Function SortKeys() As List(Of KeyValuePair(Of DataColumn, Integer))
             Dim keys As New List(Of KeyValuePair(Of DataColumn, Integer))
             Dim t As DataTable = DataTable
             For Each c As GridColumn In mSort
@@ -327,6 +327,11 @@ Namespace DevExpress.XtraGrid.Views.Base
                     keys.Add(New KeyValuePair(Of DataColumn, Integer)(t.Columns(c.FieldName), If(c.SortOrder = ColumnSortOrder.Descending, -1, 1)))
                 End If
             Next
+            Return keys
+        End Function
+
+        Private Function SortRows(ByVal rows As List(Of DataRow)) As List(Of DataRow)
+            Dim keys As List(Of KeyValuePair(Of DataColumn, Integer)) = SortKeys()
             If keys.Count = 0 Then Return rows
             Dim order(rows.Count - 1) As Integer
             For i As Integer = 0 To order.Length - 1
@@ -343,6 +348,26 @@ Namespace DevExpress.XtraGrid.Views.Base
             Next
             Return result
         End Function
+
+        ' A changed row no longer sorts where it stood: it moves to its place (after its equals).
+        Private Sub MoveRow(ByVal h As Integer)
+            Dim keys As List(Of KeyValuePair(Of DataColumn, Integer)) = SortKeys()
+            Dim r As DataRow = mRows(h)
+            mRows.RemoveAt(h)
+            Dim lo As Integer = 0, hi As Integer = mRows.Count
+            Do While lo < hi
+                Dim m As Integer = (lo + hi) \ 2
+                If CompareRows(mRows(m), r, keys) <= 0 Then lo = m + 1 Else hi = m
+            Loop
+            mRows.Insert(lo, r)
+            For i As Integer = Math.Min(h, lo) To Math.Max(h, lo)
+                mIndex(mRows(i)) = i
+            Next
+            OnRowsRebuilt()
+            Dim f As Integer = mFocused
+            If mFocusedRow IsNot Nothing Then mIndex.TryGetValue(mFocusedRow, f)
+            SetFocus(f, False)
+        End Sub
 
         Private Shared Function CompareRows(ByVal a As DataRow, ByVal b As DataRow, ByVal keys As List(Of KeyValuePair(Of DataColumn, Integer))) As Integer
             For Each k As KeyValuePair(Of DataColumn, Integer) In keys
@@ -365,11 +390,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ' True when the row at handle h still sorts between its neighbours.
         Private Function InOrder(ByVal h As Integer) As Boolean
             If mSort.Count = 0 Then Return True
-            Dim t As DataTable = DataTable
-            Dim keys As New List(Of KeyValuePair(Of DataColumn, Integer))
-            For Each c As GridColumn In mSort
-                If t.Columns.Contains(c.FieldName) Then keys.Add(New KeyValuePair(Of DataColumn, Integer)(t.Columns(c.FieldName), If(c.SortOrder = ColumnSortOrder.Descending, -1, 1)))
-            Next
+            Dim keys As List(Of KeyValuePair(Of DataColumn, Integer)) = SortKeys()
             If h > 0 AndAlso CompareRows(mRows(h - 1), mRows(h), keys) > 0 Then Return False
             If h < mRows.Count - 1 AndAlso CompareRows(mRows(h), mRows(h + 1), keys) > 0 Then Return False
             Return True
@@ -415,14 +436,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             EndDataUpdate()
         End Sub
 
-        Public Sub BeginUpdate()
-            BeginDataUpdate()
-        End Sub
-
-        Public Sub EndUpdate()
-            EndDataUpdate()
-        End Sub
-
         Protected Overrides Sub OnEndInit()
             NormalizeVisibleIndexes()
             ColumnsChanged()
@@ -441,9 +454,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        Public Sub ClearColumnsFilter()
-            ActiveFilterString = ""
-        End Sub
 #End Region
 
 #Region "columns"
@@ -535,12 +545,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return list
         End Function
 
-        Public ReadOnly Property VisibleColumns As GridColumn()
-            Get
-                Return VisibleColumnList().ToArray()
-            End Get
-        End Property
-
         Private Sub NormalizeVisibleIndexes()
             Dim list As List(Of GridColumn) = VisibleColumnList()
             For i As Integer = 0 To list.Count - 1
@@ -615,11 +619,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             RefreshData()
         End Sub
 
-        Public ReadOnly Property SortInfoCount As Integer
-            Get
-                Return mSort.Count
-            End Get
-        End Property
 #End Region
 
 #Region "rows, focus and cells"
@@ -641,31 +640,9 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return rowHandle >= 0 AndAlso rowHandle < mRows.Count
         End Function
 
-        Public Function IsValidRowHandle(ByVal rowHandle As Integer) As Boolean
-            Return IsDataRow(rowHandle)
-        End Function
-
         Public Function GetDataRow(ByVal rowHandle As Integer) As DataRow
             If Not IsDataRow(rowHandle) Then Return Nothing
             Return mRows(rowHandle)
-        End Function
-
-        Public Function GetRow(ByVal rowHandle As Integer) As Object
-            Dim r As DataRow = GetDataRow(rowHandle)
-            If r Is Nothing Then Return Nothing
-            Return r
-        End Function
-
-        ' The handle of a row of the table, or InvalidRowHandle when the view does not show it.
-        Public Function GetRowHandleOf(ByVal row As DataRow) As Integer
-            EnsureRows()
-            Dim h As Integer
-            If row IsNot Nothing AndAlso mIndex.TryGetValue(row, h) Then Return h
-            Return InvalidRow
-        End Function
-
-        Public Function GetFocusedDataRow() As DataRow
-            Return GetDataRow(FocusedRowHandle)
         End Function
 
         Public Property FocusedRowHandle As Integer
@@ -760,10 +737,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellDisplayText(rowHandle, ColumnOf(fieldName))
         End Function
 
-        Public Function GetFocusedRowCellDisplayText(ByVal column As GridColumn) As String
-            Return GetRowCellDisplayText(FocusedRowHandle, column)
-        End Function
-
         Friend Shared Function DisplayText(ByVal column As GridColumn, ByVal value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             Return column.DisplayFormat.GetDisplayText(value)
@@ -839,15 +812,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Overridable Sub HideEditor()
         End Sub
 
-        Public Overridable Sub ShowEditor()
-        End Sub
-
-        Public Overridable Sub CloseEditor()
-        End Sub
-
-        Public Overridable Function PostEditor() As Boolean
-            Return True
-        End Function
 #End Region
 
 #Region "selection"
@@ -871,10 +835,6 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Return GetSelectedRows().Length
             End Get
         End Property
-
-        Public Function IsRowSelected(ByVal rowHandle As Integer) As Boolean
-            Return Array.IndexOf(GetSelectedRows(), rowHandle) >= 0
-        End Function
 
         Public Sub SelectRow(ByVal rowHandle As Integer)
             If Not IsDataRow(rowHandle) Then Return

@@ -37,7 +37,6 @@ Namespace DevExpress.XtraGrid.Columns
         End Property
 
         Public Property FixedWidth As Boolean
-        Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
     End Class
 
     ' One column of a view: which field it shows, how, where and how wide.
@@ -58,6 +57,8 @@ Namespace DevExpress.XtraGrid.Columns
 
         Public Sub New()
             mOptions = New OptionsColumn(Me)
+            mAppearanceCell.Font = System.Windows.Forms.Control.DefaultFont
+            mAppearanceHeader.Font = System.Windows.Forms.Control.DefaultFont
         End Sub
 
         Public Property Name As String = ""
@@ -66,12 +67,6 @@ Namespace DevExpress.XtraGrid.Columns
 
         ' The grid column of the display (a DataGridView column) that shows this one.
         Friend Property GridCol As System.Windows.Forms.DataGridViewColumn
-
-        Public ReadOnly Property View As ColumnView
-            Get
-                Return mView
-            End Get
-        End Property
 
         Friend Sub SetView(ByVal view As ColumnView)
             mView = view
@@ -259,12 +254,6 @@ Namespace DevExpress.XtraGrid.Columns
             Next
             mView.EndColumnsUpdate()
         End Sub
-
-        Public Function AddField(ByVal fieldName As String) As GridColumn
-            Dim c As New GridColumn With {.FieldName = fieldName, .Name = "col" & fieldName}
-            Add(c)
-            Return c
-        End Function
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As GridColumn)
             MyBase.InsertItem(index, item)

@@ -14,14 +14,11 @@ Namespace DevExpress.XtraGrid
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property FieldName As String = ""
         Public Property DisplayFormat As String = ""
-        Public Property Tag As Object
     End Class
 
     Public Class OptionsColumnLayout
         Public Property StoreAllOptions As Boolean
         Public Property StoreAppearance As Boolean
-        Public Property AddNewColumns As Boolean = True
-        Public Property RemoveOldColumns As Boolean
     End Class
 
     Public Class OptionsLayoutGrid
@@ -147,12 +144,6 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
-        Public ReadOnly Property FocusedView As BaseView
-            Get
-                Return MainView
-            End Get
-        End Property
-
         ' A DataTable, DataView or DataSet (its first table).
         Public Property DataSource As Object
             Get
@@ -163,8 +154,6 @@ Namespace DevExpress.XtraGrid
                 MainView.DataSourceChanged()
             End Set
         End Property
-
-        Public Property DataMember As String = ""
 
         Public Function CreateView(ByVal viewName As String) As BaseView
             Dim v As New GridView()

@@ -227,6 +227,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private mDisplayPending As Boolean
         Private mRebinding As Boolean
         Private mRebuilding As Boolean
+        Private mFocusPending As Boolean
+        Private mRedrawPending As Boolean
+        Private mSelectionPending As Boolean
         Private mEditorHidden As Boolean
         Private mEditCell As Point = New Point(-1, -1)
         Private mColumnPanelRowHeight As Integer = -1
@@ -234,10 +237,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Event RowCellStyle As RowCellStyleEventHandler
         Public Event DoubleClick As EventHandler
-        Public Event Click As EventHandler
         Public Event MouseDown As MouseEventHandler
-        Public Event MouseUp As MouseEventHandler
-        Public Event KeyDown As KeyEventHandler
 
         Public Sub New()
             mOptionsView = New GridOptionsView(AddressOf ApplyOptions)
@@ -352,10 +352,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Return hi
         End Function
 
-        Public Function CalcHitInfo(ByVal x As Integer, ByVal y As Integer) As GridHitInfo
-            Return CalcHitInfo(New Point(x, y))
-        End Function
-
         Public Function CreateExportLink(ByVal provider As DevExpress.XtraExport.IExportProvider) As DevExpress.XtraGrid.Export.BaseExportLink
             Return New DevExpress.XtraGrid.Export.GridViewExportLink(Me, provider)
         End Function
@@ -414,19 +410,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End If
         End Sub
 
-        Public Overrides Sub ShowEditor()
-            If mDgv IsNot Nothing AndAlso mDgv.CurrentCell IsNot Nothing Then mDgv.BeginEdit(True)
-        End Sub
-
-        Public Overrides Sub CloseEditor()
-            PostEditor()
-        End Sub
-
-        Public Overrides Function PostEditor() As Boolean
-            If mDgv IsNot Nothing AndAlso mDgv.IsCurrentCellInEditMode Then Return mDgv.EndEdit()
-            Return True
-        End Function
-
 #Region "display"
         Friend Overrides Sub Attach()
             mDgv = GridControl.Grid
@@ -446,10 +429,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler mDgv.ColumnDisplayIndexChanged, AddressOf Dgv_ColumnDisplayIndexChanged
             AddHandler mDgv.DataError, AddressOf Dgv_DataError
             AddHandler mDgv.MouseDown, AddressOf Dgv_MouseDown
-            AddHandler mDgv.MouseUp, AddressOf Dgv_MouseUp
             AddHandler mDgv.DoubleClick, AddressOf Dgv_DoubleClick
-            AddHandler mDgv.Click, AddressOf Dgv_Click
-            AddHandler mDgv.KeyDown, AddressOf Dgv_KeyDown
             DataSourceChanged()
             ApplyOptions()
         End Sub
@@ -472,14 +452,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler mDgv.ColumnDisplayIndexChanged, AddressOf Dgv_ColumnDisplayIndexChanged
             RemoveHandler mDgv.DataError, AddressOf Dgv_DataError
             RemoveHandler mDgv.MouseDown, AddressOf Dgv_MouseDown
-            RemoveHandler mDgv.MouseUp, AddressOf Dgv_MouseUp
             RemoveHandler mDgv.DoubleClick, AddressOf Dgv_DoubleClick
-            RemoveHandler mDgv.Click, AddressOf Dgv_Click
-            RemoveHandler mDgv.KeyDown, AddressOf Dgv_KeyDown
             Dim g As DataGridView = mDgv
             mDgv = Nothing
             If Not g.IsDisposed Then
-                g.RowCount = 0
+                g.Rows.Clear()
                 g.Columns.Clear()
             End If
         End Sub
@@ -524,7 +501,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mSyncing += 1
             Try
                 mDgv.CancelEdit()
-                mDgv.RowCount = 0
+                mDgv.CurrentCell = Nothing
+                mDgv.Rows.Clear()
                 mDgv.Columns.Clear()
                 Dim order As List(Of GridColumn) = VisibleColumnList()
                 For Each c As GridColumn In Columns
@@ -588,6 +566,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     dc.HeaderCell.Style.Alignment = Alignment(c.AppearanceHeader.TextOptions.HAlignment)
                     Dim a As AppearanceObject = c.AppearanceCell
                     If a.Font IsNot Nothing AndAlso Not a.Font.Equals(Control.DefaultFont) Then dc.DefaultCellStyle.Font = a.Font
+                    Dim hf As Font = c.AppearanceHeader.Font
+                    If hf IsNot Nothing AndAlso Not hf.Equals(Control.DefaultFont) Then dc.HeaderCell.Style.Font = hf
                     If Not a.ForeColor.IsEmpty Then dc.DefaultCellStyle.ForeColor = a.ForeColor
                     If Not a.BackColor.IsEmpty Then dc.DefaultCellStyle.BackColor = a.BackColor
                 Next
@@ -615,6 +595,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 If mDgv.RowCount <> n Then
                     mDgv.CancelEdit()
+                    ' Mono's DataGridView removes rows one by one, slowly: many go at once.
+                    If mDgv.RowCount - n > 50 Then
+                        mDgv.CurrentCell = Nothing
+                        mDgv.Rows.Clear()
+                    End If
                     mDgv.RowCount = n
                 End If
             Finally
@@ -624,9 +609,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mDgv.Invalidate()
         End Sub
 
+        ' A row's values changed: the display is redrawn once the current work is done.
         Protected Overrides Sub OnRowChanged(ByVal rowHandle As Integer)
-            If Shown AndAlso rowHandle < mDgv.RowCount Then mDgv.InvalidateRow(rowHandle)
-            If mOptionsView.ShowFooter Then ShowFooter()
+            If Not Shown OrElse mRedrawPending Then Return
+            If Not mDgv.IsHandleCreated Then
+                ShowFooter()
+                Return
+            End If
+            mRedrawPending = True
+            mDgv.BeginInvoke(New MethodInvoker(Sub()
+                                                   mRedrawPending = False
+                                                   If Not Shown Then Return
+                                                   ShowFooter()
+                                                   mDgv.Invalidate()
+                                               End Sub))
         End Sub
 
         Protected Overrides Sub ScheduleDisplay()
@@ -643,7 +639,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ShowFocus()
         End Sub
 
+        ' The display's current cell follows the view's focus once the current work is done (moving it is
+        ' slow in Mono's DataGridView); before the display has a handle, Dgv_Rebinding shows it.
         Protected Overrides Sub ShowFocus()
+            If Not Shown OrElse mFocusPending OrElse Not mDgv.IsHandleCreated Then Return
+            mFocusPending = True
+            mDgv.BeginInvoke(New MethodInvoker(AddressOf ShowFocusNow))
+        End Sub
+
+        Private Sub ShowFocusNow()
+            mFocusPending = False
             If Not Shown Then Return
             Dim h As Integer = FocusedRowHandle
             mSyncing += 1
@@ -860,7 +865,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         Private Sub Dgv_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If mSyncing > 0 OrElse mRebinding Then Return
+            If mSyncing > 0 OrElse mRebinding OrElse Not mDgv.IsHandleCreated Then Return
             Dim cc As DataGridViewCell = mDgv.CurrentCell
             If cc Is Nothing Then Return
             If IsDataRow(cc.RowIndex) Then SetFocus(cc.RowIndex, True)
@@ -868,13 +873,19 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If c IsNot Nothing Then SetFocusedColumn(c, True)
         End Sub
 
+        ' The user changed the highlighted rows; read once the click is done (Mono clears, then selects).
         Private Sub Dgv_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
-            If mSyncing > 0 OrElse mRebinding OrElse Not mOptionsSelection.MultiSelect Then Return
-            Dim list As New List(Of Integer)
-            For Each r As DataGridViewRow In mDgv.SelectedRows
-                list.Add(r.Index)
-            Next
-            SetSelectionFromDisplay(list)
+            If mSyncing > 0 OrElse mRebinding OrElse mSelectionPending OrElse Not mDgv.IsHandleCreated OrElse Not mOptionsSelection.MultiSelect Then Return
+            mSelectionPending = True
+            mDgv.BeginInvoke(New MethodInvoker(Sub()
+                                                   mSelectionPending = False
+                                                   If Not Shown OrElse Not mOptionsSelection.MultiSelect Then Return
+                                                   Dim list As New List(Of Integer)
+                                                   For Each r As DataGridViewRow In mDgv.SelectedRows
+                                                       list.Add(r.Index)
+                                                   Next
+                                                   SetSelectionFromDisplay(list)
+                                               End Sub))
         End Sub
 
         ' A click on a header sorts by that column (ascending, then descending).
@@ -916,21 +927,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent MouseDown(Me, e)
         End Sub
 
-        Private Sub Dgv_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs)
-            RaiseEvent MouseUp(Me, e)
-        End Sub
-
         Private Sub Dgv_DoubleClick(ByVal sender As Object, ByVal e As EventArgs)
             RaiseEvent DoubleClick(Me, e)
         End Sub
 
-        Private Sub Dgv_Click(ByVal sender As Object, ByVal e As EventArgs)
-            RaiseEvent Click(Me, e)
-        End Sub
-
-        Private Sub Dgv_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-            RaiseEvent KeyDown(Me, e)
-        End Sub
 #End Region
 
     End Class
