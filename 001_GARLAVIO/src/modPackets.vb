@@ -40,28 +40,25 @@ Module modPackets
 		UNKNOWN_TYPE = &H8000
 		NONERASED = &HFFFE				'Flag value used to define what is NOT erased
 		ERASED = &HFFFF
-		' Other names that the code gives to the same block types. ReadBlockHeader (modRead) keeps
-		' the device's six block types under these names, so they carry the device's values.
-		DATA_BLANK = 0
-		DATA_WARMING_PATIENT = 1
-		DATA_OFFSET_CALIBRATION = 2
-		DATA_ASSAY_TIME = 3
-		DATA_CALIBRATION_CONSTANTS = 1001
-		DATA_REACTOR_POSITION = 2001
-		' ReadCalibrationLogHeader (modCalibrationShot) names the acoustic, pressure and calibration
-		' log types so.
-		ACOUSTIC_DATA = 0
-		PRESSURE_DATA = 1
-		CALIBRATION_DATA = 2
-		' Schedule segment shot types (modReadStatus): an acoustic shot is a compressed time series,
-		' a pressure/temperature query a plain time series.
-		COMPRESSED_TS_TYPE = 0
+		' Schedule segment shot types (modReadStatus), the values that modSchedule's segment lists
+		' (1, 2, 5, 6, 11).
+		COMPRESSED_TS_TYPE = 1
 		TIME_SERIES_TYPE = 2
-		' Types that no block of this device carries.
-		TEMPERATURE_DATA = 6
-		SEGY_TYPE = 7
-		RECALL_CD_TYPE = 8
-		RECALL_FD_TYPE = 9
+		SEGY_TYPE = 5
+		RECALL_CD_TYPE = 6
+		RECALL_FD_TYPE = 11
+		' Types that no block of this device carries (block types of other devices, and the log data
+		' types that ReadCalibrationLogHeader lists).
+		DATA_BLANK = 10
+		DATA_WARMING_PATIENT = 11
+		DATA_OFFSET_CALIBRATION = 12
+		DATA_ASSAY_TIME = 13
+		DATA_CALIBRATION_CONSTANTS = 14
+		DATA_REACTOR_POSITION = 15
+		ACOUSTIC_DATA = 16
+		PRESSURE_DATA = 17
+		CALIBRATION_DATA = 18
+		TEMPERATURE_DATA = 19
 		CALIBRATION_POINTS = 1002
 		APPLICATION_IMAGE = 3001
 		PLATFORM_ROM_CODE_BLOCK = 3002

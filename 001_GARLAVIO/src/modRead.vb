@@ -324,9 +324,9 @@ Module modRead
          fh.DataTypeValue = BitConverter.ToUInt16(frr.BlockData, 0)
          Select Case fh.DataTypeValue
             ' UInt16.MaxValue is kept as its own value instead of being mapped to UNKNOWN_TYPE.
-            Case FFSDataType_Type.DATA_BLANK, FFSDataType_Type.DATA_CALIBRATION_CONSTANTS, _
-                 FFSDataType_Type.DATA_OFFSET_CALIBRATION, FFSDataType_Type.DATA_WARMING_PATIENT, _
-                 FFSDataType_Type.DATA_ASSAY_TIME, FFSDataType_Type.DATA_REACTOR_POSITION, _
+            Case FFSDataType_Type.ACOUSTIC_SHOT, FFSDataType_Type.CALIBRATION_COEFFICIENTS, _
+                 FFSDataType_Type.CALIBRATION_LOG, FFSDataType_Type.PRESSURE_LOG, _
+                 FFSDataType_Type.SCHEDULE, FFSDataType_Type.DEVICE_PERSONALIZATION, _
                  UInt16.MaxValue
 
                fh.DataType = CType(fh.DataTypeValue, FFSDataType_Type)

@@ -477,7 +477,7 @@ Module modSmartShotWizardRoutines
         '*********************VisualizeData************************************
         modViewSignals.VisualizeData(SignalTrace.OriginalPoints, SignalTrace.CollarFilteredData, SignalTrace.TotalDataPoints, "Collars - " & My.Settings.DataMassageMethod_Collars, ShotSampleRate, SignalTrace.DataStart, SignalTrace.FilterName)
         '*********************VisualizeData************************************
-        modViewSignals.VisualizeData(SignalTrace.CollarFilteredData, SignalTrace.PeaksOnlyData, SignalTrace.TotalDataPoints, "Peaks Only - " & My.Settings.CustomDataTreatmentMethod_PeaksOnly, ShotSampleRate, SignalTrace.DataStart, SignalTrace.FilterName)
+        modViewSignals.VisualizeData(SignalTrace.CollarFilteredData, SignalTrace.PeaksOnlyData, SignalTrace.TotalDataPoints, "Peaks Only - " & My.Settings.DataMassageMethod_PeaksOnly, ShotSampleRate, SignalTrace.DataStart, SignalTrace.FilterName)
 
         '************VisualizeData*****************************************
         modViewSignals.VisualizeData(SignalTrace.OriginalPoints, SignalTrace.StartFilteredData, SignalTrace.TotalDataPoints, "Start of Data - " & My.Settings.DataMassageMethod_StartOfData, ShotSampleRate, SignalTrace.DataStart)

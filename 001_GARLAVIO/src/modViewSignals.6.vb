@@ -376,7 +376,7 @@ Partial Module modViewSignals
                 strMassageMethod = My.Resources.StartFilterMethod_Standard
 
             Case "Start of Data - Custom"
-                strMassageMethod = My.Settings.DataMassageMethod_StartOfData
+                strMassageMethod = My.Settings.CustomDataTreatmentMethod_StartFilter
 
             Case "Fluid Kick - 1 (Newer Method)"
                 strMassageMethod = My.Resources.KickFilterMethod_1_Newer_Method

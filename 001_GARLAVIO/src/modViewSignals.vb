@@ -324,10 +324,11 @@ Partial Module modViewSignals
         'alternative to DynamicFilteredData = RShift(i,extraFilterTaps)!
         delay = CShort(ny \ 2)
         ' Walking backwards moves each element before the right shift can overwrite it. With flen
-        ' 200 the shift is 99.
-        For n = CShort(nx - 1 - delay) To delay Step -1
+        ' 200 the shift is 99; the first delay points, left with no filtered value, are cleared.
+        For n = CShort(nx - 1 - delay) To 0 Step -1
             DynamicFilteredData(n + delay) = DynamicFilteredData(n)
         Next
+        Array.Clear(DynamicFilteredData, 0, delay)
 
         delay = CShort(UBound(DynamicFilteredData))
         ' Everything from index nx - 1 to the end of the array is cleared.

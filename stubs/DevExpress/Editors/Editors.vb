@@ -169,6 +169,9 @@ Namespace DevExpress.XtraEditors
             Set(ByVal value As String)
                 If Inner Is Nothing Then
                     MyBase.Text = value
+                ElseIf mProperties IsNot Nothing AndAlso mProperties.ReadOnly Then
+                    ' Code may still set the text of a read-only editor; only the user can't.
+                    If ChangeEditValue(value) Then ShowEditValue()
                 Else
                     Inner.Text = value
                 End If
