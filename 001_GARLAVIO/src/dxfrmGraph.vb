@@ -1004,7 +1004,7 @@ Public Class dxfrmGraph
             If result = System.Windows.Forms.DialogResult.Yes Then
                 'STEP #1: Delete the actual shot file______________________________________________________
                 'Referenced at: "http://www.codeproject.com/KB/vb/async_vb.aspx#obsFrameworkExceptions10?msg=1865186#xx1865186xx"
-                My.Computer.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
 
                 'Delete DataRow from Shot Grid ("Receiving Station" View):
                 GridView1.DeleteRow(RowID)
@@ -1019,7 +1019,7 @@ Public Class dxfrmGraph
             ' returns.
             If result = System.Windows.Forms.DialogResult.Yes Then
                 'Referenced at: "http://www.codeproject.com/KB/vb/async_vb.aspx#obsFrameworkExceptions10?msg=1865186#xx1865186xx"
-                My.Computer.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(s, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
 
                 'Delete DataRow from Shot Grid ("Receiving Station" View):
                 GridView1.DeleteRow(RowID)

@@ -47,7 +47,7 @@ Partial Public Class dxfrmStartup
                     ' The file goes to the Recycle Bin so the user can recover it. Failures are
                     ' swallowed so start-up still continues, although OnlyErrorDialogs may still
                     ' show a dialog.
-                    My.Computer.FileSystem.DeleteFile(DataFile_Location, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                    Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(DataFile_Location, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 Catch ex As Exception
                 End Try
             End If
@@ -63,7 +63,7 @@ Partial Public Class dxfrmStartup
 
             If (DoesLayoutFileExist(DataFile_Name, CommFile_Location) = True) Then
                 Try
-                    My.Computer.FileSystem.DeleteFile(CommFile_Location, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                    Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(CommFile_Location, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                 Catch ex As Exception
                 End Try
             End If

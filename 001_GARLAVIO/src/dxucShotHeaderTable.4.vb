@@ -566,7 +566,7 @@ Partial Public Class dxucShotHeaderTable
                         ' delete NRT files that were verified within the ZIP file...
                         If My.Settings.DeleteNRTFilesAfterZipping Then
                             ' send file to recycle bin
-                            My.Computer.FileSystem.DeleteFile(My.Settings.SaveLocationNRT & ZipEntry.FileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                            Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(My.Settings.SaveLocationNRT & ZipEntry.FileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                             DataIsSaved.meditZIPFile.Text = DataIsSaved.meditZIPFile.Text & String.Format("{0} sent to Recycle Bin.", ZipEntry.FileName) & vbCrLf & vbCrLf
                         End If
 

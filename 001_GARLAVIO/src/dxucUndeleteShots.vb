@@ -1068,7 +1068,7 @@ Public Class dxucUndeleteShots
                                 ' the .NRT files must be in that folder. Only entries whose CRC
                                 ' checks out are recycled, which leaves the original file whenever
                                 ' the zipped copy is bad.
-                                My.Computer.FileSystem.DeleteFile(My.Settings.SaveLocationNRT & InternalZIP.FileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(My.Settings.SaveLocationNRT & InternalZIP.FileName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin)
                                 SaveInfo.meditZIPFile.Text &= String.Format("{0} sent to Recycle Bin.", InternalZIP.FileName) & vbCrLf & vbCrLf
                             End If
 

@@ -593,7 +593,7 @@ PROC_ERR:
 
             Try
                 If My.Computer.FileSystem.FileExists(strFilePathName) Then
-                    My.Computer.FileSystem.DeleteFile(strFilePathName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(strFilePathName, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                 End If
             Catch ex
                 strErrorMessage += vbNewLine & String.Format("Block {0:###,##0} - Unable to delete {1}!", BlockID, strFilePathName)

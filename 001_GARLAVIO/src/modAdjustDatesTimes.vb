@@ -290,7 +290,7 @@ AdjustDatesTimes_SingleRow_Exit:
 				' Any existing file with the target name is deleted permanently first, so two
 				' shots of the same well in the same second leave only one file.
 				If My.Computer.FileSystem.FileExists(strFullNewFileName) Then
-					My.Computer.FileSystem.DeleteFile(strFullNewFileName, UIOption.OnlyErrorDialogs, RecycleOption.DeletePermanently)
+					Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(strFullNewFileName, UIOption.OnlyErrorDialogs, RecycleOption.DeletePermanently)
 				End If
 				My.Computer.FileSystem.MoveFile(strWorkFileName, strFullNewFileName)
 				' Stored without the folder, matching how FILE NAME is joined to

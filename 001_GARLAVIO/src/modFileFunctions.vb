@@ -104,7 +104,7 @@ Module modFileFunctions
             Dim DialogResult As Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(f, String.Format("Are you sure that you wish to send {0} to the Recycle Bin?", fileToErase), "Confirm Sending of Shot File to Recycle Bin", Windows.Forms.MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Question)
             If (DialogResult = Windows.Forms.DialogResult.Yes) Then
                 '### delete file from file system
-                My.Computer.FileSystem.DeleteFile(fileToErase, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
+                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(fileToErase, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.SendToRecycleBin)
                 ' The row is removed only after DeleteFile returns, so an exception from the
                 ' delete leaves the row in the grid.
                 GridView1.DeleteRow(GridView1.FocusedRowHandle)
@@ -114,7 +114,7 @@ Module modFileFunctions
             Dim DialogResult As Windows.Forms.DialogResult = DevExpress.XtraEditors.XtraMessageBox.Show(f, String.Format("Are you sure that you wish to erase {0} PERMANENTLY?", fileToErase), "Confirm Shot File Erase", Windows.Forms.MessageBoxButtons.YesNo, Windows.Forms.MessageBoxIcon.Question)
             If (DialogResult = Windows.Forms.DialogResult.Yes) Then
                 '### delete shot file
-                My.Computer.FileSystem.DeleteFile(fileToErase, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(fileToErase, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                 GridView1.DeleteRow(GridView1.FocusedRowHandle)
             End If
         End If

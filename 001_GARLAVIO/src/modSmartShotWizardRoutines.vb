@@ -2132,7 +2132,7 @@ L0:
                                 strErrorMessage = strErrorMessage & vbNewLine & NRTerrorMessage
                                 Try
                                     If My.Computer.FileSystem.FileExists(strFilePathName) Then
-                                        My.Computer.FileSystem.DeleteFile(strFilePathName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
+                                        Microsoft.VisualBasic.FileIO.FileSystem.DeleteFile(strFilePathName, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.DeletePermanently)
                                     End If
                                 Catch ex As Exception
                                     strErrorMessage = strErrorMessage & vbNewLine & _
