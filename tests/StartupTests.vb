@@ -14,12 +14,13 @@ Public Class StartupTests
                                             DialogDriver.Press(f, "OK")
                                         End If
                                     End Sub)
+            Dim mainWindows As Integer = Application.OpenForms.OfType(Of dxfrmStartup)().Count()
             Dim app As New GARLAVIO.My.MyApplication()
             app.Run(New String() {})
             ' The licence library is missing: the check refuses and the main window never opens.
             Assert.Contains("Basic Operation and Safety Guide(s) - Agreement", d.Seen)
             Assert.Contains("Unlock Application", d.Seen)
-            Assert.DoesNotContain(d.Seen, Function(t) t.StartsWith("GARLAVIO") AndAlso Application.OpenForms.OfType(Of dxfrmStartup)().Any())
+            Assert.Equal(mainWindows, Application.OpenForms.OfType(Of dxfrmStartup)().Count())
             Assert.True(Global.GARLAVIO.My.Settings.BOSG_V1_Agreement_Accepted)
         End Using
     End Sub
