@@ -424,6 +424,8 @@ Public Class dxfrmPressureSmoothing
         NumPositive = 0
 
         'Find "SMALLEST" (furthest from 0) VALUE & IF/HOW MANY points in the selected set are NEGATIVE then determine an offset factor for the range...
+        ' Counted afresh on every update, from the first selected row.
+        TotalShotsSelected = 0
         For i = 0 To GridView.DataRowCount - 1
             If GridView.IsDataRow(i) Then
                 Dim DataRow As DataRow
