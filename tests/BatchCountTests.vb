@@ -47,15 +47,6 @@ Public Class BatchCountTests
     End Sub
 
     ''' <summary>Reads a shot back through the program's own file functions.</summary>
-    Private Function ReadShot(ByVal path As String) As ShotFileInfo_type
-        Dim info As New ShotFileInfo_type
-        Dim err As String = ""
-        Dim bytes() As Byte = IsValidFileNRT(path, err)
-        Assert.Equal("", err)
-        info.FileName = path
-        ParseFileBytes(bytes, info, True)
-        Return info
-    End Function
 
     ''' <summary>Rewrites a shot's start and kick marks (and peak-based count) through the program's own file functions.</summary>
     Private Sub WriteMarks(ByVal path As String, ByVal start As Integer, ByVal kick As Integer, Optional ByVal peakCount As Double = 0)

@@ -52,15 +52,6 @@ Public Class BatchEditTests
     End Sub
 
     ''' <summary>Reads a shot back through the program's own file functions.</summary>
-    Private Function ReadShot(ByVal path As String) As ShotFileInfo_type
-        Dim info As New ShotFileInfo_type
-        Dim err As String = ""
-        Dim bytes() As Byte = IsValidFileNRT(path, err)
-        Assert.Equal("", err)
-        info.FileName = path
-        ParseFileBytes(bytes, info, True)
-        Return info
-    End Function
 
     ''' <summary>Writes a shot back through the program's own file writer.</summary>
     Private Sub WriteShot(ByVal s As ShotFileInfo_type)

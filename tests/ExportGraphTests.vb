@@ -68,13 +68,6 @@ Public Class ExportGraphTests
     End Function
 
     ' The analysis block of a shot file, read back through the program's own functions.
-    Private Shared Function ReadShot(ByVal path As String) As ShotFileInfo_type
-        Dim reason As String = ""
-        Dim ot As New ShotFileInfo_type
-        ParseFileBytes(IsValidFileNRT(path, reason), ot, False)
-        Assert.Equal("", reason)
-        Return ot
-    End Function
 
     <Fact>
     Public Sub ExportToDatWritesOneLinePerSelectedShotInGridOrder()

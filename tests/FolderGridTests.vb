@@ -51,14 +51,6 @@ Public Class FolderGridTests
     End Function
 
     ' A shot file read back through the program's own reader.
-    Private Shared Function ReadShot(ByVal file As String) As ShotFileInfo_type
-        Dim reason As String = ""
-        Dim bytes() As Byte = IsValidFileNRT(file, reason)
-        Assert.Equal("", reason)
-        Dim ot As New ShotFileInfo_type
-        ParseFileBytes(bytes, ot, False)
-        Return ot
-    End Function
 
     ' Ticks or unticks the SELECTED cell of a row, through the grid's own cell.
     Private Shared Sub Tick(ByVal main As dxfrmStartup, ByVal part As String, ByVal value As Boolean)

@@ -32,6 +32,17 @@ Friend Module ShotFiles
         Return files
     End Function
 
+    ''' <summary>Reads a shot file back through the program's own checks and parser.</summary>
+    Friend Function ReadShot(ByVal path As String) As GARLAVIO.modAnalysisInfo.ShotFileInfo_type
+        Dim info As New GARLAVIO.modAnalysisInfo.ShotFileInfo_type
+        Dim err As String = ""
+        Dim bytes() As Byte = GARLAVIO.modShotFile.IsValidFileNRT(path, err)
+        Assert.Equal("", err)
+        info.FileName = path
+        GARLAVIO.modShotFile.ParseFileBytes(bytes, info, True)
+        Return info
+    End Function
+
     Private Function Pad(ByVal s As String, ByVal n As Integer) As Byte()
         Return Encoding.UTF8.GetBytes(s.PadRight(n))
     End Function

@@ -40,14 +40,6 @@ Public Class ShotJobsTests
     End Function
 
     ''' <summary>Reads a shot file back as the program does.</summary>
-    Private Shared Function ReadShot(ByVal path As String) As modAnalysisInfo.ShotFileInfo_type
-        Dim msg As String = ""
-        Dim bytes() As Byte = modShotFile.IsValidFileNRT(path, msg)
-        Assert.Equal("", msg)
-        Dim info As New modAnalysisInfo.ShotFileInfo_type
-        modShotFile.ParseFileBytes(bytes, info, True)
-        Return info
-    End Function
 
     ''' <summary>Closes the main window; the driver answers its exit question.</summary>
     Private Shared Sub CloseMain(ByVal main As dxfrmStartup, ByVal d As DialogDriver)
