@@ -1,3 +1,0 @@
-' Stand-in for DevExpress.XtraReports: see README.md (stubs/). Written from the calls in 001_GARLAVIO and 002_QuaveDor.
-Friend Module AssemblyNote
-End Module
