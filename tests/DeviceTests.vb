@@ -259,6 +259,78 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub ShotHeaderTableSavesShotsIntoAVerifiedZipAndDeletesTheNrtFiles()
+        Dim folder As String = ShotFiles.NewFolder()
+        IO.Directory.CreateDirectory(folder & "zip")
+        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
+        Global.GARLAVIO.My.Settings.SaveLocationNRTZipFile = folder & "zip"
+        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
+        Global.GARLAVIO.My.Settings.DeleteNRTFilesAfterZipping = False
+        Global.GARLAVIO.My.Settings.ChangeToDownloadFolder = False
+        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Dim zipPath As String = "", report As String = "", verified As String = ""
+        Dim names As New List(Of String)
+        Using dev As New Own(), d As New DialogDriver(Sub(f)
+                                                         If TypeOf f Is dxfrmSaveOptionsNRT Then
+                                                             ' The user ticks "ZIP" and "delete NRT files after zipping".
+                                                             Dim o = CType(f, dxfrmSaveOptionsNRT)
+                                                             o.ceditZIPFiles.Checked = True
+                                                             o.ceditDeleteNRTFiles.Checked = True
+                                                             zipPath = o.lcZIPFolderPath.Text & o.teditFileName.Text
+                                                         ElseIf TypeOf f Is dxfrmSaveShotDataFile Then
+                                                             report = CType(f, dxfrmSaveShotDataFile).meditZIPFile.Text
+                                                             verified = CType(f, dxfrmSaveShotDataFile).lcZIPFile.Text
+                                                         End If
+                                                         Answer(f, "OK")
+                                                     End Sub)
+            Dim w As New dxfrmCommunications(False, False)
+            Dim uc As dxucShotHeaderTable = ShotTable(dev.Port, w)
+            uc.cbEditSelectShots.SelectedIndex = uc.cbEditSelectShots.Properties.Items.IndexOf("All Unsent Shots")
+            For i As Integer = 0 To uc.GridView1.DataRowCount - 1
+                Dim r = uc.GridView1.GetDataRow(i)
+                If CBool(r.Item("SELECTED")) Then names.Add(String.Format("100_01-02-003-04W5_00 - {0:yyyy-MMM-dd} [{0:HH_mm_ss}].nrt", CDate(r.Item("DATE - TIME"))))
+            Next
+            uc.sbtnSaveAsNRT.PerformClick()
+            w.Dispose()
+        End Using
+        ' The zip is where the options named it, "<U.W.I.>_NRT_<date>_[<time>].zip" in the ZIP folder.
+        Assert.Equal(3, names.Count)
+        Assert.StartsWith(folder & "zip\100_01-02-003-04W5_00_NRT_", zipPath)
+        Assert.Contains("ZIP File Name:  " & IO.Path.GetFileName(zipPath.Replace("\"c, "/"c)), report)
+        Assert.Equal("ZIP File (Verified Entries = 3)", verified)
+        zipPath = zipPath.Replace("\"c, "/"c)
+        Assert.True(IO.File.Exists(zipPath), zipPath)
+        Dim stored = New C1.C1Zip.C1ZipFile()
+        stored.Open(zipPath)
+        Dim crcs = stored.Entries.ToDictionary(Function(e) e.FileName, Function(e) e.CRC32)
+        stored.Close()
+        Using z = IO.Compression.ZipFile.OpenRead(zipPath)
+            Assert.Equal(names.OrderBy(Function(n) n), z.Entries.Select(Function(e) e.FullName).OrderBy(Function(n) n))
+            For Each e In z.Entries
+                ' Each entry, extracted, passes the program's own .NRT check and matches the CRC-32 of the zip's directory.
+                Dim file As String = folder & "zip/" & e.Name
+                IO.Compression.ZipFileExtensions.ExtractToFile(e, file)
+                Dim err As String = ""
+                Assert.NotEmpty(modShotFile.IsValidFileNRT(file, err))
+                Assert.Equal(crcs(e.FullName), Crc32(IO.File.ReadAllBytes(file)))
+            Next
+        End Using
+        ' The loose .nrt files are gone.
+        Assert.Empty(IO.Directory.GetFiles(folder, "*.nrt", IO.SearchOption.TopDirectoryOnly))
+    End Sub
+
+    Private Shared Function Crc32(ByVal data() As Byte) As UInteger
+        Dim c As UInteger = &HFFFFFFFFUI
+        For Each b As Byte In data
+            c = c Xor b
+            For k As Integer = 1 To 8
+                c = If((c And 1UI) <> 0, &HEDB88320UI Xor (c >> 1), c >> 1)
+            Next
+        Next
+        Return c Xor &HFFFFFFFFUI
+    End Function
+
+    <Fact>
     Public Sub ShotHeaderTableErasesTheSelectedShot()
         Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then Answer(f, "Yes"))
             Dim w As New dxfrmCommunications(False, False)
