@@ -12,23 +12,7 @@ Public Class BatchCountTests
     End Function
 
     ''' <summary>Opens the main window on the folder of the shots.</summary>
-    Private Function OpenMain(ByVal files As List(Of String)) As dxfrmStartup
-        Dim folder As String = IO.Path.GetDirectoryName(files(0))
-        Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
-        Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = folder
-        Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
-        Dim main As New dxfrmStartup()
-        main.Show()
-        Application.DoEvents()
-        Return main
-    End Function
 
-    ''' <summary>Presses a nav bar link as the user does: only when its item is enabled.</summary>
-    Private Sub PressLink(ByVal item As DevExpress.XtraNavBar.NavBarItem)
-        Assert.True(item.Enabled, item.Caption & " is disabled")
-        item.GetType().GetMethod("RaiseLinkPressed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, New Object() {Nothing})
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>The grid row index of the shot taken i*6 hours after the first.</summary>
     Private Function RowOf(ByVal main As dxfrmStartup, ByVal i As Integer) As Integer

@@ -8,22 +8,7 @@ Public Class BatchEditTests
     Private ReadOnly tags() As String = {"08_00_00", "14_00_00", "20_00_00"}
 
     ''' <summary>Opens the main window on a new folder of the three hand-made shots.</summary>
-    Private Function OpenMain(ByVal files As List(Of String)) As dxfrmStartup
-        Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
-        Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = IO.Path.GetDirectoryName(files(0))
-        Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
-        Dim main As New dxfrmStartup()
-        main.Show()
-        Application.DoEvents()
-        Return main
-    End Function
 
-    ''' <summary>Presses a nav bar link as the user does: only when its item is enabled.</summary>
-    Private Sub PressLink(ByVal item As DevExpress.XtraNavBar.NavBarItem)
-        Assert.True(item.Enabled, item.Caption & " is disabled")
-        item.GetType().GetMethod("RaiseLinkPressed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(item, New Object() {Nothing})
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>The grid row of shot i (by the time in its file name).</summary>
     Private Function RowOf(ByVal main As dxfrmStartup, ByVal i As Integer) As Integer
