@@ -147,27 +147,16 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class LinksInfo
-        Inherits Collection(Of LinkPersistInfo)
+        Inherits DevExpress.Utils.RangeCollection(Of LinkPersistInfo)
 
-        Public Sub AddRange(ByVal links As IEnumerable(Of LinkPersistInfo))
-            For Each l As LinkPersistInfo In links
-                Add(l)
-            Next
-        End Sub
     End Class
 
     Public Class Bars
-        Inherits Collection(Of Bar)
+        Inherits DevExpress.Utils.RangeCollection(Of Bar)
         Private ReadOnly mManager As BarManager
 
         Friend Sub New(ByVal manager As BarManager)
             mManager = manager
-        End Sub
-
-        Public Sub AddRange(ByVal bars As IEnumerable(Of Bar))
-            For Each b As Bar In bars
-                Add(b)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As Bar)
@@ -177,17 +166,11 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarItems
-        Inherits Collection(Of BarItem)
+        Inherits DevExpress.Utils.RangeCollection(Of BarItem)
         Private ReadOnly mManager As BarManager
 
         Friend Sub New(ByVal manager As BarManager)
             mManager = manager
-        End Sub
-
-        Public Sub AddRange(ByVal items As IEnumerable(Of BarItem))
-            For Each i As BarItem In items
-                Add(i)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BarItem)
@@ -851,13 +834,8 @@ Namespace DevExpress.XtraBars
     End Class
 
     Public Class BarListItemStrings
-        Inherits Collection(Of Object)
+        Inherits DevExpress.Utils.RangeCollection(Of Object)
 
-        Public Sub AddRange(ByVal items As IEnumerable(Of Object))
-            For Each o As Object In items
-                Add(o)
-            Next
-        End Sub
     End Class
 
     ' An editor on a bar; Edit is the repository item that describes it.

@@ -71,23 +71,13 @@ Namespace DevExpress.XtraBars.Docking
     End Class
 
     Public Class RootPanelCollection
-        Inherits Collection(Of DockPanel)
+        Inherits DevExpress.Utils.RangeCollection(Of DockPanel)
 
-        Public Sub AddRange(ByVal panels As IEnumerable(Of DockPanel))
-            For Each p As DockPanel In panels
-                Add(p)
-            Next
-        End Sub
     End Class
 
     Public Class AutoHideContainerCollection
-        Inherits Collection(Of AutoHideContainer)
+        Inherits DevExpress.Utils.RangeCollection(Of AutoHideContainer)
 
-        Public Sub AddRange(ByVal items As IEnumerable(Of AutoHideContainer))
-            For Each c As AutoHideContainer In items
-                Add(c)
-            Next
-        End Sub
     End Class
 
     Public Class StringUniqueCollection

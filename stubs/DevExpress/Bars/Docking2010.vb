@@ -201,13 +201,8 @@ Namespace DevExpress.XtraBars.Docking2010
     End Class
 
     Public Class BaseViewCollection
-        Inherits Collection(Of BaseView)
+        Inherits DevExpress.Utils.RangeCollection(Of BaseView)
 
-        Public Sub AddRange(ByVal views As IEnumerable(Of BaseView))
-            For Each v As BaseView In views
-                Add(v)
-            Next
-        End Sub
     End Class
 
     ' Shows its View in ContainerControl.
@@ -311,13 +306,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views
     End Class
 
     Public Class DocumentCollection
-        Inherits Collection(Of BaseDocument)
+        Inherits DevExpress.Utils.RangeCollection(Of BaseDocument)
 
-        Public Sub AddRange(ByVal documents As IEnumerable(Of BaseDocument))
-            For Each d As BaseDocument In documents
-                Add(d)
-            Next
-        End Sub
     End Class
 
 End Namespace
@@ -384,13 +374,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
     End Class
 
     Public Class ContentContainerCollection
-        Inherits Collection(Of IContentContainer)
+        Inherits DevExpress.Utils.RangeCollection(Of IContentContainer)
 
-        Public Sub AddRange(ByVal items As IEnumerable(Of IContentContainer))
-            For Each c As IContentContainer In items
-                Add(c)
-            Next
-        End Sub
     End Class
 
     Public Class Document
@@ -412,13 +397,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
     End Class
 
     Public Class DocumentCollection
-        Inherits Collection(Of Document)
+        Inherits DevExpress.Utils.RangeCollection(Of Document)
 
-        Public Sub AddRange(ByVal documents As IEnumerable(Of Document))
-            For Each d As Document In documents
-                Add(d)
-            Next
-        End Sub
     End Class
 
     <DesignTimeVisible(False), ToolboxItem(False)>
@@ -472,13 +452,8 @@ Namespace DevExpress.XtraBars.Docking2010.Views.WindowsUI
     End Class
 
     Public Class TileCollection
-        Inherits Collection(Of BaseTile)
+        Inherits DevExpress.Utils.RangeCollection(Of BaseTile)
 
-        Public Sub AddRange(ByVal tiles As IEnumerable(Of BaseTile))
-            For Each t As BaseTile In tiles
-                Add(t)
-            Next
-        End Sub
     End Class
 
     Public Class BaseTileCollection

@@ -69,17 +69,11 @@ Namespace DevExpress.XtraNavBar
     End Class
 
     Public Class NavGroupCollection
-        Inherits Collection(Of NavBarGroup)
+        Inherits DevExpress.Utils.RangeCollection(Of NavBarGroup)
         Private ReadOnly mOwner As NavBarControl
 
         Friend Sub New(ByVal owner As NavBarControl)
             mOwner = owner
-        End Sub
-
-        Public Sub AddRange(ByVal groups As IEnumerable(Of NavBarGroup))
-            For Each g As NavBarGroup In groups
-                Add(g)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As NavBarGroup)
@@ -95,17 +89,11 @@ Namespace DevExpress.XtraNavBar
     End Class
 
     Public Class NavItemCollection
-        Inherits Collection(Of NavBarItem)
+        Inherits DevExpress.Utils.RangeCollection(Of NavBarItem)
         Private ReadOnly mOwner As NavBarControl
 
         Friend Sub New(ByVal owner As NavBarControl)
             mOwner = owner
-        End Sub
-
-        Public Sub AddRange(ByVal items As IEnumerable(Of NavBarItem))
-            For Each i As NavBarItem In items
-                Add(i)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As NavBarItem)
@@ -115,17 +103,11 @@ Namespace DevExpress.XtraNavBar
     End Class
 
     Public Class NavLinkCollection
-        Inherits Collection(Of NavBarItemLink)
+        Inherits DevExpress.Utils.RangeCollection(Of NavBarItemLink)
         Private ReadOnly mGroup As NavBarGroup
 
         Friend Sub New(ByVal group As NavBarGroup)
             mGroup = group
-        End Sub
-
-        Public Sub AddRange(ByVal links As IEnumerable(Of NavBarItemLink))
-            For Each l As NavBarItemLink In links
-                Add(l)
-            Next
         End Sub
 
         Public Overloads Function Add(ByVal item As NavBarItem) As NavBarItemLink

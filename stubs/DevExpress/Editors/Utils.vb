@@ -127,8 +127,19 @@ Namespace DevExpress.Utils
     End Class
 
     ' The images of an ImageCollection, with the key names the designer gives them.
+    ' The collections of the stand-in: a Collection that the designers fill with AddRange.
+    Public Class RangeCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
+
+        Public Sub AddRange(ByVal values As IEnumerable(Of T))
+            For Each v As T In values
+                Add(v)
+            Next
+        End Sub
+    End Class
+
     Public Class Images
-        Inherits System.Collections.ObjectModel.Collection(Of Image)
+        Inherits RangeCollection(Of Image)
         Private ReadOnly mKeys As New Dictionary(Of Integer, String)
 
         Public Sub SetKeyName(ByVal index As Integer, ByVal name As String)
@@ -149,12 +160,6 @@ Namespace DevExpress.Utils
                 Return Me(i)
             End Get
         End Property
-
-        Public Sub AddRange(ByVal items As IEnumerable(Of Image))
-            For Each img As Image In items
-                Add(img)
-            Next
-        End Sub
     End Class
 
     ' Contract with the .resx files: the designer does
