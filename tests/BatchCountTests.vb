@@ -186,13 +186,22 @@ Public Class BatchCountTests
         Return files
     End Function
 
-    Private Function CurveFitAnswer(ByVal smooth As Boolean) As Action(Of Form)
+    ''' <summary>Answers the curve fit; offChart gets each shown point of its chart that lies off the chart.</summary>
+    Private Function CurveFitAnswer(ByVal smooth As Boolean, Optional ByVal offChart As List(Of String) = Nothing) As Action(Of Form)
         Return Sub(f)
                    If TypeOf f Is dxfrmWhichJointCount Then
                        CType(f, dxfrmWhichJointCount).rgJointCountType.EditValue = "Fixed Calliper Count"
                        DialogDriver.Press(f, "OK")
                    ElseIf TypeOf f Is dxfrmCurveFit Then
                        Dim c As dxfrmCurveFit = CType(f, dxfrmCurveFit)
+                       Dim chart = c.cfxGraph
+                       For s As Integer = 0 To chart.Data.Series - 1
+                           For p As Integer = 0 To chart.Data.Points - 1
+                               If Not chart.Series(s).Visible OrElse Double.IsNaN(chart.Data.Y(s, p)) Then Continue For
+                               Dim pt As New Drawing.Point(chart.AxisX.ValueToPixel(chart.Data.X(s, p)), If(chart.Series(s).AxisY, chart.AxisY).ValueToPixel(chart.Data.Y(s, p)))
+                               If offChart IsNot Nothing AndAlso Not chart.ClientRectangle.Contains(pt) Then offChart.Add(s & ":" & p & " at " & pt.ToString())
+                           Next
+                       Next
                        c.ceditUseSmoothedValues.Checked = smooth
                        If smooth Then
                            ' Every point in each local fit; a changed setting must be plotted before it can be saved.
@@ -212,7 +221,8 @@ Public Class BatchCountTests
         Dim c0 As Double = ReadShot(files(0)).AnalysisInfo.FixedCalliperCount
         Dim c2 As Double = ReadShot(files(2)).AnalysisInfo.FixedCalliperCount
         Dim r() As Double = files.Select(Function(p) ReadShot(p).AnalysisInfo.ReturnTime).ToArray()
-        Using d As New DialogDriver(CurveFitAnswer(False))
+        Dim offChart As New List(Of String)
+        Using d As New DialogDriver(CurveFitAnswer(False, offChart))
             Dim main As dxfrmStartup = OpenMain(files)
             SetSelected(main, 0, 1, 2)
             PressLink(main.nbiExtrapolateJointCounts)
@@ -225,6 +235,8 @@ Public Class BatchCountTests
             Assert.Equal(c0, ReadShot(files(0)).AnalysisInfo.FixedCalliperCount)
             Assert.Equal(c2, CDbl(Cell(main, 2, "FIXED CALLIPER COUNT")), 3)
             Assert.Contains("Which Joint Count?", d.Seen)
+            ' Every point of the curve fit's chart lies on the chart (its depth axis runs from the most joints at the bottom).
+            Assert.Empty(offChart)
             Assert.Empty(d.Errors)
             CloseMain(main)
         End Using

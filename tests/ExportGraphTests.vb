@@ -175,11 +175,15 @@ Public Class ExportGraphTests
         Dim shownTitle As String = Nothing, seriesCount As Integer = -1
         Dim plotted As New List(Of Double()), expected As New List(Of Double())
         Dim hours() As Double = Nothing
+        Dim pixels As New List(Of Drawing.Point()), onChart As Drawing.Rectangle, panelShown As Boolean = False
         Dim main As dxfrmStartup = Nothing
         Using d As New DialogDriver(Sub(f)
                                         If TypeOf f Is dxfrmGraph Then
                                             Dim g = CType(f, dxfrmGraph)
                                             Try
+                                                Dim chart = g.cfxGraph
+                                                chart.Refresh()
+                                                onChart = chart.ClientRectangle
                                                 Dim rows = SelectedRows(main)
                                                 shownTitle = g.cfxGraph.Titles(0).Text
                                                 seriesCount = g.cfxGraph.Data.Series
@@ -188,12 +192,18 @@ Public Class ExportGraphTests
                                                     Dim col As String = columns(s), si As Integer = s
                                                     If col = "" Then Continue For
                                                     plotted.Add(Enumerable.Range(0, g.cfxGraph.Data.Points).Select(Function(p) g.cfxGraph.Data.Y(si, p)).ToArray())
+                                                    Dim ay = If(chart.Series(si).AxisY, chart.AxisY)
+                                                    pixels.Add(Enumerable.Range(0, chart.Data.Points).Select(Function(p) New Drawing.Point(chart.AxisX.ValueToPixel(chart.Data.X(si, p)), ay.ValueToPixel(chart.Data.Y(si, p)))).ToArray())
                                                     If col.StartsWith("AV:") Then
                                                         expected.Add(rows.Select(Function(r) If(CDbl(r("RETURN TIME (seconds)")) > 0, CDbl(r(col.Substring(3))) / (CDbl(r("RETURN TIME (seconds)")) / 2), 0.0)).ToArray())
                                                     Else
                                                         expected.Add(rows.Select(Function(r) CDbl(r(col))).ToArray())
                                                     End If
                                                 Next
+                                                ' A click on the largest value of the first series shows that shot's info.
+                                                Dim top As Drawing.Point = pixels(0)(Array.IndexOf(plotted(0), plotted(0).Max()))
+                                                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chart, {New MouseEventArgs(MouseButtons.Left, 1, top.X, top.Y, 0)})
+                                                panelShown = g.gcPointInfo.Visible
                                             Finally
                                                 DialogDriver.Press(f, "OK")
                                             End Try
@@ -209,7 +219,12 @@ Public Class ExportGraphTests
             Assert.Equal(columns.Length, seriesCount)
             For s As Integer = 0 To plotted.Count - 1
                 Assert.Equal(expected(s), plotted(s))
+                ' Each point lies on the chart; on the (reversed) depth axes a deeper count lies lower.
+                Assert.All(pixels(s), Sub(pt) Assert.True(onChart.Contains(pt), pt.ToString() & " is off the chart " & onChart.ToString()))
+                Dim column As String = columns.Where(Function(col) col <> "")(s)
+                If column.EndsWith(" COUNT") AndAlso Not column.StartsWith("AV:") Then Assert.Equal(Math.Sign(plotted(s)(1) - plotted(s)(0)), Math.Sign(pixels(s)(1).Y - pixels(s)(0).Y))
             Next
+            Assert.True(panelShown)
             ' Two SELECTED shots, 12 hours apart.
             Assert.Equal({0.0, 12.0}, hours.OrderBy(Function(h) h))
         End Using

@@ -22,33 +22,35 @@ Public Class PrintPreviewTests
         Return main
     End Function
 
-    ''' <summary>Prints the preview's document to a PreviewPrintController: the count of inked pixels on each page.</summary>
-    Private Shared Function InkPerPage(ByVal preview As Form) As Integer()
+    ''' <summary>Prints the preview's document to a PreviewPrintController: the count of inked pixels on each page
+    ''' (and, into reach, how far to the right its ink goes, as a share of the page's width).</summary>
+    Private Shared Function InkPerPage(ByVal preview As Form, ByVal reach As List(Of Double)) As Integer()
         Dim doc = CType(preview, PrintPreviewDialog).Document
         Dim pc As New PreviewPrintController()
         doc.PrintController = pc
         doc.Print()
         Return pc.GetPreviewPageInfo().Select(Function(p)
                                                    Using bmp As New Bitmap(p.Image)
-                                                       Dim n As Integer = 0
+                                                       Dim n As Integer = 0, right As Integer = 0
                                                        For y As Integer = 0 To bmp.Height - 1 Step 2
                                                            For x As Integer = 0 To bmp.Width - 1 Step 2
                                                                Dim c = bmp.GetPixel(x, y)
-                                                               If c.A > 0 AndAlso (c.R < 200 OrElse c.G < 200 OrElse c.B < 200) Then n += 1
+                                                               If c.A > 0 AndAlso (c.R < 200 OrElse c.G < 200 OrElse c.B < 200) Then n += 1 : right = Math.Max(right, x)
                                                            Next
                                                        Next
+                                                       reach.Add((right + 1) / bmp.Width)
                                                        Return n
                                                    End Using
                                                End Function).ToArray()
     End Function
 
     ''' <summary>Answers the preview (its title and ink are kept, then it is closed) and the common windows.</summary>
-    Private Shared Function Answer(ByVal title As List(Of String), ByVal ink As List(Of Integer()), ByVal other As Action(Of Form)) As Action(Of Form)
+    Private Shared Function Answer(ByVal title As List(Of String), ByVal ink As List(Of Integer()), ByVal reach As List(Of Double), ByVal other As Action(Of Form)) As Action(Of Form)
         Return Sub(f)
                    If TypeOf f Is DevExpress.XtraPrinting.Preview.PrintPreviewFormEx Then
                        Try
                            title.Add(f.Text)
-                           ink.Add(InkPerPage(f))
+                           ink.Add(InkPerPage(f, reach))
                        Finally
                            f.Close()
                        End Try
@@ -65,8 +67,8 @@ Public Class PrintPreviewTests
 
     <Fact>
     Public Sub GraphPreviewShowsTheChartPicture()
-        Dim title As New List(Of String), ink As New List(Of Integer())
-        Using d As New DialogDriver(Answer(title, ink, Sub(f)
+        Dim title As New List(Of String), ink As New List(Of Integer()), reach As New List(Of Double)
+        Using d As New DialogDriver(Answer(title, ink, reach, Sub(f)
                                                             If TypeOf f Is dxfrmGraph Then
                                                                 Dim g = CType(f, dxfrmGraph)
                                                                 f.BeginInvoke(New Action(Sub()
@@ -85,12 +87,14 @@ Public Class PrintPreviewTests
             Assert.Equal({"GARLAVIO Chart"}, title)
             Assert.InRange(ink(0).Length, 1, 10)
             Assert.True(ink(0)(0) > 1500, "the page holds no picture: " & ink(0)(0))
+            ' The chart reaches across the landscape page (its right axis and legend are not cut off).
+            Assert.True(reach(0) > 0.85, "the picture ends at " & reach(0).ToString("P0") & " of the page")
         End Using
     End Sub
     <Fact>
     Public Sub ShotViewerPrintPreviewsTheStrips()
-        Dim title As New List(Of String), ink As New List(Of Integer())
-        Using d As New DialogDriver(Answer(title, ink, Sub(f)
+        Dim title As New List(Of String), ink As New List(Of Integer()), reach As New List(Of Double)
+        Using d As New DialogDriver(Answer(title, ink, reach, Sub(f)
                                                             If TypeOf f Is dxfrmViewShot Then
                                                                 Dim vs = CType(f, dxfrmViewShot)
                                                                 f.BeginInvoke(New Action(Sub()
@@ -120,9 +124,9 @@ Public Class PrintPreviewTests
 
     <Fact>
     Public Sub PressureCompensationPreviewShowsThePlot()
-        Dim title As New List(Of String), ink As New List(Of Integer())
+        Dim title As New List(Of String), ink As New List(Of Integer()), reach As New List(Of Double)
         Global.GARLAVIO.My.Settings.PressureSmoothing_FitOrder = 1
-        Using d As New DialogDriver(Answer(title, ink, Sub(f)
+        Using d As New DialogDriver(Answer(title, ink, reach, Sub(f)
                                                             If TypeOf f Is dxfrmWhichPressure Then
                                                                 CType(f, dxfrmWhichPressure).rgPressureType.EditValue = "PRESSURE (kPag)"
                                                                 DialogDriver.Press(f, "OK")
@@ -148,6 +152,8 @@ Public Class PrintPreviewTests
             Assert.Equal({"Pressure Compensation for Temperature Chart"}, title)
             Assert.InRange(ink(0).Length, 1, 10)
             Assert.True(ink(0)(0) > 1500, "the page holds no plot: " & ink(0)(0))
+            ' The chart reaches across the landscape page (its right axis and legend are not cut off).
+            Assert.True(reach(0) > 0.85, "the picture ends at " & reach(0).ToString("P0") & " of the page")
         End Using
     End Sub
 End Class

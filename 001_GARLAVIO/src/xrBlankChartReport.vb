@@ -15,6 +15,11 @@ Public Class xrBlankChartReport
         previewController = New PreviewPrintController()
         ' Printing through a PreviewPrintController renders each page as an image rather than
         ' sending it to a printer; the caller's controller is put back once the pages exist.
+        ' Mono's PreviewPrintController draws a landscape page on an upright image, which loses its
+        ' right part, so a landscape page is given as a paper wider than high.
+        Dim paper As PaperSize = document.DefaultPageSettings.PaperSize
+        If document.DefaultPageSettings.Landscape Then document.DefaultPageSettings.PaperSize = New PaperSize("Custom", paper.Height, paper.Width)
+        document.DefaultPageSettings.Landscape = False
         document.PrintController = previewController
         document.Print()
         document.PrintController = controller

@@ -12,6 +12,11 @@ Public Class xrBlankCurveFitChart
         previewController = New PreviewPrintController()
         ' The document prints into a PreviewPrintController, which keeps each page as an image
         ' instead of printing; its previous controller is restored afterwards.
+        ' Mono's PreviewPrintController draws a landscape page on an upright image, which loses its
+        ' right part, so a landscape page is given as a paper wider than high.
+        Dim paper As PaperSize = document.DefaultPageSettings.PaperSize
+        If document.DefaultPageSettings.Landscape Then document.DefaultPageSettings.PaperSize = New PaperSize("Custom", paper.Height, paper.Width)
+        document.DefaultPageSettings.Landscape = False
         document.PrintController = previewController
         document.Print()
         document.PrintController = controller

@@ -15,6 +15,11 @@ Public Class xrBlankPressureSmoothingChart
         previewController = New PreviewPrintController()
         ' Pages are rendered as images through a PreviewPrintController, not sent to a printer;
         ' the caller's controller is restored after.
+        ' Mono's PreviewPrintController draws a landscape page on an upright image, which loses its
+        ' right part, so a landscape page is given as a paper wider than high.
+        Dim paper As PaperSize = document.DefaultPageSettings.PaperSize
+        If document.DefaultPageSettings.Landscape Then document.DefaultPageSettings.PaperSize = New PaperSize("Custom", paper.Height, paper.Width)
+        document.DefaultPageSettings.Landscape = False
         document.PrintController = previewController
         document.Print()
         document.PrintController = controller

@@ -457,7 +457,7 @@ Namespace ChartFX.WinForms
             View(a, v0, v1)
             Dim plot = If(mPlotHint.IsEmpty, New Rectangle(0, 0, Width - 80, Height - 60), mPlotHint)
             Dim pixels = If(a.Kind = 0, plot.Width, plot.Height)
-            Return NiceStep((v1 - v0) * If(a.Kind = 0, 80, 40) / Math.Max(20, pixels))
+            Return NiceStep(Math.Abs(v1 - v0) * If(a.Kind = 0, 80, 40) / Math.Max(20, pixels))
         End Function
 
         Private Shared Function NiceStep(raw As Double) As Double
@@ -467,9 +467,11 @@ Namespace ChartFX.WinForms
             Return If(f <= 1, 1, If(f <= 2, 2, If(f <= 5, 5, 10))) * e
         End Function
 
+        ''' <summary>The values at the origin (left, bottom) and at the far end of an axis' view; a Min
+        ''' above the Max runs the axis the other way (the program turns its depth axes so).</summary>
         Private Shared Sub View(a As Axis, ByRef v0 As Double, ByRef v1 As Double)
             a.GetScrollView(v0, v1)
-            If Not v1 > v0 Then v1 = v0 + 1
+            If v1 = v0 Then v1 = v0 + 1
         End Sub
 
         Friend Function ToPixel(a As Axis, plot As Rectangle, v As Double) As Double
@@ -787,6 +789,9 @@ Namespace ChartFX.WinForms
             Dim v0, v1 As Double
             View(a, v0, v1)
             Dim st = a.Step
+            If v1 < v0 Then
+                Dim t = v0 : v0 = v1 : v1 = t
+            End If
             If (v1 - v0) / st > 500 Then st = NiceStep((v1 - v0) / 20)
             Dim f = AxisFont(a)
             Dim first = Math.Ceiling(v0 / st - 0.000001)
@@ -848,11 +853,14 @@ Namespace ChartFX.WinForms
                 If i1 - i0 > plot.Width \ 4 Then Return
             End If
             If shape = MarkerShape.None OrElse size <= 0 Then Return
+            ' A marker may pass the plot's edges by its size, so a point at an end of an axis' range shows whole.
+            g.SetClip(Rectangle.Inflate(plot, size + 2, size + 2))
             For p = i0 To i1
                 If Double.IsNaN(ys(p)) Then Continue For
                 Dim pc = M.Points.ColorOf(s, p)
                 DrawMarker(g, shape, CSng(ToPixel(M.AxisX, plot, XAt(xs, p))), CSng(ToPixel(ay, plot, ys(p))), size, If(pc.IsEmpty, col, pc))
             Next
+            g.SetClip(plot)
         End Sub
 
         ''' <summary>Draws points i0..i1 as a line; where there are many more points than pixels, each pixel
@@ -1064,7 +1072,8 @@ Namespace ChartFX.WinForms
                 End If
                 Return New HitTestEventArgs(e, HitType.Background, -1, -1)
             End If
-            If Not plot.Contains(x, y) Then
+            ' The plot's edges count as inside: a point at an end of an axis' range is drawn on them.
+            If x < plot.Left OrElse x > plot.Right OrElse y < plot.Top OrElse y > plot.Bottom Then
                 Dim axisZone = (y > plot.Bottom AndAlso x >= plot.Left AndAlso x <= plot.Right) OrElse (y >= plot.Top AndAlso y <= plot.Bottom)
                 Return New HitTestEventArgs(e, If(axisZone, HitType.AxisLabel, HitType.Background), -1, -1)
             End If
