@@ -764,4 +764,80 @@ Public Class DeviceTests
             End Try
         End Using
     End Sub
+
+    ' ---- 69 SmartShot wizard: the Gather Acoustic Shots page on the instrument ----
+
+    <Fact>
+    Public Sub WizardEditStartKickAndCallipersWriteTheDownloadedShot()
+        Dim folder As String = ShotFiles.NewFolder()
+        Dim kept() As String = {Global.GARLAVIO.My.Settings.SmartShot_Wiz_Current_PollingIntervalSeconds, Global.GARLAVIO.My.Settings.Wiz_GatherAcousticShots_DownloadPath}
+        Global.GARLAVIO.My.Settings.SmartShot_Wiz_Current_PollingIntervalSeconds = "1"
+        Global.GARLAVIO.My.Settings.Wiz_GatherAcousticShots_DownloadPath = folder
+        Global.GARLAVIO.My.Settings.SmartShot_Wiz_Voice_Recognizer_Enabled = False
+        Global.GARLAVIO.My.Settings.SmartShot_Wiz_Speaker_Enabled = False
+        Dim picked As Double = -1
+        Using dev As New Own(), d As New DialogDriver(Sub(f)
+                                                          If TypeOf f Is dxfrmWiz_PickStart Then
+                                                              Dim ps = CType(f, dxfrmWiz_PickStart)
+                                                              f.BeginInvoke(New Action(Sub()
+                                                                                           ShotJobsTests.ClickStrip(f, ps.SignalTrace.DataStart + 25, ps.ShotSampleRate)
+                                                                                           picked = ps.SignalTrace.DataStart
+                                                                                           ps.bbiAccept.PerformClick()
+                                                                                       End Sub))
+                                                          ElseIf TypeOf f Is dxfrmWiz_PickKick Then
+                                                              Dim pk = CType(f, dxfrmWiz_PickKick)
+                                                              f.BeginInvoke(New Action(Sub()
+                                                                                           ShotJobsTests.ClickStrip(f, pk.SignalTrace.FluidKick - 40, pk.ShotSampleRate)
+                                                                                           picked = pk.SignalTrace.FluidKick
+                                                                                           pk.bbiAccept.PerformClick()
+                                                                                       End Sub))
+                                                          ElseIf TypeOf f Is dxfrmWiz_PerformRollingCount Then
+                                                              Dim rc = CType(f, dxfrmWiz_PerformRollingCount)
+                                                              f.BeginInvoke(New Action(Sub()
+                                                                                           rc.bbiAdd.PerformClick()
+                                                                                           picked = rc.SignalTrace.RollingCalliperCount
+                                                                                           rc.bbiAccept.PerformClick()
+                                                                                       End Sub))
+                                                          ElseIf TypeOf f IsNot dxfrmS2SWiz AndAlso TypeOf f IsNot dxfrmCommunications AndAlso TypeOf f IsNot dxfrmProgress Then
+                                                              Answer(f, If(f.Text = "Quit Wizard", "Yes", "OK"))
+                                                          End If
+                                                      End Sub)
+            ' The device window hands itself to the wizard as its main form.
+            Dim comm As New dxfrmCommunications(False, False)
+            Dim wiz As New dxfrmS2SWiz(dev.Port, comm, Now.AddHours(-3))
+            wiz.Show()
+            Application.DoEvents()
+            ' From the first page back to the tiles, then the Gather Acoustic Shots tile.
+            ClickLink(wiz, "<")
+            ClickLink(wiz, "Gather Acoustic Shots")
+            Dim page = CType(wiz.docGatherShots.Control, dxucWiz_GatherAcousticShots)
+            Dim until As DateTime = Now.AddSeconds(60)
+            While page.gvProcessedShots.DataRowCount = 0 AndAlso Now < until
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+            Dim file As String = CStr(page.gvProcessedShots.GetRowCellValue(0, "FILE PATH"))
+            page.bbiEditStart.PerformClick()
+            Dim shot = ShotFiles.ReadShot(file)
+            Assert.Equal(picked, shot.AnalysisInfo.DataStart)
+            Assert.Equal(shot.AnalysisInfo.ReturnTime, CDbl(page.gvProcessedShots.GetRowCellValue(0, "RETURN TIME (seconds)")), 4)
+            page.bbiEditKick.PerformClick()
+            shot = ShotFiles.ReadShot(file)
+            Assert.Equal(picked, shot.AnalysisInfo.FluidKick)
+            Assert.Equal(shot.AnalysisInfo.ReturnTime, CDbl(page.gvProcessedShots.GetRowCellValue(0, "RETURN TIME (seconds)")), 4)
+            page.bbiEditRollingCallipers.PerformClick()
+            shot = ShotFiles.ReadShot(file)
+            Assert.Equal(Math.Round(picked, 3), shot.AnalysisInfo.RollingCalliperCount, 6)
+            Assert.Equal(shot.AnalysisInfo.AutoDetectedDepthCount, CDbl(page.gvProcessedShots.GetRowCellValue(0, "SMART-SHOT COUNT")), 6)
+            ' The progress window is gone and gathering goes on.
+            Assert.False(Application.OpenForms.OfType(Of dxfrmProgress)().Any())
+            Assert.True(page.Timer1.Enabled)
+            wiz.Close()
+            comm.Dispose()
+            Assert.Empty(d.Errors)
+        End Using
+        Global.GARLAVIO.My.Settings.SmartShot_Wiz_Current_PollingIntervalSeconds = kept(0)
+        Global.GARLAVIO.My.Settings.Wiz_GatherAcousticShots_DownloadPath = kept(1)
+        Global.GARLAVIO.My.Settings.Save()
+    End Sub
 End Class

@@ -5,9 +5,10 @@ Imports GARLAVIO
 Public Class ExportGraphTests
 
     ' Opens the main window on a new folder of the three hand-made shots, with the shot of 14:00 un-SELECTED.
-    Private Shared Function OpenMain(ByRef folder As String) As dxfrmStartup
+    Private Shared Function OpenMain(ByRef folder As String, Optional ByVal prepare As Action(Of List(Of String)) = Nothing) As dxfrmStartup
         folder = ShotFiles.NewFolder()
-        ShotFiles.MakeFolder(folder)
+        Dim files As List(Of String) = ShotFiles.MakeFolder(folder)
+        If prepare IsNot Nothing Then prepare(files)
         Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
         Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = folder.TrimEnd("/"c)
         Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
@@ -260,6 +261,49 @@ Public Class ExportGraphTests
             Assert.Equal(502.0, copied, 6)
             Assert.Equal(502.0, plottedCopy, 6)
             Assert.Equal(0.0, cleared)
+        End Using
+    End Sub
+
+    ' On the pressure and fluid depth graph a point's PBC, EBC and SmartShot counts each go to MEC, in the shot file and the grid.
+    <Fact>
+    Public Sub FluidDepthGraphPointCopiesCountsToManuallyEnteredCount()
+        Dim folder As String = Nothing, shot As String = Nothing
+        Dim inFile As New List(Of Double), inGrid As New List(Of Double)
+        Dim main As dxfrmStartup = Nothing
+        Using d As New DialogDriver(Sub(f)
+                                        If TypeOf f Is dxfrmGraph Then
+                                            Dim g = CType(f, dxfrmGraph)
+                                            Try
+                                                Dim c = g.cfxGraph
+                                                c.Refresh()
+                                                ' The pressure point of the shot of 08:00 (each point's Tag is its grid row).
+                                                Dim p As Integer = Enumerable.Range(0, c.Data.Points).First(Function(i) main.GridView1.GetDataRow(CInt(c.Points(0, i).Tag)) Is Row(main, "08_00_00"))
+                                                Dim x As Integer = c.AxisX.ValueToPixel(c.Data.X(0, p)), y As Integer = c.AxisY.ValueToPixel(c.Data.Y(0, p))
+                                                GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+                                                For Each b As DevExpress.XtraEditors.SimpleButton In {g.sbtnPBCtoMEC, g.sbtnEBCtoMEC, g.sbtnADDtoMEC}
+                                                    b.PerformClick()
+                                                    inFile.Add(ReadShot(shot).AnalysisInfo.ManuallyEnteredCount)
+                                                    inGrid.Add(CDbl(Row(main, "08_00_00")("MANUALLY ENTERED COUNT")))
+                                                Next
+                                            Finally
+                                                DialogDriver.Press(f, "OK")
+                                            End Try
+                                        Else
+                                            Answer("")(f)
+                                        End If
+                                    End Sub)
+            main = OpenMain(folder, Sub(files)
+                                        ' The shot of 08:00 gets its three counts.
+                                        shot = files(0)
+                                        Dim s = ReadShot(shot)
+                                        s.AnalysisInfo.PeakBasedCount = 71.1 : s.AnalysisInfo.EventBasedJointCount = 72.2 : s.AnalysisInfo.AutoDetectedDepthCount = 73.3
+                                        File.WriteAllBytes(shot, modBinaryFunctions.CreateBinaryFileBytesNRT(s.DeviceInfo, s.Coefficients, s.ShotHeader, s.JustShotDataBytes, s.DataSamples, True, s.AnalysisInfo, True, s.CalliperPoints))
+                                    End Sub)
+            main.bbiPressuresFluidDepthsGraph.PerformClick()
+            main.Close()
+            Assert.Empty(d.Errors)
+            Assert.Equal({71.1, 72.2, 73.3}, inFile)
+            Assert.Equal({71.1, 72.2, 73.3}, inGrid)
         End Using
     End Sub
     ' The rules these jobs rest on.

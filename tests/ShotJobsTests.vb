@@ -49,7 +49,7 @@ Public Class ShotJobsTests
     End Sub
 
     ''' <summary>Clicks the strip chart at a sample, as the user does: scrolls it into view, then raises the chart's own click there.</summary>
-    Private Shared Sub ClickStrip(ByVal f As Form, ByVal sample As Integer, ByVal rate As Double)
+    Friend Shared Sub ClickStrip(ByVal f As Form, ByVal sample As Integer, ByVal rate As Double)
         Dim chart = DialogDriver.Find(Of ChartFX.WinForms.Chart)(f, "cfxStripChart")
         Dim sec As Double = sample / rate
         chart.AxisX.SetScrollView(sec - 0.5, sec + 0.5)

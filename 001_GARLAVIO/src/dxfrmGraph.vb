@@ -875,14 +875,14 @@ Public Class dxfrmGraph
         Dim idx As Integer = Val(gcPointInfo.Tag)
         If gridView.IsDataRow(idx) Then
             gridView.FocusedRowHandle = idx
-            FluidLevelsTable.Columns("PEAK-BASED COUNT").ReadOnly = False
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = False
 
             '--------------------------------------------------------------------------------------------------------------------------
             Dim theDataRow As DataRow = gridView.GetDataRow(idx)
             CopyColumnValues_SingleRow(gridView, (MainForm.lcCurrentFolderPath.Text & theDataRow("FILE NAME")), idx, "PEAK-BASED COUNT", "MANUALLY ENTERED COUNT", False, 0.0)
             '--------------------------------------------------------------------------------------------------------------------------
 
-            FluidLevelsTable.Columns("PEAK-BASED COUNT").ReadOnly = True
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = True
 
             'Redraw the chart now:
             RedrawChart()
@@ -896,14 +896,14 @@ Public Class dxfrmGraph
         Dim idx As Integer = Val(gcPointInfo.Tag)
         If gridView.IsDataRow(idx) Then
             gridView.FocusedRowHandle = idx
-            FluidLevelsTable.Columns("EVENT-BASED COUNT").ReadOnly = False
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = False
 
             '--------------------------------------------------------------------------------------------------------------------------
             Dim theDataRow As DataRow = gridView.GetDataRow(idx)
             CopyColumnValues_SingleRow(gridView, (MainForm.lcCurrentFolderPath.Text & theDataRow("FILE NAME")), idx, "EVENT-BASED COUNT", "MANUALLY ENTERED COUNT", False, 0.0)
             '--------------------------------------------------------------------------------------------------------------------------
 
-            FluidLevelsTable.Columns("EVENT-BASED COUNT").ReadOnly = True
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = True
 
             'Redraw the chart now:
             RedrawChart()
@@ -917,14 +917,14 @@ Public Class dxfrmGraph
         Dim idx As Integer = Val(gcPointInfo.Tag)
         If gridView.IsDataRow(idx) Then
             gridView.FocusedRowHandle = idx
-            FluidLevelsTable.Columns("SMART-SHOT COUNT").ReadOnly = False
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = False
 
             '--------------------------------------------------------------------------------------------------------------------------
             Dim theDataRow As DataRow = gridView.GetDataRow(idx)
             CopyColumnValues_SingleRow(gridView, (MainForm.lcCurrentFolderPath.Text & theDataRow("FILE NAME")), idx, "SMART-SHOT COUNT", "MANUALLY ENTERED COUNT", False, 0.0)
             '--------------------------------------------------------------------------------------------------------------------------
 
-            FluidLevelsTable.Columns("SMART-SHOT COUNT").ReadOnly = True
+            FluidLevelsTable.Columns("MANUALLY ENTERED COUNT").ReadOnly = True
 
             'Redraw the chart now:
             RedrawChart()

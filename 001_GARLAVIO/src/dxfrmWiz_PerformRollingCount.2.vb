@@ -37,7 +37,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
     Public Sub New(ByVal CalliperPoints() As Integer, _
                    ByVal SamplingRate As Single, _
                    ByRef View As DevExpress.XtraGrid.Views.Grid.GridView, _
-                   Optional ByVal MainForm As dxfrmStartup = Nothing, _
+                   Optional ByVal MainForm As Form = Nothing, _
                    Optional ByVal data As DataTable = Nothing)
         InitializeComponent()
         gridView = View

@@ -53,7 +53,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
 
 	Private MainData As DataTable
 
-	Private StartupForm As dxfrmStartup
+	Private StartupForm As Form
 
 #End Region
 

@@ -3,7 +3,7 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraReports.UI
 
 Public Class dxfrmWiz_PickKick
-    Private StartupForm As dxfrmStartup
+    Private StartupForm As Form
 
     Friend strWellName As String
     Friend strUWI As String
@@ -16,7 +16,7 @@ Public Class dxfrmWiz_PickKick
     Private TotalSpacings As Integer = 0
     Private TenCollarSpacing As Integer = 0           ' 10-collar spacing (in samples)
 
-    Public Sub New(ByVal CalliperPoints() As Integer, ByVal SamplingRate As Single, Optional ByVal MainForm As dxfrmStartup = Nothing)
+    Public Sub New(ByVal CalliperPoints() As Integer, ByVal SamplingRate As Single, Optional ByVal MainForm As Form = Nothing)
 
         InitializeComponent()
 

@@ -21,7 +21,7 @@ Public Class dxfrmWiz_PickStart
     Dim SpacingsArray() As SpacingsArrayStructure
     Dim TotalSpacings As Integer = 0
     Dim TenCollarSpacing As Integer = 0
-    Private StartupForm As dxfrmStartup
+    Private StartupForm As Form
 
 #End Region
 
@@ -32,7 +32,7 @@ Public Class dxfrmWiz_PickStart
     ''' unpaired last element, so 7 values give 3 spacings. A null or one-element array leaves
     ''' SpacingsArray unallocated and TotalSpacings at 0.
     ''' </summary>
-    Public Sub New(ByVal CalliperPoints As Integer(), ByVal SamplingRate As Single, Optional ByVal MainForm As dxfrmStartup = Nothing)
+    Public Sub New(ByVal CalliperPoints As Integer(), ByVal SamplingRate As Single, Optional ByVal MainForm As Form = Nothing)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
