@@ -352,6 +352,106 @@ Public Class AppJobsTests
         main.Close()
     End Sub
 
+    ' Plays the user at Load From File in the unlock or View/Change window: loads the .lf from src, then
+    ' the .zip; in each list the file is clicked (its details are read) and loaded. The lists and the
+    ' licence type shown go to shown.
+    Private Shared Function LoadLicenceFiles(ByVal src As String, ByVal zip As String, ByVal shown As List(Of String)) As Action(Of Form)
+        Dim member As Func(Of Object, String, Object) = Function(o, n) o.GetType().GetProperty(n, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(o)
+        Return Sub(f)
+                   If TypeOf f Is dxfrmUnlockApp OrElse TypeOf f Is dxfrmExtendApp Then
+                       WhenReady(Function() OnTop(f),
+                                 Sub()
+                                     Try
+                                         CType(member(f, "bbiLoadFromLicenseFiles"), DevExpress.XtraBars.BarItem).PerformClick()
+                                         CType(member(f, "bbiLoadFromZipFile"), DevExpress.XtraBars.BarItem).PerformClick()
+                                     Finally
+                                         DialogDriver.Press(f, If(TypeOf f Is dxfrmUnlockApp, "Cancel", "Back"))
+                                     End Try
+                                 End Sub)
+                   ElseIf TypeOf f Is dxfrmLoadFiles OrElse TypeOf f Is dxfrmLoadFromZipFile Then
+                       WhenReady(Function() OnTop(f),
+                                 Sub()
+                                     If TypeOf f Is dxfrmLoadFiles Then CType(f, dxfrmLoadFiles).lcLicenseFileSourcePath.Text = src
+                                     Dim list = CType(member(f, "lbcNewFiles"), DevExpress.XtraEditors.ListBoxControl)
+                                     Try
+                                         shown.AddRange(list.Items.Cast(Of Object)().Select(Function(o) o.ToString()))
+                                         If list.Items.Count > 0 Then list.SelectedIndex = 0 : shown.Add(CType(member(f, "lcNewFileLicenseType"), Control).Text)
+                                     Finally
+                                         DialogDriver.Press(f, If(list.Items.Count > 0, "Load File(s)", "Cancel"))
+                                     End Try
+                                 End Sub)
+                   ElseIf f.Text = "Open" Then
+                       Dim box As ComboBox = Nothing
+                       Dim walk As Action(Of Control) = Sub(c)
+                                                            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then box = CType(c, ComboBox)
+                                                            For Each child As Control In c.Controls : walk(child) : Next
+                                                        End Sub
+                       walk(f)
+                       box.Text = zip
+                       DialogDriver.Press(f, "Open")
+                   Else
+                       DialogDriver.Press(f, "OK")
+                   End If
+               End Sub
+    End Function
+
+    ' A folder holding GARLAVIO.lf (not a licence: the stand-in library opens none) and a zip holding it.
+    Private Shared Function LicenceFileAndZip(ByRef zip As String) As String
+        Dim src As String = ShotFiles.NewFolder()
+        File.WriteAllText(src & "GARLAVIO.lf", "not a licence")
+        zip = ShotFiles.NewFolder() & "licence.zip"
+        Using z = IO.Compression.ZipFile.Open(zip, IO.Compression.ZipArchiveMode.Create)
+            IO.Compression.ZipFileExtensions.CreateEntryFromFile(z, src & "GARLAVIO.lf", "GARLAVIO.lf")
+        End Using
+        Return src
+    End Function
+
+    <Fact>
+    Public Sub UnlockLoadsALicenceFileAndAZipOfOneAndRefuses()
+        Failures.Clear()
+        Dim licFolder As String = modCommonFunctions.DoesFolderExist("\Software License Files")
+        Dim zip As String = ""
+        Dim src As String = LicenceFileAndZip(zip)
+        Dim shown As New List(Of String)
+        Try
+            Using d As New DialogDriver(LoadLicenceFiles(src, zip, shown))
+                Dim authentic As Boolean = False, demo As Boolean = False
+                Dim expires As String = "", user As String = "", company As String = ""
+                Assert.False(modMain.Authorization("GARLAVIO", modMain.PPP_FILE_NAME, modMain.PPP_PASSWORD, modMain.PPP_SEED_NUMBER, authentic, demo, expires, user, company))
+                Assert.Empty(d.Errors)
+            End Using
+            Assert.Empty(Failures)
+            ' Both lists show the file and refuse it; the zip's copy replaces the first, and the zip is moved in too.
+            Assert.Equal({"GARLAVIO.lf", "<Unauthorized Copy>", "GARLAVIO.lf", "<Unauthorized Copy>"}, shown.ToArray())
+            Assert.Equal({"GARLAVIO.lf", "licence.zip"}, Directory.GetFiles(licFolder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
+        Finally
+            For Each p As String In Directory.GetFiles(licFolder) : File.Delete(p) : Next
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ViewChangeLoadsALicenceFileAndAZipOfOneAndRefuses()
+        Failures.Clear()
+        Dim main As dxfrmStartup = OpenMain(ShotFiles.NewFolder(), False)
+        Dim licFolder As String = modCommonFunctions.DoesFolderExist("\Software License Files")
+        Dim zip As String = ""
+        Dim src As String = LicenceFileAndZip(zip)
+        Dim shown As New List(Of String)
+        Try
+            Using d As New DialogDriver(LoadLicenceFiles(src, zip, shown))
+                main.bbiSoftwareLicense.PerformClick()
+                Assert.Empty(d.Errors)
+            End Using
+            Assert.Empty(Failures)
+            Assert.Equal({"GARLAVIO.lf", "<Unauthorized Copy>", "GARLAVIO.lf", "<Unauthorized Copy>"}, shown.ToArray())
+            Assert.Equal({"GARLAVIO.lf", "licence.zip"}, Directory.GetFiles(licFolder).Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n).ToArray())
+            Assert.False(Global.GARLAVIO.My.Settings.AuthorizedCopy)
+        Finally
+            For Each p As String In Directory.GetFiles(licFolder) : File.Delete(p) : Next
+            main.Close()
+        End Try
+    End Sub
+
     ' ---- 74 Options ----
 
     <Fact>
@@ -483,6 +583,20 @@ Public Class AppJobsTests
             Assert.Contains("Unable to locate PDF file!", d.Seen)
             Assert.DoesNotContain("Basic Operation and Safety Guide(s) - Agreement (PDF Version)", d.Seen)
         End Using
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GuideViewerLeavesTheMainWindowUsable()
+        Dim pdf As String = ShotFiles.NewFolder() & "SS OM V1.pdf"
+        File.WriteAllText(pdf, "%PDF-1.4" & vbLf & "%%EOF" & vbLf)
+        Dim main As dxfrmStartup = OpenMain(ShotFiles.NewFolder(), False)
+        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, "OK"))
+            ' What Help > Guides calls once it has found the guide beside the program.
+            Call New QuaveDor.clsQuaveDor().DisplayDocument(main, pdf, MagicNumber())
+            Assert.Contains("Basic Operation and Safety Guide(s) - Agreement (PDF Version)", d.Seen)
+        End Using
+        Assert.True(main.Enabled)
         main.Close()
     End Sub
 

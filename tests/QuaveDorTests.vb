@@ -33,4 +33,30 @@ Public Class QuaveDorTests
             Assert.EndsWith("GetUserAgreement()", d.Seen.Single())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AgreementAnswersAgainAfterItsPdfViewerIsClosed()
+        Dim pdf As String = ShotFiles.NewFolder() & "SS BOSG V1.pdf"
+        IO.File.WriteAllText(pdf, "%PDF-1.4" & vbLf & "%%EOF" & vbLf)
+        Dim usable As Boolean = False
+        Using d As New DialogDriver(Sub(f)
+                                        If f.Text.EndsWith("(PDF Version)") Then
+                                            DialogDriver.Press(f, "OK")
+                                        Else
+                                            f.BeginInvoke(New Action(Sub()
+                                                                         DialogDriver.Find(Of SimpleButton)(f, "sbtnShowSmartShotAgreementPDF").PerformClick()
+                                                                         ' As the user: tick and OK only if the agreement answers again.
+                                                                         usable = f.Enabled
+                                                                         If Not usable Then f.DialogResult = DialogResult.Cancel : Return
+                                                                         DialogDriver.Find(Of CheckEdit)(f, "ceditAgreement").Checked = True
+                                                                         DialogDriver.Find(Of SimpleButton)(f, "sbtnOK").PerformClick()
+                                                                     End Sub))
+                                        End If
+                                    End Sub)
+            Dim accepted As Boolean = New QuaveDor.clsQuaveDor().GetUserAgreement(pdf, pdf, MagicNumber())
+            Assert.Contains("Basic Operation and Safety Guide(s) - Agreement (PDF Version)", d.Seen)
+            Assert.True(usable)
+            Assert.True(accepted)
+        End Using
+    End Sub
 End Class

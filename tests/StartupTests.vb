@@ -53,4 +53,20 @@ Public Class StartupTests
             Assert.Empty(d.Errors)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FolderOfShotsLoadsWithALicenceFilePresent()
+        ' As after Load From File: a GARLAVIO.lf in the licence folder, which the licence library can't open.
+        Dim lic As String = modCommonFunctions.DoesFolderExist("\Software License Files") & "GARLAVIO.lf"
+        IO.File.WriteAllText(lic, "not a licence")
+        Try
+            Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK")))
+                Dim main As dxfrmStartup = OpenMain(ShotFiles.MakeFolder(ShotFiles.NewFolder()))
+                Assert.Equal(3, main.GridView1.DataRowCount)
+                main.Close()
+            End Using
+        Finally
+            IO.File.Delete(lic)
+        End Try
+    End Sub
 End Class

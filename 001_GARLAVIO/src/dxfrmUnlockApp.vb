@@ -500,9 +500,10 @@ Public Class dxfrmUnlockApp
             ' GetFullPath also makes a relative folder absolute, so both sides compare in the same
             ' form.
             Dim strBase As String = System.IO.Path.GetFullPath(strFolder)
-            ' The trailing backslash keeps a sibling with the same prefix out. Without it,
-            ' "C:\L\Folder.tmp.10\a" would pass as inside "C:\L\Folder.tmp.1".
-            If Not strBase.EndsWith("\") Then strBase = strBase & "\"
+            ' The trailing separator keeps a sibling with the same prefix out. Without it,
+            ' "C:\L\Folder.tmp.10\a" would pass as inside "C:\L\Folder.tmp.1". It is the platform's
+            ' separator, the one GetFullPath returns ("/" under Mono).
+            If Not strBase.EndsWith(System.IO.Path.DirectorySeparatorChar) Then strBase = strBase & System.IO.Path.DirectorySeparatorChar
             Dim strTarget As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(strBase, strEntryName))
             Return strTarget.StartsWith(strBase, StringComparison.OrdinalIgnoreCase)
         Catch ex As Exception

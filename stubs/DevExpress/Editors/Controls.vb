@@ -86,6 +86,14 @@ Namespace DevExpress.XtraEditors
             End Get
         End Property
 
+        ' A modal form that is only hidden ends ShowDialog with Cancel, as in .NET. Mono re-enables the
+        ' windows that ShowDialog disabled (its owner among them) only when the form's DialogResult is
+        ' set, so hiding it alone would leave them disabled.
+        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+            If Modal AndAlso Not Visible AndAlso DialogResult = DialogResult.None Then DialogResult = DialogResult.Cancel
+            MyBase.OnVisibleChanged(e)
+        End Sub
+
     End Class
 
     Public Class XtraUserControl
