@@ -463,6 +463,26 @@ Public Class BatchEditTests
     End Sub
 
     <Fact>
+    Public Sub RowSelectionEditsAreDisabledAfterLeavingAndReenteringTheGroup()
+        Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
+        Using d As New DialogDriver(AddressOf Answer)
+            Dim main As dxfrmStartup = OpenMain(files)
+            Dim items() As DevExpress.XtraNavBar.NavBarItem = {main.nbiCopyGaugePressureToMEP, main.nbiCopyFCCtoMEC, main.nbiEraseMarksAndCounts}
+            Highlight(main, 1)
+            Assert.All(items, Sub(it) Assert.True(it.Enabled))
+            main.nbcMain.ActiveGroup = main.nbgBatchProcessing
+            Application.DoEvents()
+            main.nbcMain.ActiveGroup = main.nbgSelections
+            Application.DoEvents()
+            ' The highlighted rows were dropped on leaving: nothing to edit until rows are highlighted again.
+            Assert.Equal(0, main.GridView1.SelectedRowsCount)
+            Assert.All(items, Sub(it) Assert.False(it.Enabled))
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CancelledOrRefusedEditsWriteNothing()
         Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
         Dim before As List(Of Byte()) = Snapshot(files)

@@ -331,6 +331,18 @@ Public Class DeviceTests
     End Function
 
     <Fact>
+    Public Sub ShotHeaderTableOffersThePreviewOfTheFirstShotOnceListed()
+        Using d As New DialogDriver(Sub(f) Answer(f, "OK")), w As New dxfrmCommunications(False, False)
+            Dim uc As dxucShotHeaderTable = ShotTable(Port(), w)
+            Application.DoEvents()
+            ' The window hides while the table is read; shown again, its focused first row is ready to preview.
+            Assert.Equal(0, uc.GridView1.FocusedRowHandle)
+            Assert.True(uc.sbtnViewCharts.Enabled)
+            Assert.Equal(CStr(uc.GridView1.GetDataRow(0).Item("BLOCK ID")), CStr(uc.sbtnViewCharts.Tag))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ShotHeaderTableErasesTheSelectedShot()
         Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then Answer(f, "Yes"))
             Dim w As New dxfrmCommunications(False, False)

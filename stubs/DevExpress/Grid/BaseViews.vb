@@ -667,6 +667,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             If prev <> rowHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(prev, rowHandle))
         End Sub
 
+        ' The display shows the focused row: FocusedRowChanged tells of it.
+        Protected Sub RaiseFocusShown()
+            If IsDataRow(FocusedRowHandle) Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(InvalidRow, mFocused))
+        End Sub
+
         ' Shows the focused row and column in the display.
         Protected Overridable Sub ShowFocus()
         End Sub
@@ -886,8 +891,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, InvalidRow))
         End Sub
 
+        ' The selection mode changed: the highlighted rows are dropped, and the rows reported as selected
+        ' (the focused row alone without multiple selection) changed with it.
         Protected Sub DropSelection()
             mSelected.Clear()
+            If IsDataRow(FocusedRowHandle) Then RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(CollectionChangeAction.Refresh, InvalidRow))
         End Sub
 
         Private Sub SelectionDone(ByVal action As CollectionChangeAction, ByVal rowHandle As Integer)

@@ -226,6 +226,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private mSyncing As Integer
         Private mDisplayPending As Boolean
         Private mRebinding As Boolean
+        Private mFocusShown As Boolean
         Private mRebuilding As Boolean
         Private mFocusPending As Boolean
         Private mRedrawPending As Boolean
@@ -244,6 +245,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             mOptionsSelection = New GridOptionsSelection(AddressOf MultiSelectChanged)
             mOptionsBehavior = New GridOptionsBehavior(AddressOf ApplyOptions)
             mOptionsCustomization = New GridOptionsCustomization(AddressOf ApplyOptions)
+            AddHandler FocusedRowChanged, Sub() mFocusShown = Shown AndAlso mDgv.Visible
         End Sub
 
         Public ReadOnly Property OptionsView As GridOptionsView
@@ -421,6 +423,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler mDgv.CurrentCellDirtyStateChanged, AddressOf Dgv_DirtyStateChanged
             AddHandler mDgv.CellContentClick, AddressOf Dgv_CellContentClick
             AddHandler mDgv.HandleCreated, AddressOf Dgv_Rebinding
+            AddHandler mDgv.HandleCreated, AddressOf Dgv_Showing
+            AddHandler mDgv.VisibleChanged, AddressOf Dgv_Showing
             AddHandler mDgv.BindingContextChanged, AddressOf Dgv_Rebinding
             AddHandler mDgv.CurrentCellChanged, AddressOf Dgv_CurrentCellChanged
             AddHandler mDgv.SelectionChanged, AddressOf Dgv_SelectionChanged
@@ -444,6 +448,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler mDgv.CurrentCellDirtyStateChanged, AddressOf Dgv_DirtyStateChanged
             RemoveHandler mDgv.CellContentClick, AddressOf Dgv_CellContentClick
             RemoveHandler mDgv.HandleCreated, AddressOf Dgv_Rebinding
+            RemoveHandler mDgv.HandleCreated, AddressOf Dgv_Showing
+            RemoveHandler mDgv.VisibleChanged, AddressOf Dgv_Showing
             RemoveHandler mDgv.BindingContextChanged, AddressOf Dgv_Rebinding
             RemoveHandler mDgv.CurrentCellChanged, AddressOf Dgv_CurrentCellChanged
             RemoveHandler mDgv.SelectionChanged, AddressOf Dgv_SelectionChanged
@@ -468,7 +474,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Property
 
         Private Sub MultiSelectChanged()
-            If Not mOptionsSelection.MultiSelect Then DropSelection()
+            DropSelection()
             ApplyOptions()
             ShowSelection()
         End Sub
@@ -862,6 +868,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
                                                    mRebinding = False
                                                    UpdateDisplay()
                                                End Sub))
+        End Sub
+
+        ' The grid tells of its focused row when it shows it: a display that comes into view with a focused
+        ' row not yet reported while in view raises FocusedRowChanged for it, once the showing is done.
+        Private Sub Dgv_Showing(ByVal sender As Object, ByVal e As EventArgs)
+            If mFocusShown OrElse Not mDgv.IsHandleCreated OrElse Not mDgv.Visible Then Return
+            mDgv.BeginInvoke(New MethodInvoker(Sub() If Shown AndAlso mDgv.Visible AndAlso Not mFocusShown Then RaiseFocusShown()))
         End Sub
 
         Private Sub Dgv_CurrentCellChanged(ByVal sender As Object, ByVal e As EventArgs)
