@@ -498,6 +498,39 @@ Public Class FolderGridTests
         File.Delete(layouts & "StartUp_MainTable.xml")
     End Sub
 
+    ' Picks a colour in a Column Formatting editor and leaves it, as the user does (the editor's HiddenEditor).
+    Private Shared Sub PickColour(ByVal main As dxfrmStartup, ByVal item As BarEditItem, ByVal c As Color)
+        item.EditValue = c
+        Dim raise = CType(GetType(BarEditItem).GetField("HiddenEditorEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(item), ItemClickEventHandler)
+        raise(main, New ItemClickEventArgs(item))
+    End Sub
+
+    <Fact>
+    Public Sub ColumnColoursAreKeptOverQuitAndUndoneByRestoreDefaults()
+        Dim layouts As String = DoesFolderExist("\Layouts").Replace("\", "/")
+        File.Delete(layouts & "StartUp_MainTable.xml")
+        Dim folder As String = ShotFiles.NewFolder()
+        ShotFiles.MakeFolder(folder)
+        Dim main As dxfrmStartup = Open(folder)
+        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", If(f.Text = "Grid Layout - Restore Defaults", "Yes", "OK"))))
+            main.GridView1.FocusedColumn = main.GridView1.Columns("PRESSURE (kPag)")
+            PickColour(main, main.beiFontForeColour, Color.Red)
+            PickColour(main, main.beiBackColour1, Color.Yellow)
+            Quit(main)
+            main = Open(folder)
+            Dim col = main.GridView1.Columns("PRESSURE (kPag)")
+            Assert.Equal(Color.Red, col.AppearanceCell.ForeColor)
+            Assert.Equal(Color.Yellow, col.AppearanceHeader.BackColor)
+            main.bbiRestoreDefaults.PerformClick()
+            col = main.GridView1.Columns("PRESSURE (kPag)")
+            Assert.True(col.AppearanceCell.ForeColor.IsEmpty)
+            Assert.True(col.AppearanceHeader.BackColor.IsEmpty)
+            Quit(main)
+            Assert.Empty(d.Errors)
+        End Using
+        File.Delete(layouts & "StartUp_MainTable.xml")
+    End Sub
+
     <Fact>
     Public Sub SkinChoiceIsAppliedSavedAndRestoredAtStart()
         Dim folder As String = ShotFiles.NewFolder()

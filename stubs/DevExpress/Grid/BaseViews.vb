@@ -920,10 +920,26 @@ Namespace DevExpress.XtraGrid.Views.Base
                     New XAttribute("FormatString", c.DisplayFormat.FormatString),
                     New XAttribute("AllowEdit", c.OptionsColumn.AllowEdit), New XAttribute("ReadOnly", c.OptionsColumn.ReadOnly),
                     New XAttribute("CellHAlignment", c.AppearanceCell.TextOptions.HAlignment.ToString()),
-                    New XAttribute("HeaderHAlignment", c.AppearanceHeader.TextOptions.HAlignment.ToString())))
+                    New XAttribute("HeaderHAlignment", c.AppearanceHeader.TextOptions.HAlignment.ToString()),
+                    ColoursOf("Cell", c.AppearanceCell), ColoursOf("Header", c.AppearanceHeader)))
             Next
             Return root
         End Function
+
+        ' The colours and gradient of a column's appearance, as layout attributes; none set is the default.
+        Private Shared Function ColoursOf(ByVal prefix As String, ByVal a As AppearanceObject) As XAttribute()
+            Return {New XAttribute(prefix & "ForeColor", Drawing.ColorTranslator.ToHtml(a.ForeColor)),
+                    New XAttribute(prefix & "BackColor", Drawing.ColorTranslator.ToHtml(a.BackColor)),
+                    New XAttribute(prefix & "BackColor2", Drawing.ColorTranslator.ToHtml(a.BackColor2)),
+                    New XAttribute(prefix & "GradientMode", a.GradientMode.ToString())}
+        End Function
+
+        Private Shared Sub RestoreColours(ByVal prefix As String, ByVal a As AppearanceObject, ByVal e As XElement)
+            a.ForeColor = Drawing.ColorTranslator.FromHtml(If(CStr(e.Attribute(prefix & "ForeColor")), ""))
+            a.BackColor = Drawing.ColorTranslator.FromHtml(If(CStr(e.Attribute(prefix & "BackColor")), ""))
+            a.BackColor2 = Drawing.ColorTranslator.FromHtml(If(CStr(e.Attribute(prefix & "BackColor2")), ""))
+            a.GradientMode = CType([Enum].Parse(GetType(Drawing.Drawing2D.LinearGradientMode), If(CStr(e.Attribute(prefix & "GradientMode")), "Horizontal")), Drawing.Drawing2D.LinearGradientMode)
+        End Sub
 
         Protected Overrides Sub RestoreLayout(ByVal layout As XElement)
             EnsureRows()
@@ -948,6 +964,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                 c.OptionsColumn.ReadOnly = CBool(e.Attribute("ReadOnly"))
                 c.AppearanceCell.TextOptions.HAlignment = CType([Enum].Parse(GetType(HorzAlignment), CStr(e.Attribute("CellHAlignment"))), HorzAlignment)
                 c.AppearanceHeader.TextOptions.HAlignment = CType([Enum].Parse(GetType(HorzAlignment), CStr(e.Attribute("HeaderHAlignment"))), HorzAlignment)
+                RestoreColours("Cell", c.AppearanceCell, e)
+                RestoreColours("Header", c.AppearanceHeader, e)
                 Dim order As ColumnSortOrder = CType([Enum].Parse(GetType(ColumnSortOrder), CStr(e.Attribute("SortOrder"))), ColumnSortOrder)
                 Dim si As Integer = CInt(e.Attribute("SortIndex"))
                 If order <> ColumnSortOrder.None Then
