@@ -180,6 +180,36 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub AuthorizedDevicesPopupShowsItsListAgainAndGoesWithTheWindow()
+        Using d As New DialogDriver(Sub(f) Answer(f, "OK"))
+            Dim w As New dxfrmCommunications(False, False)
+            w.Show()
+            Application.DoEvents()
+            Dim all As New List(Of Control)
+            Dim walk As Action(Of Control) = Sub(c)
+                                                 all.Add(c)
+                                                 For Each x As Control In c.Controls : walk(x) : Next
+                                             End Sub
+            walk(w)
+            Dim arrow As Button = all.OfType(Of DevExpress.XtraEditors.PopupContainerEdit)().First().Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.OfType(Of Button)()).First()
+            Dim pc = w.puccDevicesAuthorized
+            For i As Integer = 1 To 2
+                arrow.PerformClick()
+                Application.DoEvents()
+                ' The list and its OK button lie inside the drop-down that shows them.
+                Assert.True(pc.Parent.Visible)
+                Assert.True(pc.Parent.ClientRectangle.Contains(pc.Bounds))
+                pc.OwnerEdit.ClosePopup()
+                Application.DoEvents()
+            Next
+            w.Close()
+            w.Dispose()
+            ' Nothing of the popup is left to Mono's finalizer, which fails disposing controls (at exit).
+            Assert.True(pc.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConnectThroughDongleReadsStatusAndSyncsClock()
         ' The instrument's clock is 30 minutes off: connecting offers to set it to the PC's.
         Dim link As String = StartDevice("--clock-offset 30")

@@ -376,16 +376,20 @@ Namespace DevExpress.XtraEditors
             ShowPopup()
         End Sub
 
+        ' The popup control moves once into a drop-down, at its top left (Mono's host leaves a control
+        ' where it stood), and shows there each time. The drop-down, with the popup control, is disposed
+        ' with the editor's window: left to the finalizer, Mono disposes them on its thread and fails.
         Public Sub ShowPopup()
             Dim pc As PopupContainerControl = Properties.PopupControl
             If pc Is Nothing Then Return
             pc.OwnerEdit = Me
             If mDropDown Is Nothing Then
                 mDropDown = New ToolStripDropDown With {.AutoSize = True, .Padding = Padding.Empty}
+                pc.Location = Point.Empty
+                mDropDown.Items.Add(New ToolStripControlHost(pc) With {.AutoSize = False, .Size = pc.Size, .Margin = Padding.Empty, .Padding = Padding.Empty})
+                AddHandler FindForm().Disposed, Sub() mDropDown.Dispose()
             End If
-            mDropDown.Items.Clear()
             pc.Visible = True
-            mDropDown.Items.Add(New ToolStripControlHost(pc) With {.AutoSize = False, .Size = pc.Size, .Margin = Padding.Empty, .Padding = Padding.Empty})
             mDropDown.Show(Me, New Point(0, Height))
         End Sub
 
