@@ -9,12 +9,7 @@ Public Class ExportGraphTests
         folder = ShotFiles.NewFolder()
         Dim files As List(Of String) = ShotFiles.MakeFolder(folder)
         If prepare IsNot Nothing Then prepare(files)
-        Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
-        Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
-        Dim main As New dxfrmStartup()
-        main.Show()
-        Application.DoEvents()
+        Dim main As dxfrmStartup = MainWindow.OpenMain(files)
         Row(main, "14_00_00")("SELECTED") = False
         Return main
     End Function

@@ -11,15 +11,7 @@ Public Class PrintPreviewTests
 
     ''' <summary>Opens the main window on a new folder of the three hand-made shots.</summary>
     Private Shared Function OpenMain() As dxfrmStartup
-        Dim folder As String = ShotFiles.NewFolder()
-        ShotFiles.MakeFolder(folder)
-        Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
-        Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
-        Dim main As New dxfrmStartup()
-        main.Show()
-        Application.DoEvents()
-        Return main
+        Return MainWindow.OpenMain(ShotFiles.MakeFolder(ShotFiles.NewFolder()))
     End Function
 
     ''' <summary>Prints the preview's document to a PreviewPrintController: the count of inked pixels on each page

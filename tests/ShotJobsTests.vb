@@ -17,13 +17,7 @@ Public Class ShotJobsTests
     Private Function OpenMain() As dxfrmStartup
         folder = ShotFiles.NewFolder()
         files = ShotFiles.MakeFolder(folder)
-        Global.GARLAVIO.My.Settings.FixedApplicationStartFolder = True
-        Global.GARLAVIO.My.Settings.ApplicationStartFolderPath = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.OptionStartWithDeviceCommunications = False
-        Dim main As New dxfrmStartup()
-        main.Show()
-        Application.DoEvents()
-        Return main
+        Return MainWindow.OpenMain(files)
     End Function
 
     ''' <summary>Focuses the grid row of the shot taken at the given time ("08_00_00") and returns its handle.</summary>
