@@ -532,6 +532,49 @@ Public Class FolderGridTests
     End Sub
 
     <Fact>
+    Public Sub ColumnFormatFromTheToolbarShowsInTheGridAtOnce()
+        Dim folder As String = ShotFiles.NewFolder()
+        ShotFiles.MakeFolder(folder)
+        Dim main As dxfrmStartup = Open(folder)
+        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK")))
+            Dim v = main.GridView1
+            v.FocusedColumn = v.Columns("PRESSURE (kPag)")
+            Application.DoEvents()
+            main.bciLeftJustified.PerformClick()
+            main.beiDecimals.EditValue = 3
+            PickColour(main, main.beiFontForeColour, Color.Red)
+            PickColour(main, main.beiBackColour1, Color.Yellow)
+            PickColour(main, main.beiBackColour2, Color.Blue)
+            main.bliGradientType.ItemIndex = 1
+            CType(GetType(BarListItem).GetField("CloseUpEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(main.bliGradientType), EventHandler)(main, EventArgs.Empty)
+            Application.DoEvents()
+
+            ' What the display shows for the column, in a row that is not the focused (highlighted) one.
+            Dim dgv As DataGridView = main.GridControl1.Controls.OfType(Of DataGridView)().First()
+            Dim ci As Integer = dgv.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText.Trim() = "PRESSURE (kPag)").Index
+            Dim r As Integer = If(v.FocusedRowHandle = 0, 1, 0)
+            Dim cell As DataGridViewCell = dgv(ci, r)
+            Assert.Equal(DataGridViewContentAlignment.MiddleLeft, cell.InheritedStyle.Alignment)
+            Assert.Equal("500.000", CStr(cell.FormattedValue).Trim())
+            Assert.Equal(Color.Red.ToArgb(), cell.InheritedStyle.ForeColor.ToArgb())
+            Dim rect As Rectangle = dgv.GetCellDisplayRectangle(ci, r, False)
+            Using bmp As New Bitmap(dgv.Width, dgv.Height)
+                dgv.DrawToBitmap(bmp, New Rectangle(0, 0, dgv.Width, dgv.Height))
+                ' Vertical: yellow at the top of the cell, blue at its bottom.
+                Dim top As Color = bmp.GetPixel(rect.Right - 3, rect.Top + 1), bottom As Color = bmp.GetPixel(rect.Right - 3, rect.Bottom - 3)
+                Assert.True(top.R > 200 AndAlso top.G > 200 AndAlso top.B < 100, top.ToString())
+                Assert.True(bottom.B > 150 AndAlso bottom.R < 100, bottom.ToString())
+            End Using
+
+            ' A colour cleared goes back to the grid's own.
+            PickColour(main, main.beiFontForeColour, Color.Empty)
+            Assert.Equal(dgv.DefaultCellStyle.ForeColor.ToArgb(), cell.InheritedStyle.ForeColor.ToArgb())
+            Quit(main)
+            Assert.Empty(d.Errors)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SkinChoiceIsAppliedSavedAndRestoredAtStart()
         Dim folder As String = ShotFiles.NewFolder()
         Dim main As dxfrmStartup = Open(folder)

@@ -66,9 +66,31 @@ Namespace DevExpress.Utils
     End Enum
 
     ' How a value is shown: FormatString is either a composite format ("{0:n2}") or a plain one ("n2").
+    ' A change is told (Changed), so that what shows the value shows it anew.
     Public Class FormatInfo
-        Public Property FormatType As FormatType = FormatType.None
-        Public Property FormatString As String = ""
+        Private mFormatType As FormatType = FormatType.None
+        Private mFormatString As String = ""
+        Public Event Changed As EventHandler
+
+        Public Property FormatType As FormatType
+            Get
+                Return mFormatType
+            End Get
+            Set(ByVal value As FormatType)
+                mFormatType = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property FormatString As String
+            Get
+                Return mFormatString
+            End Get
+            Set(ByVal value As String)
+                mFormatString = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
 
         Public Function GetDisplayText(ByVal value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
@@ -88,7 +110,17 @@ Namespace DevExpress.Utils
     End Class
 
     Public Class TextOptions
-        Public Property HAlignment As HorzAlignment = HorzAlignment.Default
+        Private mHAlignment As HorzAlignment = HorzAlignment.Default
+        Public Event Changed As EventHandler
+        Public Property HAlignment As HorzAlignment
+            Get
+                Return mHAlignment
+            End Get
+            Set(ByVal value As HorzAlignment)
+                mHAlignment = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
         Public Property VAlignment As VertAlignment = VertAlignment.Default
         Public Property WordWrap As WordWrap = WordWrap.Default
         Public Property Trimming As Trimming = Trimming.Default
@@ -100,15 +132,74 @@ Namespace DevExpress.Utils
         Public Property UseTextOptions As Boolean
     End Class
 
-    ' Appearance settings only: kept, not drawn.
+    ' Appearance settings, kept; a change of what a grid column draws (font, colours, gradient, alignment)
+    ' is told (Changed), so that the column shows it at once.
     Public Class AppearanceObject
         Private ReadOnly mOptions As New AppearanceOptions
         Private ReadOnly mTextOptions As New TextOptions
+        Private mFont As Font
+        Private mForeColor, mBackColor, mBackColor2 As Color
+        Private mGradientMode As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Horizontal
+        Public Event Changed As EventHandler
+
+        Public Sub New()
+            AddHandler mTextOptions.Changed, AddressOf OnChanged
+        End Sub
+
+        Private Sub OnChanged(ByVal sender As Object, ByVal e As EventArgs)
+            RaiseEvent Changed(Me, EventArgs.Empty)
+        End Sub
+
         Public Property Font As Font
-        Public Property ForeColor As Color = Color.Empty
-        Public Property BackColor As Color = Color.Empty
-        Public Property BackColor2 As Color = Color.Empty
-        Public Property GradientMode As Drawing2D.LinearGradientMode = Drawing2D.LinearGradientMode.Horizontal
+            Get
+                Return mFont
+            End Get
+            Set(ByVal value As Font)
+                mFont = value
+                OnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property ForeColor As Color
+            Get
+                Return mForeColor
+            End Get
+            Set(ByVal value As Color)
+                mForeColor = value
+                OnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property BackColor As Color
+            Get
+                Return mBackColor
+            End Get
+            Set(ByVal value As Color)
+                mBackColor = value
+                OnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property BackColor2 As Color
+            Get
+                Return mBackColor2
+            End Get
+            Set(ByVal value As Color)
+                mBackColor2 = value
+                OnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property GradientMode As Drawing2D.LinearGradientMode
+            Get
+                Return mGradientMode
+            End Get
+            Set(ByVal value As Drawing2D.LinearGradientMode)
+                mGradientMode = value
+                OnChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+
         Public Property Image As Image
         Public ReadOnly Property Options As AppearanceOptions
             Get

@@ -527,6 +527,14 @@ Namespace DevExpress.XtraGrid.Views.Base
         Protected Overridable Sub OnColumnLayoutChanged()
         End Sub
 
+        ' A column's display format or appearance changed.
+        Friend Sub ColumnAppearanceChanged(ByVal c As GridColumn)
+            If Not ColumnsHeld Then OnColumnAppearanceChanged(c)
+        End Sub
+
+        Protected Overridable Sub OnColumnAppearanceChanged(ByVal c As GridColumn)
+        End Sub
+
         ' The visible columns, in their order.
         Public Function VisibleColumnList() As List(Of GridColumn)
             Dim list As New List(Of GridColumn)

@@ -59,6 +59,14 @@ Namespace DevExpress.XtraGrid.Columns
             mOptions = New OptionsColumn(Me)
             mAppearanceCell.Font = System.Windows.Forms.Control.DefaultFont
             mAppearanceHeader.Font = System.Windows.Forms.Control.DefaultFont
+            AddHandler mDisplayFormat.Changed, AddressOf AppearanceChanged
+            AddHandler mAppearanceCell.Changed, AddressOf AppearanceChanged
+            AddHandler mAppearanceHeader.Changed, AddressOf AppearanceChanged
+        End Sub
+
+        ' Its format or appearance changed: the view shows the column anew.
+        Private Sub AppearanceChanged(ByVal sender As Object, ByVal e As EventArgs)
+            If mView IsNot Nothing Then mView.ColumnAppearanceChanged(Me)
         End Sub
 
         Public Property Name As String = ""

@@ -418,6 +418,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler mDgv.CellValueNeeded, AddressOf Dgv_CellValueNeeded
             AddHandler mDgv.CellValuePushed, AddressOf Dgv_CellValuePushed
             AddHandler mDgv.CellFormatting, AddressOf Dgv_CellFormatting
+            AddHandler mDgv.CellPainting, AddressOf Dgv_CellPainting
             AddHandler mDgv.CellBeginEdit, AddressOf Dgv_CellBeginEdit
             AddHandler mDgv.CellEndEdit, AddressOf Dgv_CellEndEdit
             AddHandler mDgv.CurrentCellDirtyStateChanged, AddressOf Dgv_DirtyStateChanged
@@ -443,6 +444,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RemoveHandler mDgv.CellValueNeeded, AddressOf Dgv_CellValueNeeded
             RemoveHandler mDgv.CellValuePushed, AddressOf Dgv_CellValuePushed
             RemoveHandler mDgv.CellFormatting, AddressOf Dgv_CellFormatting
+            RemoveHandler mDgv.CellPainting, AddressOf Dgv_CellPainting
             RemoveHandler mDgv.CellBeginEdit, AddressOf Dgv_CellBeginEdit
             RemoveHandler mDgv.CellEndEdit, AddressOf Dgv_CellEndEdit
             RemoveHandler mDgv.CurrentCellDirtyStateChanged, AddressOf Dgv_DirtyStateChanged
@@ -568,14 +570,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                         Case ColumnSortOrder.Descending : dc.HeaderCell.SortGlyphDirection = SortOrder.Descending
                         Case Else : dc.HeaderCell.SortGlyphDirection = SortOrder.None
                     End Select
-                    dc.DefaultCellStyle.Alignment = Alignment(c.AppearanceCell.TextOptions.HAlignment)
-                    dc.HeaderCell.Style.Alignment = Alignment(c.AppearanceHeader.TextOptions.HAlignment)
-                    Dim a As AppearanceObject = c.AppearanceCell
-                    If a.Font IsNot Nothing AndAlso Not a.Font.Equals(Control.DefaultFont) Then dc.DefaultCellStyle.Font = a.Font
-                    Dim hf As Font = c.AppearanceHeader.Font
-                    If hf IsNot Nothing AndAlso Not hf.Equals(Control.DefaultFont) Then dc.HeaderCell.Style.Font = hf
-                    If Not a.ForeColor.IsEmpty Then dc.DefaultCellStyle.ForeColor = a.ForeColor
-                    If Not a.BackColor.IsEmpty Then dc.DefaultCellStyle.BackColor = a.BackColor
+                    ShowAppearance(c)
                 Next
             Finally
                 mSyncing -= 1
@@ -583,6 +578,30 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ShowFooter()
             mDgv.Invalidate()
         End Sub
+
+        Protected Overrides Sub OnColumnAppearanceChanged(ByVal c As GridColumn)
+            If Not Shown OrElse c.GridCol Is Nothing OrElse c.GridCol.DataGridView IsNot mDgv Then Return
+            ShowAppearance(c)
+            mDgv.Invalidate()
+        End Sub
+
+        ' The alignment, font and colours of a column's cells and header; what is not set is the grid's.
+        ' Its background's end colour (BackColor2) is drawn by Dgv_CellPainting.
+        Private Sub ShowAppearance(ByVal c As GridColumn)
+            Dim dc As DataGridViewColumn = c.GridCol
+            Dim a As AppearanceObject = c.AppearanceCell
+            dc.DefaultCellStyle.Alignment = Alignment(a.TextOptions.HAlignment)
+            dc.HeaderCell.Style.Alignment = Alignment(c.AppearanceHeader.TextOptions.HAlignment)
+            dc.DefaultCellStyle.Font = OwnFont(a.Font)
+            dc.HeaderCell.Style.Font = OwnFont(c.AppearanceHeader.Font)
+            dc.DefaultCellStyle.ForeColor = a.ForeColor
+            dc.DefaultCellStyle.BackColor = a.BackColor
+        End Sub
+
+        Private Shared Function OwnFont(ByVal f As Font) As Font
+            If f Is Nothing OrElse f.Equals(Control.DefaultFont) Then Return Nothing
+            Return f
+        End Function
 
         Private Shared Function Alignment(ByVal h As HorzAlignment) As DataGridViewContentAlignment
             Select Case h
@@ -857,6 +876,18 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If Not a.BackColor.IsEmpty Then e.CellStyle.BackColor = a.BackColor
             If Not a.ForeColor.IsEmpty Then e.CellStyle.ForeColor = a.ForeColor
             If a.Font IsNot Nothing Then e.CellStyle.Font = a.Font
+        End Sub
+
+        ' A column with an end colour: its cells' background runs from their own colour to it, in its gradient mode.
+        Private Sub Dgv_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+            Dim c As GridColumn = ColumnAt(e.ColumnIndex)
+            If e.RowIndex < 0 OrElse c Is Nothing OrElse c.AppearanceCell.BackColor2.IsEmpty OrElse (e.State And DataGridViewElementStates.Selected) <> 0 Then Return
+            If e.CellBounds.Width <= 0 OrElse e.CellBounds.Height <= 0 Then Return
+            Using b As New Drawing2D.LinearGradientBrush(e.CellBounds, e.CellStyle.BackColor, c.AppearanceCell.BackColor2, c.AppearanceCell.GradientMode)
+                e.Graphics.FillRectangle(b, e.CellBounds)
+            End Using
+            e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.Background)
+            e.Handled = True
         End Sub
 
         ' Mono's DataGridView moves its current cell to the first row when its handle or binding context
