@@ -536,12 +536,17 @@ Public Class FolderGridTests
         Dim folder As String = ShotFiles.NewFolder()
         ShotFiles.MakeFolder(folder)
         Dim main As dxfrmStartup = Open(folder)
-        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK")))
+        ' The font dialog (Mono's) answers with size 16.
+        Using d As New DialogDriver(Sub(f)
+                                        If f.Text = "Font" Then f.Controls.OfType(Of ListBox)().First().SelectedIndex = f.Controls.OfType(Of ListBox)().First().FindStringExact("16")
+                                        DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK"))
+                                    End Sub)
             Dim v = main.GridView1
             v.FocusedColumn = v.Columns("PRESSURE (kPag)")
             Application.DoEvents()
             main.bciLeftJustified.PerformClick()
             main.beiDecimals.EditValue = 3
+            main.bbiFont.PerformClick()
             PickColour(main, main.beiFontForeColour, Color.Red)
             PickColour(main, main.beiBackColour1, Color.Yellow)
             PickColour(main, main.beiBackColour2, Color.Blue)
@@ -557,6 +562,9 @@ Public Class FolderGridTests
             Assert.Equal(DataGridViewContentAlignment.MiddleLeft, cell.InheritedStyle.Alignment)
             Assert.Equal("500.000", CStr(cell.FormattedValue).Trim())
             Assert.Equal(Color.Red.ToArgb(), cell.InheritedStyle.ForeColor.ToArgb())
+            ' The rows and the header panel grow to the font, so that its text is drawn.
+            Assert.Equal(16.0F, cell.InheritedStyle.Font.Size)
+            Assert.True(dgv.Rows(r).Height > cell.InheritedStyle.Font.Height AndAlso dgv.ColumnHeadersHeight > cell.InheritedStyle.Font.Height)
             Dim rect As Rectangle = dgv.GetCellDisplayRectangle(ci, r, False)
             Using bmp As New Bitmap(dgv.Width, dgv.Height)
                 dgv.DrawToBitmap(bmp, New Rectangle(0, 0, dgv.Width, dgv.Height))

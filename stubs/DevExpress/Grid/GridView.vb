@@ -235,6 +235,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private mEditCell As Point = New Point(-1, -1)
         Private mColumnPanelRowHeight As Integer = -1
         Private mTopRowIndex As Integer
+        Private mRowHeight As Integer
 
         Public Event RowCellStyle As RowCellStyleEventHandler
         Public Event DoubleClick As EventHandler
@@ -415,6 +416,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 #Region "display"
         Friend Overrides Sub Attach()
             mDgv = GridControl.Grid
+            mRowHeight = mDgv.RowTemplate.Height
             AddHandler mDgv.CellValueNeeded, AddressOf Dgv_CellValueNeeded
             AddHandler mDgv.CellValuePushed, AddressOf Dgv_CellValuePushed
             AddHandler mDgv.CellFormatting, AddressOf Dgv_CellFormatting
@@ -493,7 +495,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 mDgv.AllowUserToResizeRows = mOptionsCustomization.AllowRowSizing
                 If mColumnPanelRowHeight > 0 Then
                     mDgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
-                    mDgv.ColumnHeadersHeight = Math.Max(4, mColumnPanelRowHeight)
+                    mDgv.ColumnHeadersHeight = Math.Max(mColumnPanelRowHeight, TallestFont(True) + mRowHeight - mDgv.Font.Height)
                 End If
             Finally
                 mSyncing -= 1
@@ -537,7 +539,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ShowFocus()
         End Sub
 
-        ' Captions, widths, order, visibility, sort marks and editability of the display's columns.
+        ' Captions, widths, order, visibility, sort marks, editability and look of the display's columns; the rows' height.
         Protected Overrides Sub OnColumnLayoutChanged()
             If Not Shown Then Return
             ' The display's columns stand in the view's visible order; when that order changed they are made anew.
@@ -572,6 +574,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     End Select
                     ShowAppearance(c)
                 Next
+                FitRows()
             Finally
                 mSyncing -= 1
             End Try
@@ -582,7 +585,27 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Protected Overrides Sub OnColumnAppearanceChanged(ByVal c As GridColumn)
             If Not Shown OrElse c.GridCol Is Nothing OrElse c.GridCol.DataGridView IsNot mDgv Then Return
             ShowAppearance(c)
+            FitRows()
             mDgv.Invalidate()
+        End Sub
+
+        ' The height of the tallest font of the visible columns' cells (or headers).
+        Private Function TallestFont(ByVal header As Boolean) As Integer
+            Dim h As Integer = mDgv.Font.Height
+            For Each c As GridColumn In VisibleColumnList()
+                h = Math.Max(h, If(OwnFont(If(header, c.AppearanceHeader.Font, c.AppearanceCell.Font)), mDgv.Font).Height)
+            Next
+            Return h
+        End Function
+
+        ' The rows are as tall as their tallest font needs, and never lower than the display's own rows.
+        Private Sub FitRows()
+            Dim h As Integer = Math.Max(mRowHeight, TallestFont(False) + mRowHeight - mDgv.Font.Height)
+            If h = mDgv.RowTemplate.Height Then Return
+            mDgv.RowTemplate.Height = h
+            For Each r As DataGridViewRow In mDgv.Rows
+                r.Height = h
+            Next
         End Sub
 
         ' The alignment, font and colours of a column's cells and header; what is not set is the grid's.
