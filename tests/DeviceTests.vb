@@ -417,6 +417,31 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub DecimalsOnTheColumnToolbarFormatThePressureOfBothShotTables()
+        Using d As New DialogDriver(Sub(f) Answer(f, "OK")), w As New dxfrmCommunications(False, False)
+            Dim table As dxucShotHeaderTable = ShotTable(Port(), w)
+            Dim erased = Docked(New dxucUndeleteShots(Port()), w)
+            erased.sbtnGo.PerformClick()
+            Dim check = Sub(v As DevExpress.XtraGrid.Views.Grid.GridView, g As DevExpress.XtraGrid.GridControl, decimals As DevExpress.XtraBars.BarEditItem)
+                            Dim col = v.Columns("PRESSURE (kPag)")
+                            Dim dgv As DataGridView = g.Controls.OfType(Of DataGridView)().First()
+                            Dim cell As DataGridViewCell = dgv(dgv.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText.Trim() = "PRESSURE (kPag)").Index, 0)
+                            For Each n As Integer In {3, 0}
+                                v.FocusedColumn = col
+                                decimals.EditValue = n
+                                Assert.Equal(CDbl(cell.Value).ToString(If(n = 3, "###,###,##0.000", "###,###,##0")), CStr(cell.FormattedValue).Trim())
+                                ' Focused anew, the column's Decimals box reads the count back.
+                                v.FocusedColumn = v.Columns("BATTERY VOLTAGE")
+                                v.FocusedColumn = col
+                                Assert.Equal(n, CInt(decimals.EditValue))
+                            Next
+                        End Sub
+            check(table.GridView1, table.GridControl1, table.beiDecimals)
+            check(erased.GridView1, erased.GridControl1, erased.beiDecimals)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MapEntireMemoryListsEveryBlockWithItsType()
         Using d As New DialogDriver(Sub(f) Answer(f, "OK")), w As New dxfrmCommunications(False, False)
             Dim uc = Docked(New dxucMapEntireMemory(Port()), w)

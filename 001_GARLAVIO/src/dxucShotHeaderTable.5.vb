@@ -263,7 +263,7 @@ Partial Public Class dxucShotHeaderTable
                         ' The format keeps two spaces on each side of the value. Example: 3
                         ' decimals pads three zeros after the dot, giving "  {0:###,###,##0.000}
                         ' ", which the focused-column handler reads back as 3.
-                        sFormatter = "  {0:###,###,##0.}"
+                        sFormatter = "  {0:###,###,##0."
                         chrPad = Convert.ToChar("0")
                         sFormatter = sFormatter.PadRight(sFormatter.Length + beiDecimals.EditValue, chrPad)
                         sFormatter = sFormatter & "}  "

@@ -1367,7 +1367,7 @@ Public Class dxucUndeleteShots
             If beiDecimals.EditValue = 0 Then
                 gcol.DisplayFormat.FormatString = "  {0:###,###,##0}  "
             Else
-                strFmt = "  {0:###,###,##0.}"
+                strFmt = "  {0:###,###,##0."
                 pad = Convert.ToChar("0")
                 strFmt = strFmt.PadRight(strFmt.Length + beiDecimals.EditValue, pad)
                 strFmt = strFmt & "}  "
