@@ -137,7 +137,7 @@ Partial Public Class dxfrmRollingCount
 
                 Select Case e.HitType
                     Case ChartFX.WinForms.HitType.AreaLegend, ChartFX.WinForms.HitType.AxisLabel, ChartFX.WinForms.HitType.AxisTitle, ChartFX.WinForms.HitType.LegendBox, _
-                    ChartFX.WinForms.HitType.MainArea, ChartFX.WinForms.HitType.PlotArea, ChartFX.WinForms.HitType.Series, ChartFX.WinForms.HitType.SubArea
+                    ChartFX.WinForms.HitType.MainArea, ChartFX.WinForms.HitType.PlotArea, ChartFX.WinForms.HitType.Section, ChartFX.WinForms.HitType.Series, ChartFX.WinForms.HitType.SubArea
 
                         ' Alt, no modifier, or Shift and Ctrl together all do nothing. Shift moves
                         ' the whole section; Ctrl with the left button moves the start, and Ctrl
@@ -232,7 +232,7 @@ Partial Public Class dxfrmRollingCount
                                 ' TenCollarSpacing is recomputed as the inclusive sample count,
                                 ' and later Shift moves, snap tolerances and the FlipForward check
                                 ' all use that new length. Example: 1000 to 4999 gives 4000.
-                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing + 1)
+                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing) + 1
 
                                 StartTen = SpacingsArray(SpacingItemIndex).StartTenCollarSpacing
 
@@ -256,7 +256,7 @@ Partial Public Class dxfrmRollingCount
 
                                 SpacingsArray(SpacingItemIndex).EndTenCollarSpacing = NewIndex
                                 SpacingsArray(SpacingItemIndex).EndAtSeconds = Math.Round((SpacingsArray(SpacingItemIndex).EndTenCollarSpacing / ShotSampleRate), 4)
-                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing + 1)
+                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing) + 1
                                 EndTen = SpacingsArray(SpacingItemIndex).EndTenCollarSpacing
 
                                 SpacingsData.Columns("END TEN COLLAR SPACING").ReadOnly = False
@@ -337,7 +337,7 @@ Partial Public Class dxfrmRollingCount
 
                 'Find which Hit Type
                 Select Case e.HitType
-                    ' Unlike the click handler, this list also includes Section, so a drag over
+                    ' As in the click handler, this list includes Section, so a drag over
                     ' the highlighted section keeps updating it.
                     Case ChartFX.WinForms.HitType.AreaLegend, ChartFX.WinForms.HitType.AxisLabel, ChartFX.WinForms.HitType.AxisTitle, ChartFX.WinForms.HitType.LegendBox, _
                     ChartFX.WinForms.HitType.MainArea, ChartFX.WinForms.HitType.PlotArea, ChartFX.WinForms.HitType.Section, ChartFX.WinForms.HitType.Series, ChartFX.WinForms.HitType.SubArea
@@ -409,7 +409,7 @@ Partial Public Class dxfrmRollingCount
 
                                 SpacingsArray(SpacingItemIndex).StartTenCollarSpacing = NewIndex
                                 SpacingsArray(SpacingItemIndex).StartAtSeconds = Math.Round(SpacingsArray(SpacingItemIndex).StartTenCollarSpacing / ShotSampleRate, 4)
-                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing + 1)
+                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing) + 1
 
                                 StartTen = SpacingsArray(SpacingItemIndex).StartTenCollarSpacing
 
@@ -435,7 +435,7 @@ Partial Public Class dxfrmRollingCount
                                 SpacingsArray(SpacingItemIndex).EndAtSeconds = Math.Round((SpacingsArray(SpacingItemIndex).EndTenCollarSpacing / ShotSampleRate), 4)
                                 ' Right-drag sets a new length, and later moves use it, as with
                                 ' the Ctrl left edge.
-                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing + 1)
+                                TenCollarSpacing = Math.Abs(SpacingsArray(SpacingItemIndex).EndTenCollarSpacing - SpacingsArray(SpacingItemIndex).StartTenCollarSpacing) + 1
 
                                 EndTen = SpacingsArray(SpacingItemIndex).EndTenCollarSpacing
 
