@@ -267,7 +267,7 @@ Public Class dxfrmAVelCalc
     ''' </summary>
     Private Sub sbtnSetDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtnSetDefaults.Click
         Me.rgAtmosphericPressure.EditValue = "93.0" 'Atmospheric Pressure
-        Me.seditSpecifiedAtmosphericPressure.EditValue = 101.325
+        Me.seditSpecifiedAtmosphericPressure.EditValue = Convert.ToDouble(Me.rgAtmosphericPressure.EditValue)
         Me.seditGasSpecificGravity.EditValue = 0.7 'Gas Specific Gravity
         Me.seditAverageJointLength.EditValue = 9.5 'Average Joint Length
         Me.seditWellheadTemperature.EditValue = 0.0 'Mean Annual Temperature
