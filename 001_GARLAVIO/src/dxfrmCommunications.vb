@@ -772,7 +772,7 @@ Public Class dxfrmCommunications
 
     Private Sub sbtnSmartShotWizard_Click(sender As Object, e As EventArgs) Handles sbtnSmartShotWizard.Click
 
-        On Error Resume Next
+        Try
 
         Dim StartTimeForm As dxfrmGetWizardStartTime = New dxfrmGetWizardStartTime(SerialPort1)
         Dim StartTimeDlgResult As Windows.Forms.DialogResult = StartTimeForm.ShowDialog(Me)
@@ -811,6 +811,10 @@ Public Class dxfrmCommunications
         GC.Collect()
 
         Me.BringToFront()
+
+        Catch ex As Exception
+            XtraMessageBox.Show(ex.ToString, "Error Occurred!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End Try
 
     End Sub
 
