@@ -610,7 +610,7 @@ Public Class dxfrmCurveFit
         ev.Graphics.DrawString(txt, Me.Font, Brushes.Blue, New Rectangle(ev.MarginBounds.Left, CType(ev.MarginBounds.Top - headerSize.Height * 4, Integer), ev.MarginBounds.Width, CType(headerSize.Height, Integer)), strFormat)
 
 
-        ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  hh:mm:ss}", StartDateTime), Me.Font, Brushes.Black, New Rectangle(ev.MarginBounds.Left, CType(ev.MarginBounds.Top - headerSize.Height * 2, Integer), ev.MarginBounds.Width, CType(headerSize.Height, Integer)), strFormat)
+        ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  HH:mm:ss}", StartDateTime), Me.Font, Brushes.Black, New Rectangle(ev.MarginBounds.Left, CType(ev.MarginBounds.Top - headerSize.Height * 2, Integer), ev.MarginBounds.Width, CType(headerSize.Height, Integer)), strFormat)
         strFormat.Alignment = StringAlignment.Center
 
         If ceditUseSmoothedValues.Checked Then
