@@ -93,10 +93,12 @@ Public Class dxfrmEraseColumnContents
                     ceditEventBasedCount.Checked = True
                     ceditEventBasedCount.Properties.ReadOnly = True
                 Else
-                    ' EVENT-BASED COUNT is also locked by START OF DATA and FLUID KICK, so it is
-                    ' unlocked only when both are clear.
+                    ' EVENT-BASED COUNT is also locked by the other event box, START OF DATA and
+                    ' FLUID KICK, so it is unlocked only when all of them are clear.
                     If ceditFluidKick.Checked = False And _
-                        ceditStartOfData.Checked = False Then
+                        ceditStartOfData.Checked = False And _
+                        ceditEventLocation.Checked = False And _
+                        ceditEventJointCount.Checked = False Then
                         ceditEventBasedCount.Properties.ReadOnly = False
                     End If
                 End If
@@ -126,7 +128,10 @@ Public Class dxfrmEraseColumnContents
                         ceditAcousticVelocityCount.Properties.ReadOnly = False
                         ceditManuallyEnteredCount.Properties.ReadOnly = False
                         ceditPeakBasedCount.Properties.ReadOnly = False
-                        ceditEventBasedCount.Properties.ReadOnly = False
+                        If ceditEventLocation.Checked = False And _
+                            ceditEventJointCount.Checked = False Then
+                            ceditEventBasedCount.Properties.ReadOnly = False
+                        End If
                         ceditADDCount.Properties.ReadOnly = False
 
                         ' FIXED CALLIPER COUNT is also locked by either TEN COLLAR SPACING box.
