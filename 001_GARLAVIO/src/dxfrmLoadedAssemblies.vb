@@ -73,7 +73,7 @@ Public Class dxfrmLoadedAssemblies
 
             data.Rows.Add(strFileName, _
                                My.Application.Info.LoadedAssemblies.Item(i).FullName.Split(New Char() {" "c})(1).Split(New Char() {"="c})(1).Split(New Char() {","c})(0), _
-                               strFormatted, _
+                               If(strFormatted = "", DBNull.Value, CObj(strFormatted)), _
                                My.Application.Info.LoadedAssemblies.Item(i).GlobalAssemblyCache, _
                                strCreated, _
                                strLastModified, _
