@@ -678,7 +678,7 @@ Public Class dxfrmPressureSmoothing
                CType(ev.MarginBounds.Top - (SizeF.Height * 4), Integer), _
             ev.MarginBounds.Width, CType((SizeF.Height), Integer)), StringFmt)
 
-        ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  hh:mm:ss}", StartDateTime), _
+        ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  HH:mm:ss}", StartDateTime), _
             Me.Font, _
             Brushes.Black, _
             New Rectangle(ev.MarginBounds.Left, _
@@ -765,6 +765,7 @@ Public Class dxfrmPressureSmoothing
         ' Import.
         cfxGraph.Export(FileFormat.NativeBinary, r)
         r.Position = 0
+        If m_chart IsNot Nothing Then m_chart.Dispose()
         m_chart = New ChartFX.WinForms.Chart
         m_chart.Import(FileFormat.NativeBinary, r)
 
