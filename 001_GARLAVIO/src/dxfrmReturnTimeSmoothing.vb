@@ -520,7 +520,7 @@ Public Class dxfrmReturnTimeSmoothing
     ' The heading lines are drawn above the top margin, at four and two text heights.
     ev.Graphics.DrawString(st, Me.Font, Drawing.Brushes.Blue, New Drawing.Rectangle(ev.MarginBounds.Left, CInt(ev.MarginBounds.Top - pagenumSize.Height * 4.0F), ev.MarginBounds.Width, CInt(pagenumSize.Height)), sf)
 
-    ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  hh:mm:ss}", StartDateTime), Me.Font, Drawing.Brushes.Black, New Drawing.Rectangle(ev.MarginBounds.Left, CInt(ev.MarginBounds.Top - pagenumSize.Height * 2.0F), ev.MarginBounds.Width, CInt(pagenumSize.Height)), sf)
+    ev.Graphics.DrawString(String.Format("Start Date-Time:  {0:yyyy-MMM-dd  HH:mm:ss}", StartDateTime), Me.Font, Drawing.Brushes.Black, New Drawing.Rectangle(ev.MarginBounds.Left, CInt(ev.MarginBounds.Top - pagenumSize.Height * 2.0F), ev.MarginBounds.Width, CInt(pagenumSize.Height)), sf)
 
 
     sf.Alignment = Drawing.StringAlignment.Center
@@ -618,6 +618,7 @@ Public Class dxfrmReturnTimeSmoothing
     ReportGraph.ShowPreviewDialog()
     ReportGraph.Dispose()
     m_Document.Dispose()
+    m_chart.Dispose()
     GC.Collect()
 
   End Sub
