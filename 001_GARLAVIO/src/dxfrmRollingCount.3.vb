@@ -40,6 +40,7 @@ Partial Public Class dxfrmRollingCount
         Dim siger As New System.IO.MemoryStream
         cfxStripChart.Export(ChartFX.WinForms.FileFormat.Binary, siger)
         siger.Position = 0
+        If m_chart IsNot Nothing Then m_chart.Dispose()
         m_chart = New ChartFX.WinForms.Chart
         m_chart.Import(ChartFX.WinForms.FileFormat.Binary, siger)
 
@@ -119,9 +120,9 @@ Partial Public Class dxfrmRollingCount
             m_chart.AxisX.GetScrollView(xminval, xmaxval)
             m_chart.AxisY.GetScrollView(ystart, yend)
 
-            ' This is the number of strips to print. With a 3.5 s axis and 1 s strips it gives
-            ' Ceiling(3.5) - 1 = 3 strips, starting at 0, 1 and 2 s.
-            m_colCount = Convert.ToInt32(Math.Ceiling((xmax - xmin) / m_SecondsPerStrip)) - 1
+            ' This is the number of strips to print. With a 3.5 s axis, 0.5 s overlap and 1 s strips
+            ' it gives Ceiling(3.5 - 0.5) = 3 strips, starting at 0, 1 and 2 s.
+            m_colCount = Convert.ToInt32(Math.Ceiling(Math.Round((xmax - xmin - m_StripOverlap) / m_SecondsPerStrip, 6)))
             m_col = 0
 
             Dim yLow, yHigh As Double
