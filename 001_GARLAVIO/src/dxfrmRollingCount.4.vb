@@ -585,7 +585,7 @@ Partial Public Class dxfrmRollingCount
                 Dim dblUnitMaxVelocity As Double = (100.0 + sngAverageVelocityVariancePercent) / 100.0 * _
                                     dblAverageAcousticVelocity
 
-                If blnVelocityTolerancesEnforced = True Then
+                If blnEnforceAverageVelocity = True Then
                     If dblIntervalNumCollars < dblUnitMinVelocity Or _
                             dblIntervalNumCollars > dblUnitMaxVelocity Then
                         ' We have failed
