@@ -266,6 +266,7 @@ Public Class dxfrmS2SWiz
           My.Settings.SmartShot_Wiz_Speech_Recognizer_Culture_Name = CultureName
           My.Settings.SmartShot_Wiz_Speech_Recognizer_Culture_NativeName = CultureNativeName
           My.Settings.Save()
+          If reco IsNot Nothing Then reco.Dispose()
           reco = New System.Speech.Recognition.SpeechRecognitionEngine(ri)
           Exit For
         End If
