@@ -65,6 +65,10 @@ Public Class dxfrmSelectPortBaudRate
     End Sub
 
     Private Sub sbtnTest_Click(sender As System.Object, e As System.EventArgs) Handles sbtnTest.Click
+        If lbcBaudRates.SelectedIndex < 0 Then
+            XtraMessageBox.Show("Please select a Baud Rate setting.", "No Baud Rate selected", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         ' The test runs on the UI thread, so the form is disabled until it returns.
         Me.Enabled = False
         InitializeCommPort(SerialPort1, lbcPorts.Items(lbcPorts.SelectedIndex), lbcBaudRates.Items(lbcBaudRates.SelectedIndex))
