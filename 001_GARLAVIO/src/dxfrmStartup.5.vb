@@ -58,14 +58,12 @@ Partial Class dxfrmStartup
             ' A download into the folder already shown only needs a refresh. A different folder is
             ' saved first and only then becomes current.
             If Me.lcCurrentFolderPath.Text <> strCurrentFolderPath Then
-                If My.Settings.UpdateSELECTED_Before_Folder_Change Then
-                    'make sure to have "SELECTED" state saved before changing
-                    If UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = True Then
-                        Me.lcCurrentFolderPath.Text = strCurrentFolderPath
+                'make sure to have "SELECTED" state saved before changing, if the system is set up this way
+                If (Not My.Settings.UpdateSELECTED_Before_Folder_Change) OrElse UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = True Then
+                    Me.lcCurrentFolderPath.Text = strCurrentFolderPath
 
-                        RefreshFileList(Me, data, GridControl1, MRU)
-                        CalculateDeltaTimes()
-                    End If
+                    RefreshFileList(Me, data, GridControl1, MRU)
+                    CalculateDeltaTimes()
                 End If
             Else
                 'refresh current folder contents if current folder is same as old folder
