@@ -230,8 +230,8 @@ Partial Public Class dxfrmStartup
             Dim PressureSumTotal As Double = 0
             Dim PressureAverage As Double = 0
             Dim PressureDipValue As Double = 0
-            ' If no row is lower than the row before it, the dip minimum and maximum keep these
-            ' start values and are printed as they are. The rise values behave the same way.
+            ' If no row is lower than the row before it, the dip minimum and maximum are set to
+            ' zero after the loop. The rise values keep their start values in that case.
             Dim PressureDipValueMinimum As Double = 100000
             Dim PressureDipValueMaximum As Double = -100000
             Dim PressureDipValueSumTotal As Double = 0
@@ -290,6 +290,8 @@ Partial Public Class dxfrmStartup
                 PressureDipValueAverage = PressureDipValueSumTotal / IntPressureDipCount
             Else
                 PressureDipValueAverage = 0
+                PressureDipValueMinimum = 0
+                PressureDipValueMaximum = 0
             End If
             If PressureRiseValueSumTotal > 0 Then
                 PressureRiseValueAverage = PressureRiseValueSumTotal / IntPressureRiseCount
