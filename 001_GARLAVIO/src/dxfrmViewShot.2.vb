@@ -205,7 +205,7 @@ Partial Public Class dxfrmViewShot
                                 lngMaxLocation = m
                                 dblMaxValue = SignalTrace.DataPoints(lngMaxLocation)
 
-                                For i = m - 1 To n + 1 Step -1
+                                For i = m - 1 To n Step -1
                                     If SignalTrace.DataPoints(i) > dblMaxValue Then
                                         lngMaxLocation = i
                                         dblMaxValue = SignalTrace.DataPoints(i)
