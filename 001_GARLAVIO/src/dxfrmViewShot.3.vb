@@ -215,6 +215,7 @@ Partial Public Class dxfrmViewShot
         GARLAVIOBlankReport.ShowPreviewDialog()
         GARLAVIOBlankReport.Dispose()
         m_Document.Dispose()
+        m_chart.Dispose()
         GC.Collect()
 
     End Sub
