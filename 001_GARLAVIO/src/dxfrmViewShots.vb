@@ -92,12 +92,19 @@ Partial Public Class dxfrmViewShot
         pf.Refresh()
         ' Lets the progress form repaint before the long signal preparation.
         Application.DoEvents()
-        ' On failure the method returns without plotting and without showing strMessage.
+        ' On failure the method shows strMessage and returns without plotting.
         If Not modViewSignals.GetAcousticSignal(DataSamples, _
                                            Me.ShotSampleRate, _
                                            Me.SignalTrace, _
                                            strMessage, _
                                            pf) Then
+            pf.lcProgressMessage.Text = strMessage
+            pf.Refresh()
+            DevExpress.XtraEditors.XtraMessageBox.Show( _
+                    strMessage, _
+                    "An error occurred!", _
+                    MessageBoxButtons.OK, _
+                    MessageBoxIcon.Exclamation)
             Exit Sub
 
 
