@@ -57,6 +57,9 @@ Partial Public Class dxfrmWiz_PerformRollingCount
         cfxStripChart.Export(ChartFX.WinForms.FileFormat.Binary, mStream)
         mStream.Position = 0
 
+        If m_chart IsNot Nothing Then
+            m_chart.Dispose()
+        End If
         m_chart = New ChartFX.WinForms.Chart
         m_chart.Import(ChartFX.WinForms.FileFormat.Binary, mStream)
         m_chart.Border = New ChartFX.WinForms.Adornments.ImageBorder(CType(10, ImageBorderType), Color.Transparent)
