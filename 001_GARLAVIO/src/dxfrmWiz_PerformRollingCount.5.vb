@@ -644,7 +644,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                 sngLimitAverageSpeed_MinAbsoluteLimit = (100 - sngAlternateAverageAcousticVelocityVariancePercentage) / 100 * dblAverageHits
                 sngLimitAverageSpeed_MaxAbsoluteLimit = (100 + sngAlternateAverageAcousticVelocityVariancePercentage) / 100 * dblAverageHits
 
-                If blnAlternateEnforceAbsoluteAcousticVelocityLimits AndAlso (sngLimitAverageSpeed_AverageLimitLowerBounds < sngLimitAverageSpeed_MinAbsoluteLimit Or sngLimitAverageSpeed_AverageLimitLowerBounds > sngLimitAverageSpeed_MaxAbsoluteLimit) Then
+                If sngLimitAverageSpeed_AverageLimitLowerBounds < sngLimitAverageSpeed_MinAbsoluteLimit Or sngLimitAverageSpeed_AverageLimitLowerBounds > sngLimitAverageSpeed_MaxAbsoluteLimit Then
                     '  Failed to find a VALID set of spacing collars and acoustic velocity.  Default to the most widly space successful set.
                     RemoveAllSpacings()
                     blnBaseSpacingFound = False
