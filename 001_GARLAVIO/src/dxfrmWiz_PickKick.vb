@@ -61,8 +61,8 @@ Public Class dxfrmWiz_PickKick
         pf.Refresh()
         Application.DoEvents()
 
-        ' When GetAcousticSignal returns False, the method returns with no message and strErr is
-        ' not shown.
+        ' When GetAcousticSignal returns False, strErr is shown and the method returns without
+        ' plotting.
         If modViewSignals.GetAcousticSignal(DataSamples, ShotSampleRate, SignalTrace, strErr, pf) Then
 
             pf.lcProgressMessage.Text = String.Format("Plotting charts...")
@@ -103,6 +103,9 @@ Public Class dxfrmWiz_PickKick
                 XtraMessageBox.Show("Unable to show shot signal!", "An error occurred!" _
                                     , MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
+        Else
+            XtraMessageBox.Show(strErr, "An error occurred!" _
+                                , MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
@@ -807,6 +810,7 @@ Public Class dxfrmWiz_PickKick
         mstream.Position = 0
         m_chart = New ChartFX.WinForms.Chart
         m_chart.Import(ChartFX.WinForms.FileFormat.Binary, mstream)
+        mstream.Dispose()
 
         ' thin-down borders and make it completely transparent
         m_chart.Border = New ChartFX.WinForms.Adornments.ImageBorder(ChartFX.WinForms.Adornments.ImageBorderType.Button, Color.Transparent)
@@ -859,6 +863,7 @@ Public Class dxfrmWiz_PickKick
         ' clean up
         rpt.Dispose()
         m_Document.Dispose()
+        m_chart.Dispose()
         GC.Collect()
 
     End Sub
@@ -893,7 +898,7 @@ Public Class dxfrmWiz_PickKick
             m_chart.AxisY.GetScrollView(zMinY, zMaxY)
 
             ' Number of columns and rows in the grids.
-            m_colCount = Convert.ToInt32(Math.Ceiling((maxValue - minValue) / m_SecondsPerStrip)) - 1
+            m_colCount = Convert.ToInt32(Math.Ceiling(Math.Round((maxValue - minValue - m_StripOverlap) / m_SecondsPerStrip, 6)))
             m_col = 0
 
             Dim minValueX As Double = m_chart.AxisY.Min
