@@ -219,7 +219,7 @@ Public Class dxfrmWiz_PickStart
         'If markers are on the same location then the number of collars is invalid.
         If Me.SignalTrace.StartTenCollarSpacing <> Me.SignalTrace.EndTenCollarSpacing Then
             'New fixed collar counts.
-            Me.SignalTrace.FixedCalliperCount = (Me.SignalTrace.FluidKick - Me.SignalTrace.DataStart) / Math.Abs(Me.SignalTrace.EndTenCollarSpacing - Me.SignalTrace.StartTenCollarSpacing) * 10
+            Me.SignalTrace.FixedCalliperCount = Math.Round((Me.SignalTrace.FluidKick - Me.SignalTrace.DataStart) / Math.Abs(Me.SignalTrace.EndTenCollarSpacing - Me.SignalTrace.StartTenCollarSpacing) * 10, 3)
         End If
 
         ' The strip chart's first axis section is moved to the ten-collar span. The designer's 2.5
@@ -520,7 +520,7 @@ Public Class dxfrmWiz_PickStart
                         pf.lcProgressMessage.Text = String.Format("Re-plotting charts...")
                         Application.DoEvents()
                         ' Convert.ToDateTime throws if strShotDateTime is empty or unparseable.
-                        If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "", Me.ShotSampleRate) Then
+                        If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "S2S Gauge Pressure = " & strPressure, Me.ShotSampleRate) Then
                             Call UpdateMarkersLabels()
                             'Restore old scale left and right boundaries.
                             Call Me.cfxStripChart.AxisX.SetScrollView(ScrollPositionLeft, ScrollPositionRight)
@@ -624,7 +624,7 @@ Public Class dxfrmWiz_PickStart
 
                     pf.lcProgressMessage.Text = String.Format("Re-plotting charts...")
                     Application.DoEvents()
-                    If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "", Me.ShotSampleRate) Then
+                    If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "S2S Gauge Pressure = " & strPressure, Me.ShotSampleRate) Then
                         Call UpdateMarkersLabels()
                         'Restore old scale left and right boundaries.
                         Call Me.cfxStripChart.AxisX.SetScrollView(ScrollPositionLeft_Orig, ScrollPositionRight_Orig)
@@ -949,7 +949,7 @@ Public Class dxfrmWiz_PickStart
 
                 pf.lcProgressMessage.Text = String.Format("Re-plotting charts...")
                 Application.DoEvents()
-                If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "", Me.ShotSampleRate) Then
+                If PlotFullChart(Me.cfxFull, Me.SignalTrace, Me.strWellName, Me.strUWI, "", Me.ShotSampleRate) And PlotStripChart(Me.cfxStripChart, Me.SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(Me.strShotDateTime)), Me.strNotes, "S2S Gauge Pressure = " & strPressure, Me.ShotSampleRate) Then
                     Call UpdateMarkersLabels()
                     Call Me.cfxStripChart.AxisX.SetScrollView(ScrollPositionLeft, ScrollPositionRight)
                 Else
