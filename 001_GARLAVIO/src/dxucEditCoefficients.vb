@@ -281,7 +281,7 @@ ExitPoint:
 									' Only the part of the name after its first four characters is
 									' looked for, case-insensitively, inside DeviceNameS2S. Red
 									' means no match.
-									If InStr(My.Settings.DeviceNameS2S, LineFields(0).Trim.ToUpper.Substring(4), CompareMethod.Text) = 0 Then
+									If LineFields(0).Trim.Length < 4 OrElse InStr(My.Settings.DeviceNameS2S, LineFields(0).Trim.ToUpper.Substring(4), CompareMethod.Text) = 0 Then
 										lcDeviceName.BackColor = Color.Red
 									Else
 										lcDeviceName.BackColor = Color.Lime
@@ -458,47 +458,47 @@ ExitPoint:
 				XtraMessageBox.Show(nMessage, "Error Occurred!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 				Exit Sub
 			Else
-				tedit_a0.Text = .a0.ToString
-				tedit_a1.Text = .a1.ToString
-				tedit_a2.Text = .a2.ToString
-				tedit_a3.Text = .a3.ToString
-				tedit_a4.Text = .a4.ToString
+				tedit_a0.Text = .a0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_a1.Text = .a1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_a2.Text = .a2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_a3.Text = .a3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_a4.Text = .a4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_b0.Text = .b0.ToString
-				tedit_b1.Text = .b1.ToString
-				tedit_b2.Text = .b2.ToString
-				tedit_b3.Text = .b3.ToString
-				tedit_b4.Text = .b4.ToString
+				tedit_b0.Text = .b0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_b1.Text = .b1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_b2.Text = .b2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_b3.Text = .b3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_b4.Text = .b4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_c0.Text = .c0.ToString
-				tedit_c1.Text = .c1.ToString
-				tedit_c2.Text = .c2.ToString
-				tedit_c3.Text = .c3.ToString
-				tedit_c4.Text = .c4.ToString
+				tedit_c0.Text = .c0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_c1.Text = .c1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_c2.Text = .c2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_c3.Text = .c3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_c4.Text = .c4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_d0.Text = .d0.ToString
-				tedit_d1.Text = .d1.ToString
-				tedit_d2.Text = .d2.ToString
-				tedit_d3.Text = .d3.ToString
-				tedit_d4.Text = .d4.ToString
+				tedit_d0.Text = .d0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_d1.Text = .d1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_d2.Text = .d2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_d3.Text = .d3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_d4.Text = .d4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_e0.Text = .e0.ToString
-				tedit_e1.Text = .e1.ToString
-				tedit_e2.Text = .e2.ToString
-				tedit_e3.Text = .e3.ToString
-				tedit_e4.Text = .e4.ToString
+				tedit_e0.Text = .e0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_e1.Text = .e1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_e2.Text = .e2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_e3.Text = .e3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_e4.Text = .e4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_f0.Text = .f0.ToString
-				tedit_f1.Text = .f1.ToString
-				tedit_f2.Text = .f2.ToString
-				tedit_f3.Text = .f3.ToString
-				tedit_f4.Text = .f4.ToString
+				tedit_f0.Text = .f0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_f1.Text = .f1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_f2.Text = .f2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_f3.Text = .f3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_f4.Text = .f4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
-				tedit_t0.Text = .t0.ToString
-				tedit_t1.Text = .t1.ToString
-				tedit_t2.Text = .t2.ToString
-				tedit_t3.Text = .t3.ToString
-				tedit_t4.Text = .t4.ToString
+				tedit_t0.Text = .t0.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_t1.Text = .t1.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_t2.Text = .t2.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_t3.Text = .t3.ToString(System.Globalization.CultureInfo.InvariantCulture)
+				tedit_t4.Text = .t4.ToString(System.Globalization.CultureInfo.InvariantCulture)
 
 				DateEditCalibrationDate.EditValue = .CalibrationDate
 				lcDeviceName.Text = "(connected S2S device)"
