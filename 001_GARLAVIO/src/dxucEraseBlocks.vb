@@ -181,8 +181,8 @@ Public Class dxucEraseBlocks
         Dim RespDID As UShort
         Dim RespID As UShort
         Dim ErrMessage As String = ""
-        ' Lines are handled last to first, so removing a row does not shift the position of rows
-        ' still to come that sit above it.
+        ' Lines are handled last to first. An erased block's row is found by its BLOCK ID, so
+        ' removing it does not depend on the row handle in the line.
         For I = BlocksToErase.Length - 1 To 0 Step -1
             Dim SplitArray() As String
             SplitArray = Split(BlocksToErase(I), ",")
@@ -210,7 +210,10 @@ Public Class dxucEraseBlocks
                         XtraMessageBox.Show(String.Format("Unable to De-Allocate Block {0:###,##0}!", Block), "Erase Failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Else
                         'Remove the erased block!
-                        data.Rows.RemoveAt(Row)
+                        For Each erasedRow As DataRow In data.Select(String.Format("[BLOCK ID] = {0}", Block))
+                            data.Rows.Remove(erasedRow)
+                            Exit For
+                        Next
                         ' Progress and the abort check run only after a successful erase. A
                         ' failure shows a message and moves on to the next line.
                         myProgress.lcProgressMessage.Text = String.Format("Erasing (de-allocating) block(s)...block {0:###,##0} of {1:###,##0}", BlocksToErase.Length - I, BlocksToErase.Length)
@@ -313,17 +316,23 @@ Public Class dxucEraseBlocks
         Dim currentCursor As Cursor = Cursor.Current
         Cursor.Current = Cursors.WaitCursor
         Me.FindForm().Refresh()
-        Dim link As DevExpress.XtraGrid.Export.BaseExportLink = GridView1.CreateExportLink(provider)
-        TryCast(link, DevExpress.XtraGrid.Export.GridViewExportLink).ExpandAll = False
-        AddHandler link.Progress, AddressOf Export_Progress
-        ' Raw cell values are exported rather than their displayed text.
-        link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        ' The provider is disposed before OpenFile is offered, so the export is finished by then.
-        provider.Dispose()
-        ' The handler is removed so repeated exports do not attach it more than once.
-        RemoveHandler link.Progress, AddressOf Export_Progress
-        Cursor.Current = currentCursor
+        Dim link As DevExpress.XtraGrid.Export.BaseExportLink = Nothing
+        Try
+            link = GridView1.CreateExportLink(provider)
+            TryCast(link, DevExpress.XtraGrid.Export.GridViewExportLink).ExpandAll = False
+            AddHandler link.Progress, AddressOf Export_Progress
+            ' Raw cell values are exported rather than their displayed text.
+            link.ExportCellsAsDisplayText = False
+            link.ExportTo(True)
+        Finally
+            ' The provider is disposed before OpenFile is offered, so the export is finished by then.
+            provider.Dispose()
+            ' The handler is removed so repeated exports do not attach it more than once.
+            If link IsNot Nothing Then
+                RemoveHandler link.Progress, AddressOf Export_Progress
+            End If
+            Cursor.Current = currentCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, _
