@@ -301,8 +301,7 @@ Public Class dxucEraseSchedules
         Dim ReceivedLoader As UInt16
         Dim strProblem As String = ""
 
-        ' Walks the lines from last to first. If the handles were listed in ascending order,
-        ' removing a row then leaves the index of every row still to be processed unchanged.
+        ' Walks the lines from last to first.
         For Counter = CShort(SelectedRows.Length - 1) To 0 Step -1
 
             With Split(SelectedRows(Counter), ",")
@@ -342,9 +341,10 @@ Public Class dxucEraseSchedules
                                                               uint16BlockID), "Erase Failed!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Else
                             ' The row is removed only after the device has confirmed the free. The
-                            ' index is the grid row handle recorded by GetSelectedRows, used
-                            ' directly as a position in data.Rows.
-                            data.Rows.RemoveAt(intRowIndex)
+                            ' row is found by its BLOCK ID, not by the recorded grid row handle.
+                            For Each matchRow As DataRow In data.Select(String.Format("[BLOCK ID] = {0}", uint16BlockID))
+                                data.Rows.Remove(matchRow)
+                            Next
                             fProgress.lcProgressMessage.Text = _
                                 String.Format("Erasing (de-allocating) block(s)...block {0:###,##0} of {1:###,##0}", _
                                               SelectedRows.Length - Counter, SelectedRows.Length)
