@@ -104,7 +104,7 @@ Public Class dxucFindAcousticShots
                 .Reset()
                 .Start()
                 GridControl1.BeginInit()
-                For rec As Int16 = 0 To mem.Length - 1
+                For rec As Integer = 0 To mem.Length - 1
                     sh = ReadAcousticShotHeader(mem(rec).Value, ConnectedSerialPort)
                     ' Only headers that read successfully and are both allocated and completed
                     ' become rows. Others still count toward progress.
