@@ -107,6 +107,7 @@ Public Class dxucFindBlocks
 
             GridControl1.BeginInit()
 
+            Try
             ' Go through the blocks list
             For i = 0 To objHandle.Length - 1
 
@@ -130,6 +131,7 @@ Public Class dxucFindBlocks
 
             Next i
 
+            Finally
             thisWatch.Stop()
 
             GridControl1.EndInit()
@@ -141,6 +143,7 @@ Public Class dxucFindBlocks
             System.GC.Collect()
 
             Me.fMainForm.Visible = True
+            End Try
         End If
 
     End Sub
@@ -203,17 +206,20 @@ Public Class dxucFindBlocks
         Dim currentCursor As Cursor = Cursor.Current
         Cursor.Current = Cursors.WaitCursor
         Me.FindForm().Refresh()
+        Try
         Dim link As DevExpress.XtraGrid.Export.BaseExportLink = GridView1.CreateExportLink(provider)
         TryCast(link, DevExpress.XtraGrid.Export.GridViewExportLink).ExpandAll = False
         AddHandler link.Progress, AddressOf Export_Progress
         ' False exports the underlying typed values rather than the grid's display text.
         link.ExportCellsAsDisplayText = False
         link.ExportTo(True)
+        RemoveHandler link.Progress, AddressOf Export_Progress
+        Finally
         ' The provider is disposed before OpenFile runs, so the file is written out before it is
         ' opened.
         provider.Dispose()
-        RemoveHandler link.Progress, AddressOf Export_Progress
         Cursor.Current = currentCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Export.ProgressEventArgs)
