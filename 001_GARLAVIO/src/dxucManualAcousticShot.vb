@@ -293,6 +293,8 @@ Public Class dxucManualAcousticShot
                 XtraMessageBox.Show(String.Format("Shot data will be stored in Block {0:###,##0}", ManualShotResponse.Block.Value), "Manual Acoustic Shot", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
             Me.fMainForm.Visible = True
+        Else
+            XtraMessageBox.Show(strErrorMessage, "Manual Shot Failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
 
     End Sub
@@ -360,7 +362,7 @@ Public Class dxucManualAcousticShot
             fProgress.lcSubMessage.Text = String.Format("Elapsed time: {0:###,##0} second(s)", RunTime.ElapsedMilliseconds \ 1000)
             fProgress.Refresh()
             If SaveFileAsNRT(CoefHeader, DPHeader, strFilePathName, DownloadBlockID, strErrorMessage, fProgress, RunTime, i, Me.fMainForm, ConnectedSerialPort, True, True) Then
-                fProgress.lcProgressMessage.Text = String.Format("Saved Acoustic Shot, as .NRT file, from Block {0:###,##0} ({1:###,##0} of {0:###,##0})...", DownloadBlockID, 1, 1)
+                fProgress.lcProgressMessage.Text = String.Format("Saved Acoustic Shot, as .NRT file, from Block {0:###,##0} ({1:###,##0} of {2:###,##0})...", DownloadBlockID, 1, 1)
                 fProgress.lcSubMessage.Text = String.Format("Elapsed time: {0:###,##0} second(s)", RunTime.ElapsedMilliseconds \ 1000)
                 fProgress.pbcShowProgress.Position = 1
                 fProgress.Refresh()
@@ -475,10 +477,10 @@ Public Class dxucManualAcousticShot
         End With
 
         While fManualShotDelay.boolAbort = False And RunTime.ElapsedMilliseconds <= ShotDelaySeconds * 1000
-            ' The remaining time rounds up in whole seconds. With a 5 s delay it shows 5 at 0 ms,
-            ' 4 from 1 to 1000 ms, and so on down to 1. It reaches 0 after 4001 ms and exits
+            ' The remaining time counts down in whole seconds. With a 5 s delay it shows 5 from 0 to
+            ' 999 ms, 4 from 1000 to 1999 ms, and so on down to 1. It reaches 0 at 5000 ms and exits
             ' without a cue for 0.
-            DelaySeconds = ShotDelaySeconds - System.Math.Ceiling(RunTime.ElapsedMilliseconds / 1000)
+            DelaySeconds = ShotDelaySeconds - System.Math.Floor(RunTime.ElapsedMilliseconds / 1000)
             If DelaySeconds <= 0 Then Exit While
 
             If DelaySeconds <> PreviousSecondsValue Then
