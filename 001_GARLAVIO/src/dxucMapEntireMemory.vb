@@ -106,8 +106,10 @@ Public Class dxucMapEntireMemory
 
         For i = 0 To My.Settings.TotalDeviceBlocks - 1
 
+            Err.Clear()
             thisBlockAddress = ReadBlockHeader(i, ConnectedSerialPort)
 
+            If Err.Number = 0 Then
             Select Case thisBlockAddress.DataType
                 Case modPackets.FFSDataType_Type.ACOUSTIC_SHOT
                     typeShot = typeShot + 1
@@ -130,6 +132,7 @@ Public Class dxucMapEntireMemory
             ' Values must be in the same order as the columns created in InitData.
             Me.data.Rows.Add(New Object() {thisBlockAddress.ID, thisBlockAddress.DataType.ToString(), thisBlockAddress.Sent, _
                                            thisBlockAddress.Allocated, thisBlockAddress.Completed})
+            End If
 
             ' Example: block 1234 shows as "1,234".
             thisProgressForm.lcProgressMessage.Text = String.Format("Mapping Entire Memory...block {0:###,##0} of {1:###,##0}", i + 1, My.Settings.TotalDeviceBlocks)
@@ -141,8 +144,8 @@ Public Class dxucMapEntireMemory
             ' Lets the progress form's Abort button click be handled between block reads.
             Application.DoEvents()
 
-            ' Abort is checked after the row is added, so the block just read is always in the
-            ' table.
+            ' Abort is checked after the row is added, so a block just read successfully is always
+            ' in the table.
             If thisProgressForm.boolAbort Then Exit For
 
         Next
@@ -313,13 +316,16 @@ Public Class dxucMapEntireMemory
         ' Cells are exported as their underlying values, so the booleans and IDs keep their types
         ' instead of becoming text.
         link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        ' The provider is disposed before OpenFile runs, so the file is complete when it is handed
-        ' to the shell.
-        provider.Dispose()
+        Try
+            link.ExportTo(True)
+        Finally
+            ' The provider is disposed before OpenFile runs, so the file is complete when it is handed
+            ' to the shell.
+            provider.Dispose()
 
-        RemoveHandler link.Progress, AddressOf Export_Progress
-        Cursor.Current = prevCursor
+            RemoveHandler link.Progress, AddressOf Export_Progress
+            Cursor.Current = prevCursor
+        End Try
     End Sub
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Export.ProgressEventArgs)
         ' Only the Link phase moves the bar. Other phases leave it where it is.
