@@ -106,12 +106,12 @@ Public Class dxucPersonalizeDevice
         ' 122, element count at 250. Changing any width shifts every later offset, and the reader
         ' must match.
         System.BitConverter.GetBytes(dpInfo.InfoSaveVersion).CopyTo(PersonalizationBlock, BufferIndex)
-        ' The widths count characters, so a slot is filled exactly only when every character
-        ' encodes to one byte. The editor MaxLength values (116, 128, 100) keep the text within
-        ' these widths.
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.DeviceDescription.PadRight(116, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 2)
+        ' The widths count bytes; each text is encoded, then padded with spaces or cut to fit its
+        ' slot. The editor MaxLength values (116, 128, 100) count characters, so only text with
+        ' multi-byte characters can be cut.
+        FixedWidthBytes(dpInfo.DeviceDescription, 116).CopyTo(PersonalizationBlock, BufferIndex + 2)
         System.BitConverter.GetBytes(dpInfo.PurchaseLeaseDateValue).CopyTo(PersonalizationBlock, BufferIndex + 2 + 116)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.DeviceNotes.PadRight(128, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 2 + 116 + 4)
+        FixedWidthBytes(dpInfo.DeviceNotes, 128).CopyTo(PersonalizationBlock, BufferIndex + 2 + 116 + 4)
         System.BitConverter.GetBytes(dpInfo.TotalDiscreteElements).CopyTo(PersonalizationBlock, BufferIndex + 2 + 116 + 4 + 128)
 
         ' Elements start right after the 252-byte header, whatever the last header write left in
@@ -121,72 +121,72 @@ Public Class dxucPersonalizeDevice
         ' Each element is a 28-byte label followed by a 100-byte value. Labels longer than 28
         ' characters would overrun into the value.
         System.Text.Encoding.UTF8.GetBytes("COMPANY NAME".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.CompanyName.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.CompanyName, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("ADDRESS LINE 1".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.AddressLine1.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.AddressLine1, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("ADDRESS LINE 2".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.AddressLine2.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.AddressLine2, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("CITY".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.City.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.City, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("PROVINCE/STATE".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.ProvinceState.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.ProvinceState, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("COUNTRY".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.Country.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.Country, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("POSTAL/ZIP CODE".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.PostalZipCode.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.PostalZipCode, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("COMPANY TELEPHONE NUMBER(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.CompanyPhoneNumbers.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.CompanyPhoneNumbers, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("COMPANY FAX NUMBER(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.CompanyFaxNumbers.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.CompanyFaxNumbers, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("COMPANY E-MAIL ADDRESS(ES)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.CompanyEmailAddresses.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.CompanyEmailAddresses, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("COMPANY CONTACT(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.CompanyContacts.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.CompanyContacts, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("OPERATOR NAME(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.OperatorNames.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.OperatorNames, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         ' This label is exactly 28 characters, so it gets no padding.
         System.Text.Encoding.UTF8.GetBytes("OPERATOR TELEPHONE NUMBER(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.OperatorPhoneNumbers.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.OperatorPhoneNumbers, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("OPERATOR FAX NUMBER(S)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.OperatorFaxNumbers.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.OperatorFaxNumbers, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("OPERATOR E-MAIL ADDRESS(ES)".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.OperatorEmailAddresses.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.OperatorEmailAddresses, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("FIELD NAME".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.FieldName.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.FieldName, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
         BufferIndex = BufferIndex + 128
 
         System.Text.Encoding.UTF8.GetBytes("AREA NAME".PadRight(28, " "c)).CopyTo(PersonalizationBlock, BufferIndex)
-        System.Text.Encoding.UTF8.GetBytes(dpInfo.AreaName.PadRight(100, " "c)).CopyTo(PersonalizationBlock, BufferIndex + 28)
+        FixedWidthBytes(dpInfo.AreaName, 100).CopyTo(PersonalizationBlock, BufferIndex + 28)
 
         ' The block must be written before its header flag is set, and both must happen before
         ' older copies are erased.
@@ -213,6 +213,21 @@ Public Class dxucPersonalizeDevice
         End If
 
     End Sub
+
+    Private Function FixedWidthBytes(ByVal text As String, ByVal width As Integer) As Byte()
+        Dim slot(width - 1) As Byte
+        For i As Integer = 0 To width - 1
+            slot(i) = 32
+        Next
+        Dim encoded() As Byte = System.Text.Encoding.UTF8.GetBytes(text)
+        Dim count As Integer = Math.Min(encoded.Length, width)
+        ' A cut never falls inside a multi-byte character.
+        While count > 0 AndAlso count < encoded.Length AndAlso (encoded(count) And &HC0) = &H80
+            count -= 1
+        End While
+        Array.Copy(encoded, slot, count)
+        Return slot
+    End Function
 
     ''' <summary>
     ''' Frees every DEVICE_PERSONALIZATION block except NewBlockID. Returns False on the first block
