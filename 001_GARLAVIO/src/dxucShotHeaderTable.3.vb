@@ -220,12 +220,15 @@ Partial Public Class dxucShotHeaderTable
         TryCast(link, GridViewExportLink).ExpandAll = False
         AddHandler link.Progress, New ProgressEventHandler(AddressOf Export_Progress)
         link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        provider.Dispose()
-        ' VB removes the handler that has the same target and method, so a new delegate instance
-        ' here still removes the one added above.
-        RemoveHandler link.Progress, New ProgressEventHandler(AddressOf Export_Progress)
-        Cursor.Current = prevCursor
+        Try
+            link.ExportTo(True)
+        Finally
+            provider.Dispose()
+            ' VB removes the handler that has the same target and method, so a new delegate instance
+            ' here still removes the one added above.
+            RemoveHandler link.Progress, New ProgressEventHandler(AddressOf Export_Progress)
+            Cursor.Current = prevCursor
+        End Try
     End Sub
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As ProgressEventArgs)
         ' Only the Link phase moves the bar. Other export phases are ignored.
@@ -352,7 +355,7 @@ Partial Public Class dxucShotHeaderTable
         Dim shotHeader As ShotHeader_Type
         Dim byteFileContents() As Byte
         Dim SessionHeader As FFSHeader_Type
-        Dim usIndex As UShort
+        Dim usIndex As Integer
         Dim strShotData As String
         Dim watch As Stopwatch = sWatch
         Dim ticks1 As Long
@@ -486,8 +489,7 @@ Partial Public Class dxucShotHeaderTable
             ' "25.000".
             strShotData = strShotData & String.Format("Sample Rate, {0:0.000}", shotHeader.SampleRate / 1000) & vbCrLf
             strShotData = strShotData & String.Format("Shot start time: {0:ddd MMM  dd  hh:mm:ss yyyy}", shotHeader.Time.DateTime) & vbCrLf
-            ' The loop counter is UShort, so more than 65536 samples throws OverflowException. The
-            ' Catch below reports that as a failed save.
+            ' The loop counter is Integer, so it covers every index of the sample array.
             For usIndex = 0 To intShotSamples.Length - 1
                 strShotData = strShotData & intShotSamples.GetValue(usIndex).ToString & vbCrLf
             Next
