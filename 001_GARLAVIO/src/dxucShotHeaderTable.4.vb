@@ -58,8 +58,8 @@ Partial Public Class dxucShotHeaderTable
             Exit Sub
         End If
 
-        ' The main form is hidden for the whole erase run and made visible again only at the
-        ' normal end of this method.
+        ' The main form is hidden for the whole erase run and made visible again at the end of
+        ' this method or when an erase fails.
         fMainForm.Visible = False
 
         Dim ErrorMessage As String = ""
@@ -140,6 +140,7 @@ Partial Public Class dxucShotHeaderTable
                                 ProgressForm.Close()
                                 ProgressForm.Dispose()
                                 GC.Collect()
+                                fMainForm.Visible = True
                                 Exit Sub
                             End If
 
@@ -164,6 +165,7 @@ Partial Public Class dxucShotHeaderTable
                             ProgressForm.Close()
                             ProgressForm.Dispose()
                             GC.Collect()
+                            fMainForm.Visible = True
                             Exit Sub
                         End If
 
