@@ -560,7 +560,7 @@ ErrHandler:
                 Case 1
                     '0 to 1 hour, every 5 minutes
                     tmpSegment(i).StartTime.DateTime = strdt
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 1) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 60) Then
                         'schedule ends at least 1 hour from start time:
                         tmpSegment(i).Count = 12
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 5, tmpSegment(i).StartTime.DateTime)
@@ -574,7 +574,7 @@ ErrHandler:
                 Case 2
                     '1 to 15 hours, every 10 minutes
                     tmpSegment(i).StartTime.DateTime = DateAdd(DateInterval.Hour, 1, strdt)
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 15) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 900) Then
                         'schedule ends at least 15 hours from start time:
                         tmpSegment(i).Count = 84
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 10, tmpSegment(i).StartTime.DateTime)
@@ -588,7 +588,7 @@ ErrHandler:
                 Case 3
                     '15 to 24 hours, every 20 minutes
                     tmpSegment(i).StartTime.DateTime = DateAdd(DateInterval.Hour, 15, strdt)
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 24) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 1440) Then
                         'schedule ends at least 24 hours from start time:
                         tmpSegment(i).Count = 27
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 20, tmpSegment(i).StartTime.DateTime)
@@ -602,7 +602,7 @@ ErrHandler:
                 Case 4
                     '24 to 30 hours, every 30 minutes
                     tmpSegment(i).StartTime.DateTime = DateAdd(DateInterval.Hour, 24, strdt)
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 30) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 1800) Then
                         'schedule ends at least 30 hours from start time:
                         tmpSegment(i).Count = 12
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 30, tmpSegment(i).StartTime.DateTime)
@@ -616,7 +616,7 @@ ErrHandler:
                 Case 5
                     '30 to 38 hours, every 60 minutes
                     tmpSegment(i).StartTime.DateTime = DateAdd(DateInterval.Hour, 30, strdt)
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 38) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 2280) Then
                         'schedule ends at least 38 hours from start time:
                         tmpSegment(i).Count = 8
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 60, tmpSegment(i).StartTime.DateTime)
@@ -630,7 +630,7 @@ ErrHandler:
                 Case 6
                     '38 to 100 hours, every 120 minutes
                     tmpSegment(i).StartTime.DateTime = DateAdd(DateInterval.Hour, 38, strdt)
-                    If ((DateDiff(DateInterval.Hour, strdt, enddt)) > 100) Then
+                    If ((DateDiff(DateInterval.Minute, strdt, enddt)) > 6000) Then
                         'schedule ends at least 100 hours from start time:
                         tmpSegment(i).Count = 31
                         tmpSegment(i).EndTime.DateTime = DateAdd(DateInterval.Minute, (tmpSegment(i).Count - 1) * 120, tmpSegment(i).StartTime.DateTime)
@@ -891,7 +891,7 @@ ErrHandler:
 
             GridView1.FocusedRowHandle = GridView1.DataRowCount - 1
         End If
-        frmSegmentDetails.Close()
+        frmSegmentDetails.Dispose()
         frmSegmentDetails = Nothing
         GC.Collect()
     End Sub
@@ -1046,7 +1046,7 @@ ErrHandler:
             ' Focus lands on the inserted row, which now occupies the old handle.
             GridView1.FocusedRowHandle = FocusedRowHandle
         End If
-        frmSegmentDetails.Close()
+        frmSegmentDetails.Dispose()
         frmSegmentDetails = Nothing
         GC.Collect()
     End Sub
@@ -1166,13 +1166,13 @@ ErrHandler:
 
             GridView1.FocusedRowHandle = FocusedRowHandle
         End If
-        frmSegmentDetails.Close()
+        frmSegmentDetails.Dispose()
         frmSegmentDetails = Nothing
         GC.Collect()
     End Sub
     Private Sub sbtnSaveTemplate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sbtnSaveTemplate.Click
         Dim strTmp As String = DoesFolderExist("\Schedule Templates")
-        If Not (strTmp.EndsWith("\")) Then
+        If (strTmp.Length > 0) AndAlso Not (strTmp.EndsWith("\")) Then
             strTmp &= "\"
         End If
 
