@@ -393,6 +393,7 @@ Public Class dxucWiz_GetAudioFieldNotes
                     End If
                 Else
                     'fetch the results object from the event arguments
+                    Me.RecognizedWord = e.Result.Text
                     Select Case e.Result.Text
                         Case "ok", "okay", "done", "finish", "finished"
                             'we are done, go to the next message.
@@ -464,10 +465,10 @@ Public Class dxucWiz_GetAudioFieldNotes
                                     ' is skipped.
                                     If IsNumeric(sWordToUse) Then
                                         Dim dTemp As Double
-                                        If Double.TryParse(sWordToUse, dTemp) Then
+                                        If Double.TryParse(sWordToUse, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, dTemp) Then
                                             ' The parsed number is written back as text and read
                                             ' again by Val in UpdateValue.
-                                            Me.teditValueHeard.Text = dTemp.ToString
+                                            Me.teditValueHeard.Text = dTemp.ToString(System.Globalization.CultureInfo.InvariantCulture)
                                             UpdateValue()
                                             Exit For
                                         End If
@@ -494,8 +495,8 @@ Public Class dxucWiz_GetAudioFieldNotes
                                     sWordToUse = CleanString(sWords(i))
                                     If IsNumeric(sWordToUse) Then
                                         Dim dTemp As Double
-                                        If Double.TryParse(sWordToUse, dTemp) Then
-                                            Me.teditValueHeard.Text = dTemp.ToString
+                                        If Double.TryParse(sWordToUse, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture, dTemp) Then
+                                            Me.teditValueHeard.Text = dTemp.ToString(System.Globalization.CultureInfo.InvariantCulture)
                                             Me.RecognizedWord = e.Result.Text
                                             Me.lsliWordRecognition.Text = Me.RecognizedWord & " [Recognized]"
                                             Me.lsliWordRecognition.AppearanceItemCaption.BackColor = System.Drawing.Color.GreenYellow
