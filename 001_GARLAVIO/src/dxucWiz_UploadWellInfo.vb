@@ -74,6 +74,7 @@ Public Class dxucWiz_UploadWellInfo
                     If oskProcess.HasExited Then
                         ' Release the handle of the exited process before it is replaced.
                         oskProcess.Close()
+                        oskProcess = Nothing
                     End If
                 End If
 
@@ -86,8 +87,8 @@ Public Class dxucWiz_UploadWellInfo
                 op.WaitForExit()
                 ' The launcher's exit code is taken as the id of the running keyboard process, so
                 ' HideKeyboard can kill that process later. If no process has that id,
-                ' GetProcessById throws, the catch below swallows it, and oskProcess keeps its old
-                ' value.
+                ' GetProcessById throws, the catch below swallows it, and oskProcess stays
+                ' Nothing.
                 oskProcess = Diagnostics.Process.GetProcessById(op.ExitCode)
                 op.Close()
                 op.Dispose()
