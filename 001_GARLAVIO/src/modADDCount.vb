@@ -197,9 +197,9 @@ Module modADDCount
                 TestIndex = Convert.ToInt32(Convert.ToDouble(SpacingStart) + (Convert.ToDouble(intCntr) * accumOffset))
                 ' Points at or past IntervalEnd are not counted.
                 If TestIndex < IntervalEnd Then
-                    ' The division index is the sample position divided by the division size,
-                    ' clamped to 0 through 9.
-                    DivIndex = CType(Min(9, Max((TestIndex \ Convert.ToInt32(DivSize)), 0)), Short)
+                    ' The division index is the sample's offset from IntervalStart divided by the
+                    ' division size, clamped to 0 through 9.
+                    DivIndex = CType(Min(9, Max(((TestIndex - IntervalStart) \ Convert.ToInt32(DivSize)), 0)), Short)
                     NumDivs(DivIndex) += 1S
                 End If
                 intCntr = CType(intCntr + 1S, Short)
@@ -738,7 +738,7 @@ Module modADDCount
         Dim Distance As Single
         Dim Division As Short
         For Division = 0 To 10
-            TestPosition = Convert.ToInt32(Convert.ToSingle(IntervalStart) + Convert.ToSingle(Division) * Convert.ToSingle(IntervalWidth / 10.0))
+            TestPosition = Min(IntervalEnd, Convert.ToInt32(Convert.ToSingle(IntervalStart) + Convert.ToSingle(Division) * Convert.ToSingle(IntervalWidth / 10.0)))
             If SignalTrace.PeaksOnlyData(TestPosition) > 0 Then
                 Hits = CType(Hits + 1S, Short)
             Else
