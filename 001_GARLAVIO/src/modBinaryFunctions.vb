@@ -123,7 +123,7 @@ Module modBinaryFunctions
     End Function
 
     Friend Function ReadBinaryInt64(ByVal Packet() As Byte, ByRef ArrayIndex As UInt16) As Int64
-        Dim RetVal As Int64 = BitConverter.ToInt64(Packet, ArrayIndex)
+        Dim RetVal As Int64
         Try
             RetVal = BitConverter.ToInt64(Packet, ArrayIndex)
         Catch
@@ -146,7 +146,7 @@ Module modBinaryFunctions
         Return RetVal
     End Function
     Friend Function ReadBinaryUInt32(ByVal Packet() As Byte, ByRef ArrayIndex As UInt16) As UInt32
-        Dim RetVal As UInt32 = BitConverter.ToUInt32(Packet, ArrayIndex)
+        Dim RetVal As UInt32
         Try
             RetVal = BitConverter.ToUInt32(Packet, ArrayIndex)
         Catch
