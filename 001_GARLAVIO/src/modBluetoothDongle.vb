@@ -140,14 +140,14 @@ Module modBluetoothDongle
                ' A bare CRLF with a single 100 ms wait. Its reply is overwritten before it is
                ' used.
                Dim strResponse As String = SendDongleCommand(CommPort, "", True, 1I, 100I, 0I, 0I, 3I)
-               ' "ERR" or "CONNECT failed" anywhere in the reply means failure. Any other reply,
-               ' including an empty one after a timeout, is taken as connected.
+               ' "ERR" or "CONNECT failed" anywhere in the reply, or an empty string from a failed
+               ' send, means failure. Any other reply, including one after a timeout, is taken as connected.
                strResponse = SendDongleCommand(CommPort, "C," & strBluetoothAddress, True, _
                        My.Settings.TA_ConnectToDevice, My.Settings.TOMS_ConnectToDevice, _
                          My.Settings.PBMS_ConnectToDevice, My.Settings.PAMS_ConnectToDevice, 25)
 
                dxW.pbcShowProgress.Position = 50
-               If InStr(strResponse, "ERR", CompareMethod.Text) <> 0 Then
+               If strResponse = "" OrElse InStr(strResponse, "ERR", CompareMethod.Text) <> 0 Then
 
                   bReturn = False
                   EndCommandMode(CommPort)
@@ -305,7 +305,7 @@ Module modBluetoothDongle
             Dim ushtCRC As UInt16 = 0
 
             SetTimeResponse.ReceivedPacket = modPackets.GetPacket(CommPort, My.Settings.TOMS_SetTime, My.Settings.TA_SetTime, _
-               My.Settings.PBMS_SetTime, My.Settings.PAMS_SetTime, bException, strError, SetTimeResponse.SentPacket, ushtCRC, ushtSeqNumber)
+               My.Settings.PBMS_SetTime, My.Settings.PAMS_SetTime, bReturn, strError, SetTimeResponse.SentPacket, ushtCRC, ushtSeqNumber)
 
             If bReturn Then
 
@@ -361,7 +361,7 @@ Module modBluetoothDongle
                   Dim ushtCRC As UInt16 = 0
 
                   SetTimeResponse.ReceivedPacket = modPackets.GetPacket(CommPort, My.Settings.TOMS_SetTime, My.Settings.TA_SetTime, _
-                     My.Settings.PBMS_SetTime, My.Settings.PAMS_SetTime, bException, strError, SetTimeResponse.SentPacket, ushtCRC, ushtSeqNumber)
+                     My.Settings.PBMS_SetTime, My.Settings.PAMS_SetTime, bReturn, strError, SetTimeResponse.SentPacket, ushtCRC, ushtSeqNumber)
 
                   If bReturn Then
 
@@ -607,6 +607,7 @@ Module modBluetoothDongle
          If bDone Then Exit For
 
          FlushBuffers(CommPort)
+         Array.Clear(FlushBuffer, 0, FlushBuffer.Length)
 
          'Send the Command to the COMM Port
          If PadBeforeMilliseconds > 0 Then WaitMilliSeconds(PadBeforeMilliseconds)
