@@ -165,15 +165,15 @@ Module modCalibrationShot
         BytesExpected = 1024US
         DataOffset = 0US
 
+        ' CUShort throws OverflowException if DataLength + 4 exceeds 65535. A DataLength of 1332
+        ' means 1336 bytes, fetched as 1024 and then 312.
+        TotalBytesToBeRead = CUShort(LogHeader.DataHeader.DataLength + 4UI)
+
         If (boolDisplayProgress = True) Then
             ' The owner form is hidden only while progress is shown, and it is restored at the
             ' end.
             f.Visible = False
         End If
-
-        ' CUShort throws OverflowException if DataLength + 4 exceeds 65535. A DataLength of 1332
-        ' means 1336 bytes, fetched as 1024 and then 312.
-        TotalBytesToBeRead = CUShort(LogHeader.DataHeader.DataLength + 4UI)
 
         ' The form is created even without a progress display, so the Close and Dispose below
         ' always have an instance.
