@@ -91,11 +91,11 @@ Module modCoefficients
 
         Coefficients.CalibrationDateValue = ReadBinaryUInt32(CoefficientsBytes, Index)
         Try
-            ' The value counts days from the epoch parsed here. A count that pushes the result
+            ' The value counts days from the epoch given here. A count that pushes the result
             ' past the DateTime range throws, and the date falls back to the epoch itself.
-            Coefficients.CalibrationDate = DateAdd(DateInterval.Day, Coefficients.CalibrationDateValue, Convert.ToDateTime("January 01, 2006"))
+            Coefficients.CalibrationDate = DateAdd(DateInterval.Day, Coefficients.CalibrationDateValue, New DateTime(2006, 1, 1))
         Catch ex As Exception
-            Coefficients.CalibrationDate = Convert.ToDateTime("January 01, 2006")
+            Coefficients.CalibrationDate = New DateTime(2006, 1, 1)
         End Try
         Coefficients.a0 = ReadBinaryDouble(CoefficientsBytes, Index)
         Coefficients.a1 = ReadBinaryDouble(CoefficientsBytes, Index)
