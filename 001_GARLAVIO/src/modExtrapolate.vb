@@ -392,6 +392,9 @@ Module modExtrapolate
                     rw(strJointCountType) = CurveFitValue
                     ' Only selected rows reach this point, so IncludeShot is True here.
                     ShotFileInfo.AnalysisInfo.IncludeShot = rw("SELECTED")
+                Else
+                    XtraMessageBox.Show(strReturned, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Exit Sub
                 End If
 
                 Try
