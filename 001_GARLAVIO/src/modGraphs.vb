@@ -213,7 +213,7 @@ Module modGraphs
             .AxisY.Max = System.Math.Ceiling(LeftAxisMax)
             .AxisY.Min = System.Math.Floor(LeftAxisMin)
             .AxisY.LabelsFormat.Decimals = 1
-            .AxisY.Title.Text = "kPag"
+            .AxisY.Title.Text = "Seconds"
 
             ' Titles from a previous draw on the same chart are removed first; otherwise each
             ' redraw would add more.
