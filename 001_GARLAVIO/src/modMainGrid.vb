@@ -485,8 +485,6 @@ Module modMainGrid
                     ' the grid shows the new value while the file keeps the old one.
                     MyDataRow(strDestinationColumnName) = dblDestinationValue
 
-                End If
-
                 ' The whole file is rebuilt from the parsed parts and overwrites the old one. A
                 ' failure shows one message for this file, and the caller's loop carries on.
                 Try
@@ -496,6 +494,9 @@ Module modMainGrid
                     strReason = String.Format("Unable to update file ({0})!", ot.FileName) & vbCrLf & vbCrLf & ex.Message
                     XtraMessageBox.Show(strReason, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    XtraMessageBox.Show(strReason, String.Format("{0} - Problem opening data file!", ot.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
 
             Else
                 ' Reached only when IsValidFileNRT returns Nothing; its reason is shown.
@@ -816,8 +817,6 @@ Module modMainGrid
                     ' The file also takes the row's current SELECTED checkbox.
                     ot.AnalysisInfo.IncludeShot = CBool(MyDataRow("SELECTED"))
 
-                End If
-
                 ' The whole file is rebuilt and overwritten. A failure shows one message for this
                 ' file, and the caller's loop carries on.
                 Try
@@ -827,6 +826,9 @@ Module modMainGrid
                     strReason = String.Format("Unable to update file ({0})!", ot.FileName) & vbCrLf & vbCrLf & ex.Message
                     XtraMessageBox.Show(strReason, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    XtraMessageBox.Show(strReason, String.Format("{0} - Problem opening data file!", ot.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
 
             Else
                 XtraMessageBox.Show(strReason, String.Format("{0} - Problem opening data file!", ot.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
