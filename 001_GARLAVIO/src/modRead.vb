@@ -380,6 +380,7 @@ Module modRead
       ' closes.
       f.Visible = False
       Dim dlg As New dxfrmProgress
+      Try
 
       dlg.sbtnAbort.Visible = True
       dlg.picWait.Image = My.Resources.booksmall
@@ -449,6 +450,7 @@ Module modRead
                ' the bytes read so far.
                Application.DoEvents()
                If dlg.boolAbort = True Then
+                  boolSuccess = False
                   Exit While
                End If
 
@@ -461,11 +463,13 @@ Module modRead
          .Stop()
       End With
 
+      Finally
       ' Closes and disposes the dialog before the owner form is shown again.
       dlg.Close()
       dlg.Dispose()
       GC.Collect()
       f.Visible = True
+      End Try
       Return rBD
 
 
