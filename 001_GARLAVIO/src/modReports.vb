@@ -102,13 +102,13 @@ Module modReports
         reportWatermark.TextDirection = DevExpress.XtraPrinting.Drawing.DirectionMode.ForwardDiagonal
         reportWatermark.Font = New Font(reportWatermark.Font.FontFamily, 25.0F)
         reportWatermark.ForeColor = Color.RosyBrown
-        reportWatermark.TextTransparency = 255
+        reportWatermark.TextTransparency = 150
         reportWatermark.ShowBehind = False
         reportWatermark.Image = My.Resources.briefcase_zoom_256
         reportWatermark.ImageAlign = ContentAlignment.BottomRight
         reportWatermark.ImageTiling = False
         reportWatermark.ImageViewMode = ImageViewMode.Clip
-        reportWatermark.ImageTransparency = 255
+        reportWatermark.ImageTransparency = 150
         ' The watermark is shown on the first page only.
         reportWatermark.PageRange = "1"
 
