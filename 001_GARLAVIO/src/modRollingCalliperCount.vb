@@ -488,7 +488,7 @@ UnExpectedError:
             End If
             SpacingCalliperCount += ThenCollarSpacing
             j = j + 1
-            SpacingCounter = SpacingEndPoint
+            SpacingCounter = Math.Max(SpacingCounter, SpacingEndPoint)
         Next
         CalculateRollingCalliperCount = SpacingCalliperCount
 
