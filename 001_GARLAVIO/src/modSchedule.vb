@@ -106,8 +106,10 @@ Module modSchedule
         Dim PacketCRC As UShort
         Dim boolFullBlockRead As Boolean = False
 
+        Dim frmP As dxfrmProgress = Nothing
         f.Visible = False
-        Dim frmP As New dxfrmProgress
+        Try
+        frmP = New dxfrmProgress
         frmP.sbtnAbort.Visible = True
         frmP.picWait.Image = My.Resources.clock1_b
         frmP.lcProgressMessage.Text = "Read from Schedule Block..."
@@ -200,10 +202,14 @@ Module modSchedule
         swRead.Stop()
         swRead = Nothing
 
+        Finally
+        If frmP IsNot Nothing Then
         frmP.Close()
         frmP.Dispose()
+        End If
         GC.Collect()
         f.Visible = True
+        End Try
 
         Return bytesData
 
