@@ -61,9 +61,9 @@ Module modShotFind
         sfc.StartTime.DateTime = StartDateTime
         ' Times are sent as whole seconds since midnight, 1 January 2006. For example, 2 January
         ' 2006 00:00 gives 86400.
-        sfc.StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), sfc.StartTime.DateTime)
+        sfc.StartTime.Value = DateDiff(DateInterval.Second, New Date(2006, 1, 1), sfc.StartTime.DateTime)
         sfc.EndTime.DateTime = EndDateTime
-        sfc.EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), sfc.EndTime.DateTime)
+        sfc.EndTime.Value = DateDiff(DateInterval.Second, New Date(2006, 1, 1), sfc.EndTime.DateTime)
 
         ' The CRC covers only the 30-byte body from ToBytes_ShotFindCommand(False), so the sync
         ' bytes never count towards it. Any field change must be made after this line or the CRC
@@ -126,10 +126,10 @@ Module modShotFind
         Response.StartTime.Value = ReadBinaryUInt32(Packet, Offset)
         ' This converts back in two steps, whole minutes and then the remaining seconds. For
         ' example, 3725 gives 62 minutes and then 5 seconds.
-        Response.StartTime.DateTime = DateAdd(DateInterval.Minute, CDbl(CLng(Convert.ToDouble(Response.StartTime.Value)) \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        Response.StartTime.DateTime = DateAdd(DateInterval.Minute, CDbl(CLng(Convert.ToDouble(Response.StartTime.Value)) \ 60), New Date(2006, 1, 1))
         Response.StartTime.DateTime = DateAdd(DateInterval.Second, CDbl(CLng(Response.StartTime.Value) Mod 60), Response.StartTime.DateTime)
         Response.EndTime.Value = ReadBinaryUInt32(Packet, Offset)
-        Response.EndTime.DateTime = DateAdd(DateInterval.Minute, CDbl(CLng(Convert.ToDouble(Response.EndTime.Value)) \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        Response.EndTime.DateTime = DateAdd(DateInterval.Minute, CDbl(CLng(Convert.ToDouble(Response.EndTime.Value)) \ 60), New Date(2006, 1, 1))
         Response.EndTime.DateTime = DateAdd(DateInterval.Second, CDbl(CLng(Response.EndTime.Value) Mod 60), Response.EndTime.DateTime)
 
         Response.boolOutOfRange = False
@@ -196,7 +196,7 @@ L0:
                 Response = Parse_ShotFindCommand(Response.SentPacket, Response.ReceivedPacket, cmd.CRC, crcCalc, crc)
                 ' Parse errors also set boolOutOfRange, so a malformed reply ends the search.
                 ' Blocks is Nothing when the first ID in the reply is already a sentinel.
-                If Response.boolOutOfRange Then
+                If Response.boolOutOfRange AndAlso Response.Blocks Is Nothing Then
                     ' The shot data is not in this relay.
                     boolDoneFlag = True
                 ElseIf Response.Blocks Is Nothing Then
@@ -214,7 +214,7 @@ L0:
                     ' ID of 57 makes the next request start at 58.
                     BlockID = CType(Response.Blocks(Response.Blocks.Length - 1).Value + 1, UInt16)
 
-                    If Response.boolMoreDataToCome = False Then
+                    If Response.boolMoreDataToCome = False OrElse Response.boolOutOfRange Then
                         boolDoneFlag = True
                     End If
                 End If
