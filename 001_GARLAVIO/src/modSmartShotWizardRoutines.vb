@@ -486,7 +486,7 @@ Module modSmartShotWizardRoutines
         ' The start must be found before the fluid-kick trace is built, because that trace and
         ' both kick detectors take SignalTrace.DataStart.
         If boolDetermineNewFluidKick Then
-            SignalTrace.DataStart = modDetect.DetermineStartOfData(ShotSampleRate, SignalTrace.DataPoints, SignalTrace.StartKickFilteredData, SignalTrace.TotalDataPoints)
+            SignalTrace.DataStart = modDetect.DetermineStartOfData(ShotSampleRate, SignalTrace.DataPoints, SignalTrace.StartFilteredData, SignalTrace.TotalDataPoints)
 
         End If
 
@@ -1896,7 +1896,9 @@ L0:
             ' generic message, by which point the new block is already written.
             SpeakerHealth = Wiz_EraseExistingScheduleBlocks(ConnectedSerialPort, NewBlockID)
             If SpeakerHealth.Length = 0 Then
-                If modRestartSchedule.RestartShotSchedule(ConnectedSerialPort) Then
+                If Not modRestartSchedule.RestartShotSchedule(ConnectedSerialPort) Then
+                    LastAction = "Unable to restart the shot schedule!  Please try again."
+                    Return LastAction
                 End If
             Else
                 LastAction = "Unable to upload new well information!  Please try again."
@@ -1975,12 +1977,16 @@ L0:
         Dim ErrorMessage As String = ""
         SaveErrorMessage = ""
         Dim ShotSaved As Boolean = False
+        Dim strFilePathPrefix As String = strFilePathName
         For dblAttempt = 1 To My.Settings.MaximumSaveAttemptsManualShotNRT
+            strFilePathName = strFilePathPrefix
             If Wiz_SaveFileAsNRT(Coefficients, DeviceInfo, strFilePathName, DownloadBlockID, SaveErrorMessage, dblAttempt, fMainForm, ConnectedSerialPort, True) Then
                 Application.DoEvents()
                 'The NRT conversion flag is not set here; it is left for after shot processing.
                 If modWrite.WriteBlockHeaderFlag(DownloadBlockID, ConnectedSerialPort, True, False) = False Then
                     SaveErrorMessage = "Error occurred while modifying acoustic data Block Header flag!"
+                    Wiz_DownloadNRT = SaveErrorMessage
+                    strFilePathName = strFilePathPrefix
                 End If
                 ShotSaved = True
                 Exit For
@@ -1988,6 +1994,7 @@ L0:
         Next
         If ShotSaved = False Then
             Wiz_DownloadNRT = SaveErrorMessage
+            strFilePathName = strFilePathPrefix
         End If
     End Function
 
@@ -2718,6 +2725,7 @@ L0:
                                 Dim thisDataSource As DataRow = GridView1.GetDataRow(rowIndex)
                                 If thisDataSource.Item("FILE PATH") = strFilePathName Then
                                     .CurrentRow = rowIndex
+                                    currentRecordIndex = rowIndex
                                     rowFound = True
                                     Exit For
                                 End If
