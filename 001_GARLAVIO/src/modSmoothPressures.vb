@@ -213,7 +213,7 @@ Module modSmoothPressures
                     ' The path is a plain concatenation, so strCurrentFolderPath must end with a
                     ' separator.
                     DoPressureSmoothing_SingleRow(GridView1, strCurrentFolderPath & currentRow("FILE NAME"), structPressureValues(ii).GridRow, structPressureValues(ii).SmoothedValue)
-                    f2.lcProgressMessage.Text = $"Processing: {currentRow("DATE - TIME")}... {onePressureState:###,##0} of {cntSelected:###,##0}"
+                    f2.lcProgressMessage.Text = $"Processing: {currentRow("DATE - TIME")}... {ii + 1:###,##0} of {cntSelected:###,##0}"
                     f2.lcSubMessage.Text = $"Elapsed time: {.ElapsedMilliseconds \ 1000:###,##0} second(s)"
                     f2.pbcShowProgress.Position = ii + 1
                     Application.DoEvents()
