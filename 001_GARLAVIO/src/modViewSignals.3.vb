@@ -97,7 +97,7 @@ Partial Module modViewSignals
         If StartNoBreakPoints = True Then
             SignalTrace.DataStart = DetermineStartOfData(ShotSampleRate,
                                                          SignalTrace.DataPoints,
-                                                         SignalTrace.StartKickFilteredData,
+                                                         SignalTrace.StartFilteredData,
                                                          SignalTrace.TotalDataPoints)
         End If
 
