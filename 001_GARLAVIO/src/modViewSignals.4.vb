@@ -476,7 +476,7 @@ Partial Module modViewSignals
                                         RemoveSpike(SpikeList, j, ItemsRemovedThisPass)
                                     End If
 
-                                ElseIf Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1).ArrayPosition, SpikeList(j - 1 - 1).ArrayPosition) Then
+                                ElseIf Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 - 1).ArrayPosition, SpikeList(j - 1).ArrayPosition) Then
                                     If SpikeList(j - 1).SpikeValue > 0 And SpikeList(j - 1 + 1).SpikeValue < 0 And SpikeList(j - 1 + 1 + 1).SpikeValue > 0 Then
                                         RemoveSpike(SpikeList, j + 1 + 1, ItemsRemovedThisPass)
                                     ElseIf SpikeList(j - 1).SpikeValue < 0 And SpikeList(j - 1 + 1).SpikeValue > 0 And SpikeList(j - 1 + 1 + 1).SpikeValue < 0 Then
@@ -491,7 +491,7 @@ Partial Module modViewSignals
                                 ' after the window is not connected to the window's last entry.
                                 ' SpikeList(j + 2) is in range because j is below TotalSpikes - 2
                                 ' here.
-                                If Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1).ArrayPosition, SpikeList(j - 1 - 1).ArrayPosition) AndAlso Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 + 1 + 1).ArrayPosition, SpikeList(j - 1 + 1 + 1 + 1).ArrayPosition) Then
+                                If Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 - 1).ArrayPosition, SpikeList(j - 1).ArrayPosition) AndAlso Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 + 1 + 1).ArrayPosition, SpikeList(j - 1 + 1 + 1 + 1).ArrayPosition) Then
                                     ' The three spikes are connected, but the next spike before and after are far enough away to allow breaking the chain
                                     If SpikeList(j - 1).SpikeValue > 0 And SpikeList(j - 1 + 1).SpikeValue < 0 And SpikeList(j - 1 + 1 + 1).SpikeValue > 0 Then
                                         RemoveSpike(SpikeList, j + 1 + 1, ItemsRemovedThisPass)
@@ -592,13 +592,13 @@ Partial Module modViewSignals
                             ElseIf SpikeList(j - 1 - 1).Deleted Then
                                 RemoveSpike(SpikeList, j, ItemsRemovedThisPass)
                                 RemoveSpike(SpikeList, j + 1, ItemsRemovedThisPass)
-                            ElseIf Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1).ArrayPosition, SpikeList(j - 1 - 1).ArrayPosition) Then
+                            ElseIf Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 - 1).ArrayPosition, SpikeList(j - 1).ArrayPosition) Then
                                 RemoveSpike(SpikeList, j, ItemsRemovedThisPass)
                                 RemoveSpike(SpikeList, j + 1, ItemsRemovedThisPass)
                             End If
 
                         Else
-                            If (Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1).ArrayPosition, SpikeList(j - 1 - 1).ArrayPosition)) AndAlso Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 + 1).ArrayPosition, SpikeList(j - 1 + 1 + 1).ArrayPosition) Then
+                            If (Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 - 1).ArrayPosition, SpikeList(j - 1).ArrayPosition)) AndAlso Not AreHalfSinusoidsConnected(TraceData, PeaksAndValleysData, TotalDataPoints, SpikeList(j - 1 + 1).ArrayPosition, SpikeList(j - 1 + 1 + 1).ArrayPosition) Then
                                 RemoveSpike(SpikeList, j, ItemsRemovedThisPass)
                                 RemoveSpike(SpikeList, j + 1, ItemsRemovedThisPass)
                             End If
