@@ -50,11 +50,14 @@ Partial Module modViewSignals
                 ' list on screen.
                 modShotFile.ParseFileBytes(ShotFileBytes, ShotFileInfo, True)
 
-                ' From here the startup form is hidden. It is shown again only at the end of this
-                ' branch, so an exception thrown before then leaves it hidden.
+                ' From here the startup form is hidden. It is shown again in the Finally block at
+                ' the end of this branch, so an exception thrown before then does not leave it hidden.
                 StartupForm.Hide()
 
-                Dim frmProgress As New GARLAVIO.dxfrmProgress
+                Dim frmProgress As GARLAVIO.dxfrmProgress = Nothing
+                Dim frmViewShot As dxfrmViewShot = Nothing
+                Try
+                frmProgress = New GARLAVIO.dxfrmProgress
                 frmProgress.lcProgressMessage.Text = "Loading Shot Information..."
                 frmProgress.lcSubMessage.Text = ""
                 frmProgress.pbcShowProgress.Visible = False
@@ -69,7 +72,7 @@ Partial Module modViewSignals
                 ' The constructor gets the rate scaled by 1/1000 but not rounded. ShotSampleRate
                 ' below is rounded to three decimals, so the two values can differ in the fourth
                 ' decimal.
-                Dim frmViewShot As New dxfrmViewShot(
+                frmViewShot = New dxfrmViewShot(
                     ShotFileInfo.CalliperPoints,
                     Convert.ToSingle(ShotFileInfo.ShotHeader.SampleRate) / 1000.0F, StartupForm)
                 frmViewShot.strWellName = String.Format("{0}", ShotFileInfo.ShotHeader.Well.Name)
@@ -280,13 +283,18 @@ Partial Module modViewSignals
                     Next
                 End If
 
-                frmViewShot.Close()
-                frmViewShot.Dispose()
-                GC.Collect()
+                Finally
+                    If frmProgress IsNot Nothing Then frmProgress.Dispose()
+                    If frmViewShot IsNot Nothing Then
+                        frmViewShot.Close()
+                        frmViewShot.Dispose()
+                    End If
+                    GC.Collect()
 
-                StartupForm.Show()
-                StartupForm.Activate()
-                StartupForm.BringToFront()
+                    StartupForm.Show()
+                    StartupForm.Activate()
+                    StartupForm.BringToFront()
+                End Try
             Else
                 XtraMessageBox.Show(
                     ErrMsg, "View Shot Data - Unable to Display!",
