@@ -117,7 +117,7 @@ Partial Module modViewSignals
                     Case "Gaussian"
                         m(n).WindowFunction = E ^ (-19.634954084936208 * m(n).VectorPoint ^ 2 / (flen - 1) ^ 2)
                     Case "Blackman"
-                        m(n).WindowFunction = 0.42 - 0.5 * Cos(PI2 * m(n).VectorPoint / (flen - 1)) + 0.08 * Cos(4 * Math.PI * m(n).VectorPoint / (flen - 1))
+                        m(n).WindowFunction = 0.42 + 0.5 * Cos(PI2 * m(n).VectorPoint / (flen - 1)) + 0.08 * Cos(4 * Math.PI * m(n).VectorPoint / (flen - 1))
                     Case "Parzen"
                         m(n).WindowFunction = 1 - Abs((m(n).VectorPoint - 0.5 * (flen - 1)) / (0.5 * flen))
                     Case "Bartlett"
@@ -146,7 +146,7 @@ Partial Module modViewSignals
 
             ' Negating odd taps multiplies the kernel by (-1)^n, which mirrors the lowpass
             ' response about half the sampling rate.
-            If m(n).VectorPoint = 0 Or m(n).VectorPoint Mod 2 = 0 Then
+            If n Mod 2 = 0 Then
                 m(n).Highpass = m(n).Lowpass
             Else
                 m(n).Highpass = m(n).Lowpass * (-1)
