@@ -271,7 +271,7 @@ Module modWrite
                 boolDataMatched = True
                 For BytesWrittenThisTime = 0 To SourceReceivedCommand_ReadResponse.BlockData.Length - 1
                     If SourceReceivedCommand_ReadResponse.BlockData(BytesWrittenThisTime) <> DestinationReceivedCommand_ReadResponse.BlockData(BytesWrittenThisTime) Then
-                        boolDataMatched = True
+                        boolDataMatched = False
                         Exit For
                     End If
                 Next
@@ -293,6 +293,7 @@ Module modWrite
             ' DoEvents repaints the progress form and lets its Abort button set f2.boolAbort.
             Application.DoEvents()
             If f2.boolAbort = True Then
+                boolAbort = True
                 Exit While
             End If
         End While
@@ -425,6 +426,7 @@ Module modWrite
                 WriteMoreDIStructure = Parse_FFSWriteCommand(WriteMoreDIStructure.SentPacket, WriteMoreDIStructure.ReceivedPacket, WriteMoreDOStructure.CRC, blankNACKCorrection, blankNACK)
                 If WriteMoreDIStructure.Length <> BytesWrittenThisTime Then
                     strErrorMessage = String.Format("Number of bytes actually written ({0:###,##0}) do not match number of bytes that were supposed to be written ({1:###,##0})!", WriteMoreDIStructure.Length, BytesWrittenThisTime)
+                    boolSuccess = False
                     boolAbort = True
                     Exit While
                 End If
