@@ -459,7 +459,7 @@ Partial Class dxfrmReturnTimeSmoothing
         '
         'sbtnAllWaypoints
         '
-        Me.sbtnAllWaypoints.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.sbtnAllWaypoints.DialogResult = System.Windows.Forms.DialogResult.None
         Me.sbtnAllWaypoints.Location = New System.Drawing.Point(391, 12)
         Me.sbtnAllWaypoints.Name = "sbtnAllWaypoints"
         Me.sbtnAllWaypoints.Size = New System.Drawing.Size(62, 24)
@@ -469,7 +469,7 @@ Partial Class dxfrmReturnTimeSmoothing
         '
         'sbtnRemoveWaypoints
         '
-        Me.sbtnRemoveWaypoints.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.sbtnRemoveWaypoints.DialogResult = System.Windows.Forms.DialogResult.None
         Me.sbtnRemoveWaypoints.Location = New System.Drawing.Point(459, 12)
         Me.sbtnRemoveWaypoints.Name = "sbtnRemoveWaypoints"
         Me.sbtnRemoveWaypoints.Size = New System.Drawing.Size(62, 24)
