@@ -213,12 +213,16 @@ Public Class BatchEditTests
     Public Sub PressureCompensationWritesSmoothedPressurePlusOffset()
         Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
         Global.GARLAVIO.My.Settings.PressureSmoothing_FitOrder = 1
+        Dim afterAll As DialogResult = DialogResult.Abort
         Using d As New DialogDriver(Sub(f)
                                         If TypeOf f Is dxfrmWhichPressure Then
                                             CType(f, dxfrmWhichPressure).rgPressureType.EditValue = "PRESSURE (kPag)"
                                             DialogDriver.Press(f, "OK")
                                         ElseIf TypeOf f Is dxfrmPressureSmoothing Then
                                             Dim p As dxfrmPressureSmoothing = CType(f, dxfrmPressureSmoothing)
+                                            ' Every shot starts as a waypoint: All only refits, and the dialog stays open.
+                                            DialogDriver.Press(f, "All")
+                                            afterAll = p.DialogResult
                                             p.ceditLinearOffset.Checked = True
                                             p.seditLinearOffset.EditValue = 10.0
                                             DialogDriver.Press(f, "Update")
@@ -230,6 +234,7 @@ Public Class BatchEditTests
             Dim main As dxfrmStartup = OpenMain(files)
             SetSelected(main, 0, 1, 2)
             PressLink(main.nbiSmoothPressures)
+            Assert.Equal(DialogResult.None, afterAll)
             ' The gauge pressures 500, 501, 502 kPag lie on a line, so the fit keeps them; the offset is added.
             For i As Integer = 0 To 2
                 Assert.Equal(510.0 + i, ReadShot(files(i)).AnalysisInfo.ManuallyEnteredPressure, 2)
@@ -253,9 +258,13 @@ Public Class BatchEditTests
             WriteShot(s)
         Next
         Global.GARLAVIO.My.Settings.ReturnTimeSmoothing_FitOrder = 1
+        Dim afterAll As DialogResult = DialogResult.Abort
         Using d As New DialogDriver(Sub(f)
                                         If TypeOf f Is dxfrmReturnTimeSmoothing Then
                                             Dim r As dxfrmReturnTimeSmoothing = CType(f, dxfrmReturnTimeSmoothing)
+                                            ' Every shot starts as a waypoint: All only refits, and the dialog stays open.
+                                            DialogDriver.Press(f, "All")
+                                            afterAll = r.DialogResult
                                             r.ceditCompensateWaypointsAsWell.Checked = True
                                             r.ceditModifyShotNotes.Checked = True
                                             r.teditNotes.Text = "RT compensated"
@@ -268,6 +277,7 @@ Public Class BatchEditTests
             Dim main As dxfrmStartup = OpenMain(files)
             SetSelected(main, 0, 1, 2)
             PressLink(main.nbiSmoothReturnTimes)
+            Assert.Equal(DialogResult.None, afterAll)
             ' The fit through 4.0 s (0 h) and 4.1 s (6 h) gives 4.2 s at 12 h for the shot without a kick.
             Dim expected() As Double = {4.0, 4.1, 4.2}
             For i As Integer = 0 To 2
