@@ -143,6 +143,7 @@ Public Class BatchCountTests
         Using d As New DialogDriver(Sub(f)
                                         If TypeOf f Is dxfrmAVelCalc Then
                                             Dim a As dxfrmAVelCalc = CType(f, dxfrmAVelCalc)
+                                            DialogDriver.Press(f, "Default")
                                             a.seditGasSpecificGravity.EditValue = 0.65D
                                             a.seditAverageJointLength.EditValue = 9.6D
                                             a.seditWellheadTemperature.EditValue = 15D
@@ -162,6 +163,8 @@ Public Class BatchCountTests
             Dim s As ShotFileInfo_type = ReadShot(files(0))
             Dim height As Single = MainCalcAVel(inputs(0), inputs(6), s.Pressure, inputs(1), inputs(2), inputs(4), inputs(3), s.AnalysisInfo.ReturnTime / 2)
             Dim count As Double = CDbl(Cell(main, 0, "ACOUSTIC VELOCITY COUNT"))
+            ' Default selects the 93.0 kPa preset, and the count is worked out with that pressure.
+            Assert.Equal(93.0, inputs(0), 3)
             Assert.Equal(Math.Round(height / inputs(5), 4), count, 3)
             Assert.Equal(count, s.AnalysisInfo.AcousticVelocityCount, 4)
             ' A natural gas carries sound at 300 to 500 m/s: the count fits that speed over 2.0 s one way.
