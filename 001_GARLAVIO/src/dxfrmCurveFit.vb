@@ -735,6 +735,7 @@ Public Class dxfrmCurveFit
         m_report.Dispose()
 
         m_Document.Dispose()
+        m_chart.Dispose()
 
         GC.Collect()
 
