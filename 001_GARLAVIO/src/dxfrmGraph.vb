@@ -741,6 +741,7 @@ Public Class dxfrmGraph
         rep.Dispose()
 
         Me.m_Document.Dispose()
+        Me.m_chart.Dispose()
 
         GC.Collect()
     End Sub
