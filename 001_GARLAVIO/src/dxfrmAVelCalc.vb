@@ -244,6 +244,8 @@ Public Class dxfrmAVelCalc
             Me.seditCriticalTemperature.EditValue = .AVCalc_CriticalTemperature
             Me.seditCriticalPressure.EditValue = .AVCalc_CriticalPressure
         End With
+        ' A preset loaded unchanged raises no EditValueChanged, so it is copied into the spin edit here.
+        rgAtmosphericPressure_EditValueChanged(Me, EventArgs.Empty)
 
         'update user values
         UpdateCriticalProperties()
