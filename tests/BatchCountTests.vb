@@ -140,9 +140,14 @@ Public Class BatchCountTests
     Public Sub AcousticVelocityCountsFromGasPropertiesAndReturnTime()
         Dim files As List(Of String) = NewShots()
         Dim inputs(6) As Double
+        ' The shipped settings: the 93.0 kPa preset, and 101.325 kept for Specify.
+        Global.GARLAVIO.My.Settings.AVCalc_AtmosphericPressure = "93.0"
+        Global.GARLAVIO.My.Settings.AVCalc_SpecifiedAtmosphericPressure = 101.325F
+        Dim shownPatm As Double = 0
         Using d As New DialogDriver(Sub(f)
                                         If TypeOf f Is dxfrmAVelCalc Then
                                             Dim a As dxfrmAVelCalc = CType(f, dxfrmAVelCalc)
+                                            shownPatm = CDbl(a.seditSpecifiedAtmosphericPressure.EditValue)
                                             DialogDriver.Press(f, "Default")
                                             a.seditGasSpecificGravity.EditValue = 0.65D
                                             a.seditAverageJointLength.EditValue = 9.6D
@@ -163,7 +168,8 @@ Public Class BatchCountTests
             Dim s As ShotFileInfo_type = ReadShot(files(0))
             Dim height As Single = MainCalcAVel(inputs(0), inputs(6), s.Pressure, inputs(1), inputs(2), inputs(4), inputs(3), s.AnalysisInfo.ReturnTime / 2)
             Dim count As Double = CDbl(Cell(main, 0, "ACOUSTIC VELOCITY COUNT"))
-            ' Default selects the 93.0 kPa preset, and the count is worked out with that pressure.
+            ' The shown preset and Default's preset, 93.0 kPa, are the pressure the count is worked out with.
+            Assert.Equal(93.0, shownPatm, 3)
             Assert.Equal(93.0, inputs(0), 3)
             Assert.Equal(Math.Round(height / inputs(5), 4), count, 3)
             Assert.Equal(count, s.AnalysisInfo.AcousticVelocityCount, 4)
