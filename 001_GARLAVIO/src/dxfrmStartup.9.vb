@@ -231,7 +231,7 @@ Partial Public Class dxfrmStartup
             Dim PressureAverage As Double = 0
             Dim PressureDipValue As Double = 0
             ' If no row is lower than the row before it, the dip minimum and maximum are set to
-            ' zero after the loop. The rise values keep their start values in that case.
+            ' zero after the loop; the rise minimum and maximum likewise if no row is higher.
             Dim PressureDipValueMinimum As Double = 100000
             Dim PressureDipValueMaximum As Double = -100000
             Dim PressureDipValueSumTotal As Double = 0
@@ -297,6 +297,8 @@ Partial Public Class dxfrmStartup
                 PressureRiseValueAverage = PressureRiseValueSumTotal / IntPressureRiseCount
             Else
                 PressureRiseValueAverage = 0
+                PressureRiseValueMinimum = 0
+                PressureRiseValueMaximum = 0
             End If
             ' The percentages are taken over all rows. For example, 5 rows with 2 dips and 1 rise
             ' give 40.00 and 20.00.
