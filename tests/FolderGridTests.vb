@@ -432,6 +432,14 @@ Public Class FolderGridTests
             Assert.Contains("PRESSURE RISE COUNT = 2", report)
             Assert.Contains("PRESSURE RISE COUNT AS % OF DATA SET = 66.67", report)
             Assert.Equal(502.0, CDbl(main.GridView1.GetRowCellValue(0, "PRESSURE (kPag)")), 2)
+            ' Without dips the dip figures are 0, and with one shot left the rise range is too.
+            Assert.Contains("MINIMUM PRESSURE DIP (kPag) = 0.00", report)
+            Assert.Contains("PRESSURE DIP RANGE (kPa) = 0.00", report)
+            File.Delete(files(1)) : File.Delete(files(2))
+            main.bbiRefreshFolderContents.PerformClick()
+            main.bbiAboutDataSet.PerformClick()
+            Assert.Contains("TOTAL DATA ROWS = 1", report)
+            Assert.Contains("PRESSURE RISE RANGE (kPa) = 0.00", report)
 
             ' An empty folder gives only the no-rows message.
             For Each f As String In files : File.Delete(f) : Next
