@@ -907,4 +907,58 @@ Public Class DeviceTests
         Global.GARLAVIO.My.Settings.Wiz_GatherAcousticShots_DownloadPath = kept(1)
         Global.GARLAVIO.My.Settings.Save()
     End Sub
+
+    <Fact>
+    Public Sub DownloadFromTheMainWindowSwitchesItToTheDownloadFolder()
+        Dim shown As String = ShotFiles.NewFolder()
+        ShotFiles.MakeFolder(shown)
+        Dim folder As String = ShotFiles.NewFolder()
+        IO.Directory.CreateDirectory(folder)
+        Dim kept() As Boolean = {Global.GARLAVIO.My.Settings.ChangeToDownloadFolder, Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Switch_To_Device_Options,
+                                 Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Folder_Change}
+        With Global.GARLAVIO.My.Settings
+            .SaveLocationNRT = folder.TrimEnd("/"c)
+            .ZipNRTFiles = False
+            .MaximumSaveAttemptsNRT = 2
+            .FixedApplicationStartFolder = True
+            .ApplicationStartFolderPath = shown.TrimEnd("/"c)
+            .OptionStartWithDeviceCommunications = False
+            .UpdateSELECTED_Before_Switch_To_Device_Options = False
+            .UpdateSELECTED_Before_Folder_Change = False
+        End With
+        Using dev As New Own(), d As New DialogDriver(Sub(f)
+                                                         If TypeOf f Is dxfrmCommunications Then
+                                                             Dim w = CType(f, dxfrmCommunications)
+                                                             f.BeginInvoke(New Action(Sub()
+                                                                                          Dim uc As dxucShotHeaderTable = ShotTable(dev.Port, w)
+                                                                                          uc.cbEditSelectShots.SelectedIndex = uc.cbEditSelectShots.Properties.Items.IndexOf("All Unsent Shots")
+                                                                                          uc.sbtnSaveAsNRT.PerformClick()
+                                                                                          w.Close()
+                                                                                      End Sub))
+                                                         ElseIf TypeOf f Is dxfrmSaveOptionsNRT Then
+                                                             ' The user ticks "change folder path to the download location".
+                                                             CType(f, dxfrmSaveOptionsNRT).ceditChangeToDownloadFolder.Checked = True
+                                                             Answer(f, "OK")
+                                                         ElseIf TypeOf f IsNot dxfrmStartup Then
+                                                             Answer(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK"))
+                                                         End If
+                                                     End Sub)
+            Dim main As New dxfrmStartup()
+            main.Show()
+            Application.DoEvents()
+            Assert.Equal(3, main.GridView1.DataRowCount)
+            main.bbiCommunications.PerformClick()
+            Assert.Equal(3, IO.Directory.GetFiles(folder, "*.nrt", IO.SearchOption.TopDirectoryOnly).Length)
+            ' The main window now shows the download folder and its three new shots.
+            Assert.Equal(folder.TrimEnd("/"c), main.lcCurrentFolderPath.Text.TrimEnd("/"c, "\"c))
+            Assert.Equal(3, main.GridView1.DataRowCount)
+            Assert.Equal(3, Enumerable.Range(0, 3).Count(Function(i) CStr(main.GridView1.GetRowCellValue(i, "FILE NAME")).ToLower().EndsWith(".nrt") AndAlso IO.File.Exists(folder & CStr(main.GridView1.GetRowCellValue(i, "FILE NAME")))))
+            main.Close()
+            Assert.Empty(d.Errors)
+        End Using
+        Global.GARLAVIO.My.Settings.ChangeToDownloadFolder = kept(0)
+        Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Switch_To_Device_Options = kept(1)
+        Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Folder_Change = kept(2)
+        Global.GARLAVIO.My.Settings.Save()
+    End Sub
 End Class
