@@ -335,7 +335,7 @@ ErrorHandler:
                       ShotSampleRate, SignalTrace.DataStart, "")
 
         'If we didn't set any ten-collar pointers from a file, let's try and auto-detect them here...
-        If blnNoTenCollarDetected Then SignalTrace.DataStart = DetermineStartOfData(ShotSampleRate, SignalTrace.DataPoints, SignalTrace.StartKickFilteredData, SignalTrace.TotalDataPoints)
+        If blnNoTenCollarDetected Then SignalTrace.DataStart = DetermineStartOfData(ShotSampleRate, SignalTrace.DataPoints, SignalTrace.StartFilteredData, SignalTrace.TotalDataPoints)
 
 
         'STAGE 4 ====================== FLUID KICK TRACE VALUES ===========================================================================================================================================
