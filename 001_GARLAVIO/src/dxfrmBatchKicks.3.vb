@@ -205,6 +205,8 @@ Partial Public Class dxfrmBatchKicks
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Unable to show shot signal!", "An error occurred!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
+        Else
+            DevExpress.XtraEditors.XtraMessageBox.Show(sErrMsg, "An error occurred!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
