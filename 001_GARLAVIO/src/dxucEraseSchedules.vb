@@ -461,13 +461,16 @@ Public Class dxucEraseSchedules
         TryCast(link, DevExpress.XtraGrid.Export.GridViewExportLink).ExpandAll = False
         AddHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
         link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        ' Allow optional additional operations on the provider.
-        provider.Dispose()
-        ' A new delegate to the same method on the same instance compares equal, so this removes
-        ' the handler added above.
-        RemoveHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
-        Cursor.Current = currentCursor
+        Try
+            link.ExportTo(True)
+        Finally
+            ' Allow optional additional operations on the provider.
+            provider.Dispose()
+            ' A new delegate to the same method on the same instance compares equal, so this removes
+            ' the handler added above.
+            RemoveHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
+            Cursor.Current = currentCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Export.ProgressEventArgs)
