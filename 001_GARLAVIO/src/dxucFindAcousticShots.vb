@@ -202,11 +202,14 @@ Public Class dxucFindAcousticShots
         AddHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
         ' Cells are exported as their typed values, not as the grid's display format strings.
         link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        ' ExportTo disposes the provider its caller created, which ends the write to the file.
-        provider.Dispose()
-        RemoveHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
-        Cursor.Current = savedCursor
+        Try
+            link.ExportTo(True)
+        Finally
+            ' ExportTo disposes the provider its caller created, which ends the write to the file.
+            provider.Dispose()
+            RemoveHandler link.Progress, New DevExpress.XtraGrid.Export.ProgressEventHandler(AddressOf Export_Progress)
+            Cursor.Current = savedCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Export.ProgressEventArgs)
