@@ -341,11 +341,14 @@ Public Class dxucUndeleteShots
         TryCast(link, DevExpress.XtraGrid.Export.GridViewExportLink).ExpandAll = False
         AddHandler link.Progress, AddressOf Export_Progress
         link.ExportCellsAsDisplayText = False
-        link.ExportTo(True)
-        provider.Dispose()
-        RemoveHandler link.Progress, AddressOf Export_Progress
+        Try
+            link.ExportTo(True)
+        Finally
+            provider.Dispose()
+            RemoveHandler link.Progress, AddressOf Export_Progress
 
-        System.Windows.Forms.Cursor.Current = prevCursor
+            System.Windows.Forms.Cursor.Current = prevCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Export.ProgressEventArgs)
