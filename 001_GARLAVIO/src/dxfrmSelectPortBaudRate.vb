@@ -44,6 +44,10 @@ Public Class dxfrmSelectPortBaudRate
     End Sub
 
     Private Sub sbtnOK_Click(sender As System.Object, e As System.EventArgs) Handles sbtnOK.Click
+        If lbcBaudRates.SelectedIndex < 0 Then
+            XtraMessageBox.Show("Please select a Baud Rate setting.", "No Baud Rate selected", Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
