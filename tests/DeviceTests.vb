@@ -734,6 +734,8 @@ Public Class DeviceTests
             Dim uc = Docked(New dxucPersonalizeDevice(dev.Port), w)
             uc.sbtnLoadInfo.PerformClick()
             uc.teditCompanyName.Text = "Renamed Co"
+            ' Accented letters take two bytes each in UTF-8; the last field still fits its slot.
+            uc.teditAreaName.Text = "Rivière"
             uc.sbtnGo.PerformClick()
             Dim blocks = modFind.GetBlocks(FFSDataType_Type.DEVICE_PERSONALIZATION, dev.Port)
             Assert.Single(blocks)
@@ -741,6 +743,7 @@ Public Class DeviceTests
             Dim info = modDevicePersonalization.GetPersonalizationInfo(dev.Port, 0)
             Assert.Equal("Renamed Co", info.CompanyName.Trim())
             Assert.Equal("Calgary", info.City.Trim())
+            Assert.StartsWith("Rivi", info.AreaName)
         End Using
     End Sub
 
@@ -960,5 +963,38 @@ Public Class DeviceTests
         Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Switch_To_Device_Options = kept(1)
         Global.GARLAVIO.My.Settings.UpdateSELECTED_Before_Folder_Change = kept(2)
         Global.GARLAVIO.My.Settings.Save()
+    End Sub
+
+    <Fact>
+    Public Sub EraseBlocksTakesTheErasedBlockOffASortedList()
+        Using dev As New Own(), d As New DialogDriver(Sub(f) Answer(f, "Yes")), w As New dxfrmCommunications(False, False)
+            Dim uc = Docked(New dxucEraseBlocks(dev.Port), w)
+            uc.sbtnRefreshList.PerformClick()
+            ' Sorted by a click on the column header: row handles no longer follow the table, which lists block 3 last.
+            uc.GridView1.Columns("BLOCK ID").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            Dim before = Column(uc.GridView1, "BLOCK ID").Select(Function(b) CInt(b)).ToList()
+            uc.GridView1.SelectRow(before.IndexOf(3))
+            uc.sbtnErase.PerformClick()
+            Assert.Equal(before.Where(Function(b) b <> 3), Column(uc.GridView1, "BLOCK ID").Select(Function(b) CInt(b)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditCoefficientsUploadsTheDownloadedValuesUnderADecimalComma()
+        Dim kept As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Using dev As New Own(), d As New DialogDriver(Sub(f) Answer(f, "Yes"))
+                Dim uc As New dxucEditCoefficients(dev.Port)
+                uc.sbtnDownloadExistingValues.PerformClick()
+                uc.sbtnGo.PerformClick()
+                Dim c = modCoefficients.GetCoefficients(dev.Port, 0)
+                Assert.Equal(0.01, c.b0, 6)
+                Assert.Equal(0.01, c.t1, 6)
+                uc.Dispose()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kept
+        End Try
     End Sub
 End Class
