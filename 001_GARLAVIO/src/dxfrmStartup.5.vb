@@ -337,15 +337,17 @@ Partial Class dxfrmStartup
         ' Specifies whether to export only the text displayed in cells or cell values.
         link.ExportCellsAsDisplayText = False
 
-        link.ExportTo(True)
+        Try
+            link.ExportTo(True)
+        Finally
+            ' The provider is disposed here, so a caller must not use it after ExportTo returns.
+            provider.Dispose()
 
-        ' The provider is disposed here, so a caller must not use it after ExportTo returns.
-        provider.Dispose()
-
-        ' A new delegate for the same method on the same instance compares equal, so this removes
-        ' the handler added above.
-        RemoveHandler link.Progress, New ProgressEventHandler(AddressOf Export_Progress)
-        Cursor.Current = currentCursor
+            ' A new delegate for the same method on the same instance compares equal, so this removes
+            ' the handler added above.
+            RemoveHandler link.Progress, New ProgressEventHandler(AddressOf Export_Progress)
+            Cursor.Current = currentCursor
+        End Try
     End Sub
 
     Private Sub Export_Progress(ByVal sender As Object, ByVal e As ProgressEventArgs)
