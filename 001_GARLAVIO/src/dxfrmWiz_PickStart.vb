@@ -109,7 +109,8 @@ Public Class dxfrmWiz_PickStart
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show("Unable to show shot signal!", "An error occurred!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
-
+        Else
+            DevExpress.XtraEditors.XtraMessageBox.Show(ShotLabel, "An error occurred!", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
     End Sub
 
@@ -707,6 +708,7 @@ Public Class dxfrmWiz_PickStart
         stream.Position = 0
         Me.m_chart = New ChartFX.WinForms.Chart()
         Me.m_chart.Import(ChartFX.WinForms.FileFormat.Binary, stream)
+        stream.Dispose()
         Me.m_chart.Border = New ChartFX.WinForms.Adornments.ImageBorder(ChartFX.WinForms.Adornments.ImageBorderType.Default, Color.Transparent)
         'Set up copied chart.
         Me.m_chart.Series(0).Line.Width = 1
@@ -757,6 +759,7 @@ Public Class dxfrmWiz_PickStart
         rep.ShowPreviewDialog()
         rep.Dispose()
         m_Document.Dispose()
+        Me.m_chart.Dispose()
         GC.Collect()
     End Sub
 
@@ -775,9 +778,9 @@ Public Class dxfrmWiz_PickStart
             Call Me.m_chart.AxisX.GetScrollView(x1, x2)
             Dim yMin As Double, yMax As Double
             Call Me.m_chart.AxisY.GetScrollView(yMin, yMax)
-            ' Example: 13.6 s at 1.5 s per strip gives ceil(9.07) - 1 = 9 strips. These cover 0 to
-            ' 13.5 s plus the overlap, which is ceil(9/4) = 3 pages.
-            Me.m_colCount = Convert.ToInt32(Math.Ceiling((xMax - xMin) / Me.m_SecondsPerStrip)) - 1
+            ' Example: 13.6 s less the 0.1 s overlap at 1.5 s per strip gives ceil(9) = 9 strips.
+            ' These cover 0 to 13.5 s plus the overlap, which is ceil(9/4) = 3 pages.
+            Me.m_colCount = Convert.ToInt32(Math.Ceiling(Math.Round((xMax - xMin - Me.m_StripOverlap) / Me.m_SecondsPerStrip, 6)))
             Me.m_col = 0
             Dim yp0 As Double = Me.m_chart.AxisY.Min
             Dim yp1 As Double = Me.m_chart.AxisY.Max
