@@ -140,10 +140,9 @@ Partial Public Class dxfrmWiz_PerformRollingCount
 
             m_chart.AxisX.GetScrollView(dblEndMin, dblEndMax)
             m_chart.AxisY.GetScrollView(dblYEndMin, dblYEndMax)
-            ' The minus one drops the strip that would hold only the trailing overlap. Example:
-            ' 4.75 / 1.5 rounds up to 4, so 3 strips start at 0, 1.5 and 3.0 s, and each shows
-            ' 1.75 s, ending at 4.75 s.
-            m_colCount = Convert.ToInt32(System.Math.Ceiling((dblMax - dblMin) / m_SecondsPerStrip)) - 1
+            ' The trailing overlap is not a strip of its own. Example: (4.75 - 0.25) / 1.5 gives 3,
+            ' so 3 strips start at 0, 1.5 and 3.0 s, and each shows 1.75 s, ending at 4.75 s.
+            m_colCount = Convert.ToInt32(System.Math.Ceiling(System.Math.Round((dblMax - dblMin - m_StripOverlap) / m_SecondsPerStrip, 6)))
 
             m_col = 0
             Dim dblYMin As Double
