@@ -205,9 +205,9 @@ Public Class dxfrmWiz_PickKick
         If SignalTrace.StartTenCollarSpacing <> SignalTrace.EndTenCollarSpacing Then
             ' Joints from DataStart to FluidKick, scaled at ten collars per spacing. DataStart
             ' 2000, FluidKick 26000 and a 6000-sample spacing give 24000 / 6000 * 10 = 40. The
-            ' value is left unchanged when both spacing ends are equal, and it is not rounded here
-            ' as it is in the click and detect paths.
-            SignalTrace.FixedCalliperCount = CDbl(SignalTrace.FluidKick - SignalTrace.DataStart) / CDbl(Math.Abs(SignalTrace.EndTenCollarSpacing - SignalTrace.StartTenCollarSpacing)) * 10.0
+            ' value is left unchanged when both spacing ends are equal, and it is rounded here as
+            ' it is in the click and detect paths.
+            SignalTrace.FixedCalliperCount = Math.Round(CDbl(SignalTrace.FluidKick - SignalTrace.DataStart) / CDbl(Math.Abs(SignalTrace.EndTenCollarSpacing - SignalTrace.StartTenCollarSpacing)) * 10.0, 3)
         End If
 
         ' The strip chart's shaded section follows the ten-collar span. Here the overview section
@@ -622,8 +622,8 @@ Public Class dxfrmWiz_PickKick
                     .lcProgressMessage.Text = String.Format("Re-plotting charts...")
                     Application.DoEvents()
                     ' The date comes from strShotDateTime, which must parse with
-                    ' Convert.ToDateTime. Unlike DisplayShotSignal, no pressure text is passed.
-                    If modViewSignals.PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And modViewSignals.PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "", ShotSampleRate) Then
+                    ' Convert.ToDateTime. The pressure text is passed as in DisplayShotSignal.
+                    If modViewSignals.PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And modViewSignals.PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "S2S Gauge Pressure = " & strPressure, ShotSampleRate) Then
                         UpdateMarkersLabels()
                         cfxStripChart.AxisX.SetScrollView(zMin, zMax)
                     Else
