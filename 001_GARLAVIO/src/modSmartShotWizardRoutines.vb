@@ -1377,12 +1377,11 @@ L0:
             End If
             Dim max_next_AverageAcousticVelocity As Double
             Dim min_next_AverageAcousticVelocity As Double
-            ' A band around the initial midpoint: 15 % around 60 gives 51 to 69. The band is only
-            ' tested when the overall absolute-limit flag is also on.
+            ' A band around the initial midpoint: 15 % around 60 gives 51 to 69.
             If Overall_EnforceAverageAcousticVelocityLimits And initialSpacing_AverageAcousticVelocityMinimum > 0 Then
                 min_next_AverageAcousticVelocity = ((100 - Overall_AverageAcousticVelocityVariancePercentage) / 100) * initialSpacing_AverageAcousticVelocityMinimum
                 max_next_AverageAcousticVelocity = ((100 + Overall_AverageAcousticVelocityVariancePercentage) / 100) * initialSpacing_AverageAcousticVelocityMinimum
-                If Overall_EnforceAbsoluteAcousticVelocityLimits Then
+                If Overall_EnforceAverageAcousticVelocityLimits Then
                     If For_Acoustic_Velocity < min_next_AverageAcousticVelocity Or For_Acoustic_Velocity > max_next_AverageAcousticVelocity Then
                         boolContinue = False
                     End If
