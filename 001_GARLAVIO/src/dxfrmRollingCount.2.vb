@@ -439,7 +439,7 @@ Partial Public Class dxfrmRollingCount
             StartTen = CInt(SpacingRow.Item("START TEN COLLAR SPACING"))
             EndTen = CInt(SpacingRow.Item("END TEN COLLAR SPACING"))
             ' This is the inclusive sample count, e.g. 1000 to 1999 gives 1000.
-            TenCollarSpacing = Abs(EndTen - StartTen + 1)
+            TenCollarSpacing = Abs(EndTen - StartTen) + 1
             ' Flip forward is offered only when a spacing of the same length still ends at or
             ' before the fluid kick.
             If EndTen + TenCollarSpacing <= SignalTrace.FluidKick Then
