@@ -177,7 +177,7 @@ Partial Public Class dxfrmRollingCount
                                 ' collars setting. For example, start 0 and end 999 give 1000
                                 ' samples, so with 0.5 collars an end snaps only if a peak is
                                 ' within 50 samples.
-                                Me.TenCollarSpacing = System.Math.Abs(Me.EndTen - Me.StartTen + 1)
+                                Me.TenCollarSpacing = System.Math.Abs(Me.EndTen - Me.StartTen) + 1
 
                                 ' The tolerance comes from the file's pair before either end
                                 ' moves. Each end moves to its nearest peak only when that peak is
