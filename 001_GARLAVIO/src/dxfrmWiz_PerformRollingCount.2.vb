@@ -530,7 +530,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
             EndTen = GridRow.Item("END TEN COLLAR SPACING")
             ' Abs keeps the length positive if the marks are reversed. For example, 1000 to 5999
             ' gives 5000 samples.
-            TenCollarSpacing = Abs(EndTen - StartTen + 1)
+            TenCollarSpacing = Abs(EndTen - StartTen) + 1
             ' Flipping forward is allowed only if an equal spacing placed after this one still
             ' ends at or before the fluid kick. For example, EndTen 5999 plus 5000 gives 10999.
             If EndTen + TenCollarSpacing <= SignalTrace.FluidKick Then
