@@ -261,7 +261,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                                 ' the inclusive bounds (5199 - 1200 + 1 = 4000). Later Shift
                                 ' moves, snap tolerances and the flip-forward check all use this
                                 ' new length.
-                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing + 1))
+                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing) + 1)
                                 StartTen = SpacingsArray(ListSpacingIndex).StartTenCollarSpacing
 
                                 SpacingsData.Columns("START TEN COLLAR SPACING").ReadOnly = False
@@ -285,7 +285,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                                 End If
                                 SpacingsArray(ListSpacingIndex).EndTenCollarSpacing = tmpEndTenCollarSpacing
                                 SpacingsArray(ListSpacingIndex).EndAtSeconds = CDbl(Round(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing / ShotSampleRate, 4))
-                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing + 1))
+                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing) + 1)
                                 EndTen = SpacingsArray(ListSpacingIndex).EndTenCollarSpacing
 
                                 SpacingsData.Columns("END TEN COLLAR SPACING").ReadOnly = False
@@ -450,7 +450,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                                 SpacingsArray(ListSpacingIndex).StartAtSeconds = CDbl(Round(SpacingsArray(ListSpacingIndex).StartTenCollarSpacing / ShotSampleRate, 4))
                                 ' Moving the start with Ctrl changes the window length, so
                                 ' TenCollarSpacing is recomputed here as well.
-                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing + 1))
+                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing) + 1)
                                 StartTen = SpacingsArray(ListSpacingIndex).StartTenCollarSpacing
 
                                 SpacingsData.Columns("START TEN COLLAR SPACING").ReadOnly = False
@@ -474,7 +474,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                                 End If
                                 SpacingsArray(ListSpacingIndex).EndTenCollarSpacing = tmpEndTenCollarSpacing
                                 SpacingsArray(ListSpacingIndex).EndAtSeconds = CDbl(Round(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing / ShotSampleRate, 4))
-                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing + 1))
+                                TenCollarSpacing = CInt(Abs(SpacingsArray(ListSpacingIndex).EndTenCollarSpacing - SpacingsArray(ListSpacingIndex).StartTenCollarSpacing) + 1)
                                 EndTen = SpacingsArray(ListSpacingIndex).EndTenCollarSpacing
 
                                 SpacingsData.Columns("END TEN COLLAR SPACING").ReadOnly = False
