@@ -201,7 +201,7 @@ Partial Public Class dxfrmWiz_PerformRollingCount
                                 Me.EndTen = arrCalliperSpacings(spanPairs * 2 + 1)
                                 ' The width counts both ends, so start 1200 and end 1499 give 300
                                 ' samples.
-                                Me.TenCollarSpacing = Math.Abs(Me.EndTen - Me.StartTen + 1)
+                                Me.TenCollarSpacing = Math.Abs(Me.EndTen - Me.StartTen) + 1
 
                                 '  Check for snapping the START marker to the nearest peak.
                                 UDTIndex = modADDCount.FindNearestPeak(Me.SignalTrace, arrCalliperSpacings(spanPairs * 2), "", False, 0)
