@@ -143,7 +143,7 @@ Partial Public Class dxfrmViewShot
         ' VB's And does not short-circuit, so both charts are plotted even if the first fails. The
         ' error shows if either returns False.
         If PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, String.Empty, ShotSampleRate) And _
-            PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, String.Empty, ShotSampleRate) Then
+            PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "S2S Gauge Pressure = " & strPressure, ShotSampleRate) Then
 
             'Update the strip chart annotations to make it look pretty
             UpdateMarkersLabels()
