@@ -148,4 +148,40 @@ Public Class PrintPreviewTests
             Assert.True(reach(0) > 0.85, "the picture ends at " & reach(0).ToString("P0") & " of the page")
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RollingCountPrintsTheLastStripWithoutOverlap()
+        ' The shot's kick is at 4.1 s, so 1 s strips with no overlap print 6 s: six strips, one more
+        ' than the first page's five.
+        Dim title As New List(Of String), ink As New List(Of Integer()), reach As New List(Of Double)
+        Using d As New DialogDriver(Answer(title, ink, reach, Sub(f)
+                                                            If TypeOf f Is dxfrmRollingCount Then
+                                                                Dim rc = CType(f, dxfrmRollingCount)
+                                                                f.BeginInvoke(New Action(Sub()
+                                                                                             rc.bbiPrint.PerformClick()
+                                                                                             rc.bbiAccept.PerformClick()
+                                                                                         End Sub))
+                                                            ElseIf TypeOf f Is dxfrmStripChartPrintOptions Then
+                                                                Dim o = CType(f, dxfrmStripChartPrintOptions)
+                                                                o.seditStripsPerPage.EditValue = 5D
+                                                                o.seditSecondsPerStrip.EditValue = 1D
+                                                                o.seditOverlapSeconds.EditValue = 0D
+                                                                DialogDriver.Press(f, "OK")
+                                                            Else
+                                                                DialogDriver.Press(f, "OK")
+                                                            End If
+                                                        End Sub))
+            Dim main = OpenMain()
+            Dim v = main.GridView1
+            v.FocusedRowHandle = Enumerable.Range(0, v.DataRowCount).First(Function(i) CStr(v.GetRowCellValue(i, "FILE NAME")).Contains("08_00_00"))
+            Application.DoEvents()
+            main.bbiRollingCount.PerformClick()
+            main.Close()
+            Application.DoEvents()
+            Assert.Empty(d.Errors)
+            Assert.Equal({"Strip Chart"}, title)
+            ' Five strips fill the first page; the sixth starts a second.
+            Assert.Equal(2, ink(0).Length)
+        End Using
+    End Sub
 End Class
