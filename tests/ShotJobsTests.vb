@@ -456,4 +456,15 @@ Public Class ShotJobsTests
         Assert.Equal(1.0, modCommonFunctions.CalcReturnTime(100, 1099, 1000.0), 9)
         Assert.Equal(0.0, modCommonFunctions.CalcReturnTime(100, 1099, 0.0))
     End Sub
+
+    <Fact>
+    Public Sub RollingCountStartsAtTheDataStartWhenASpacingLiesBeforeIt()
+        ' Data start 1000, kick 5000. A (200-600) lies before the start; B (800-1200) sets the rate
+        ' from the data start to C (3000-3500): 2000 * 10 / 400 + 2000 * 10 / 500 = 90.
+        Dim spacings() As modRollingCalliperCount.SpacingsArrayStructure = {
+            New modRollingCalliperCount.SpacingsArrayStructure With {.UniqueID = 1, .StartTenCollarSpacing = 200, .EndTenCollarSpacing = 600},
+            New modRollingCalliperCount.SpacingsArrayStructure With {.UniqueID = 2, .StartTenCollarSpacing = 800, .EndTenCollarSpacing = 1200},
+            New modRollingCalliperCount.SpacingsArrayStructure With {.UniqueID = 3, .StartTenCollarSpacing = 3000, .EndTenCollarSpacing = 3500}}
+        Assert.Equal(90.0, modRollingCalliperCount.CalculateRollingCalliperCount(1000, 5000, spacings, 3), 9)
+    End Sub
 End Class
