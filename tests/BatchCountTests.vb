@@ -527,4 +527,15 @@ Public Class BatchCountTests
         Assert.InRange(MainCalcAVel(101.325, 15, 500, 0.063, 0.65, 4600, 190, 2.0), 600.0!, 1000.0!)
     End Sub
 
+    <Fact>
+    Public Sub SmartShotSpreadUniformityCountsDivisionsFromTheIntervalStart()
+        ' Data start 2000, kick 4000: one spacing over the whole interval puts its points into all
+        ' ten divisions of the interval.
+        Dim trace As New modViewSignals.structAcousticSignal
+        trace.PeaksOnlyData = New Double(4999) {}
+        Dim spacings() As modRollingCalliperCount.SpacingsArrayStructure = {
+            New modRollingCalliperCount.SpacingsArrayStructure With {.UniqueID = 1, .StartTenCollarSpacing = 2000, .EndTenCollarSpacing = 4000}}
+        Assert.Equal(100.0!, modADDCount.GetSpreadUniformity(trace, 2000, 4000, spacings, 1))
+    End Sub
+
 End Class
