@@ -418,8 +418,8 @@ Public Class dxfrmWiz_PickStart
 
                 'Used ten-collar markings as boundaries for constraining the movement of the start-of-data marker.
                 Me.SignalTrace.DataStart = CInt(Math.Min(Math.Max(0, dblClickPosition * Me.ShotSampleRate), Me.SignalTrace.TotalDataPoints - 1))
-                ' Ctrl+Shift picks the highest DataPoints sample in the first 0.25 s, at index 1
-                ' or above. At 1000 samples per second that scans indexes 250 down to 1, and a tie
+                ' Ctrl+Shift picks the highest DataPoints sample in the first 0.25 s. At 1000
+                ' samples per second that scans indexes 250 down to 0, and a tie
                 ' keeps the higher index. Ctrl alone walks back from the click to a zero or a sign
                 ' change. Shift alone sets the start to 0.
                 If My.Computer.Keyboard.CtrlKeyDown Then
@@ -430,7 +430,7 @@ Public Class dxfrmWiz_PickStart
                         Dim LowerLimit As Integer = 0
                         Dim LocalPeak As Integer = HigherLimit
                         Dim LocalPeakValue As Double = Me.SignalTrace.DataPoints(LocalPeak)
-                        For k As Integer = HigherLimit - 1 To LowerLimit + 1 Step -1
+                        For k As Integer = HigherLimit - 1 To LowerLimit Step -1
                             If Me.SignalTrace.DataPoints(k) > LocalPeakValue Then
                                 LocalPeak = k
                                 LocalPeakValue = Me.SignalTrace.DataPoints(k)
