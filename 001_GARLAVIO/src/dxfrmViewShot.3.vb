@@ -240,10 +240,10 @@ Partial Public Class dxfrmViewShot
             Dim vMinY, vMaxY As Double
             m_chart.AxisY.GetScrollView(vMinY, vMaxY)
 
-            ' This is one less than the number of strips covering the axis range. Example: range 0
-            ' to 8.5 with 2 s strips gives Ceiling(4.25) - 1 = 4 strips, and the page footer shows
+            ' This is the number of strips to print. Example: range 0 to 8.5 with 0.5 s overlap and
+            ' 2 s strips gives Ceiling(4) = 4 strips, and the page footer shows
             ' Ceiling(4 / StripsPerPage) pages.
-            m_colCount = Convert.ToInt32(Ceiling((maxX - minX) / m_SecondsPerStrip)) - 1
+            m_colCount = Convert.ToInt32(Ceiling(Math.Round((maxX - minX - m_StripOverlap) / m_SecondsPerStrip, 6)))
             m_col = 0
             minY = m_chart.AxisY.Min
             Dim maxY As Double = m_chart.AxisY.Max
