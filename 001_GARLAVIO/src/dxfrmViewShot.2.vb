@@ -323,7 +323,7 @@ Partial Public Class dxfrmViewShot
                             Application.DoEvents()
 
                             'Update our charts with our updated plot...
-                            If modViewSignals.PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And modViewSignals.PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "", ShotSampleRate) Then
+                            If modViewSignals.PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And modViewSignals.PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "S2S Gauge Pressure = " & strPressure, ShotSampleRate) Then
                                 Call UpdateMarkersLabels()
 
                                 'Go scroll back to the user's chosen location for this chart...
