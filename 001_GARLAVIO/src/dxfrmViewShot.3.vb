@@ -104,7 +104,7 @@ Partial Public Class dxfrmViewShot
                     ' And does not short-circuit, so both charts are plotted even when the first
                     ' fails. Convert.ToDateTime throws if the stored shot time cannot be parsed.
                     If PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And
-                      PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "", ShotSampleRate) Then
+                      PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "S2S Gauge Pressure = " & strPressure, ShotSampleRate) Then
 
                         UpdateMarkersLabels()
 
@@ -533,7 +533,7 @@ Partial Public Class dxfrmViewShot
             Application.DoEvents()
 
             If PlotFullChart(cfxFull, SignalTrace, strWellName, strUWI, "", ShotSampleRate) And
-              PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "", ShotSampleRate) Then
+              PlotStripChart(cfxStripChart, SignalTrace, String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", Convert.ToDateTime(strShotDateTime)), strNotes, "S2S Gauge Pressure = " & strPressure, ShotSampleRate) Then
 
                 UpdateMarkersLabels()
 
