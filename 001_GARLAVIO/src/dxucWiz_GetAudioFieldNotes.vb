@@ -561,6 +561,7 @@ Public Class dxucWiz_GetAudioFieldNotes
             If Me.oskProcess Is Nothing OrElse Me.oskProcess.HasExited = True Then
                 If Me.oskProcess IsNot Nothing AndAlso Me.oskProcess.HasExited = True Then
                     Me.oskProcess.Close()
+                    Me.oskProcess = Nothing
                 End If
 
                 Dim tmpProcess As New Process()
