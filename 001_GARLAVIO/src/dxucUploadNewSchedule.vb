@@ -304,12 +304,12 @@ Public Class dxucUploadNewSchedule
         ' Times go to the instrument as whole seconds since 2006-01-01 00:00. That date is also
         ' the editors' MinValue, so any accepted date gives a non-negative count. Example:
         ' 2006-01-02 00:00 gives 86,400.
-        ScheduleHeader.StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), ScheduleHeader.StartTime.DateTime)
+        ScheduleHeader.StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), ScheduleHeader.StartTime.DateTime)
         ' This reads the end editor after the segment builders above have snapped it to the last
         ' shot, so the header end matches the final segment. Filling the header before the Select
         ' Case would store the unsnapped end.
         ScheduleHeader.EndTime.DateTime = DateEditScheduleEndTime.EditValue
-        ScheduleHeader.EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), ScheduleHeader.EndTime.DateTime)
+        ScheduleHeader.EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), ScheduleHeader.EndTime.DateTime)
         ScheduleHeader.TotalCount = TotalShots
 
         ' Both text fields are padded with spaces to 32 characters. The editors' MaxLength of 32
@@ -480,9 +480,9 @@ ErrHandler:
 
         With tmpSegment(0)
             .StartTime.DateTime = strdt
-            .StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .StartTime.DateTime)
+            .StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .StartTime.DateTime)
             .EndTime.DateTime = enddt
-            .EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .EndTime.DateTime)
+            .EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .EndTime.DateTime)
             .Count = TotalShots
             .ShotTypeValue = Convert.ToUInt16(0)
             .ShotType = FFSDataType_Type.ACOUSTIC_SHOT
@@ -652,8 +652,8 @@ ErrHandler:
 
             With tmpSegment(i)
                 ' Seconds since 2006-01-01 00:00, the same epoch as the header.
-                .StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .StartTime.DateTime)
-                .EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .EndTime.DateTime)
+                .StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .StartTime.DateTime)
+                .EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .EndTime.DateTime)
                 .ShotTypeValue = Convert.ToUInt16(0)
                 .ShotType = FFSDataType_Type.ACOUSTIC_SHOT
                 .ShotLength = ShotLength
@@ -822,8 +822,8 @@ ErrHandler:
             End Select
 
             With tmpSegment(i)
-                .StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .StartTime.DateTime)
-                .EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .EndTime.DateTime)
+                .StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .StartTime.DateTime)
+                .EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .EndTime.DateTime)
                 .ShotTypeValue = Convert.ToUInt16(0)
                 .ShotType = FFSDataType_Type.ACOUSTIC_SHOT
                 .ShotLength = ShotLength
@@ -932,13 +932,13 @@ ErrHandler:
                 End If
             End If
 
-            arrSegments(i).StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), arrSegments(i).StartTime.DateTime)
+            arrSegments(i).StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), arrSegments(i).StartTime.DateTime)
 
             ' The row's duration, not its LAST SHOT, sets the end, so loaded templates shift to
             ' the current start time.
             Dim intDuration As Integer = nr("DURATION (minutes)")
             arrSegments(i).EndTime.DateTime = DateAdd(DateInterval.Minute, intDuration, arrSegments(i).StartTime.DateTime)
-            arrSegments(i).EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), arrSegments(i).EndTime.DateTime)
+            arrSegments(i).EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), arrSegments(i).EndTime.DateTime)
 
             arrSegments(i).Count = nr("SHOT COUNT")
 
@@ -1077,9 +1077,9 @@ ErrHandler:
             Dim nr As DataRow = GridView1.GetDataRow(i)
 
             arrSegments(i).StartTime.DateTime = nr("FIRST SHOT")
-            arrSegments(i).StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), arrSegments(i).StartTime.DateTime)
+            arrSegments(i).StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), arrSegments(i).StartTime.DateTime)
             arrSegments(i).EndTime.DateTime = nr("LAST SHOT")
-            arrSegments(i).EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), arrSegments(i).EndTime.DateTime)
+            arrSegments(i).EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), arrSegments(i).EndTime.DateTime)
             arrSegments(i).Count = nr("SHOT COUNT")
             arrSegments(i).ShotTypeValue = Convert.ToUInt16(0)
             arrSegments(i).ShotType = FFSDataType_Type.ACOUSTIC_SHOT
