@@ -345,7 +345,7 @@ Module modAcousticShot
         Response.Time.Value = BitConverter.ToUInt32(ShotHeaderBytes, CurPos) : CurPos += 4
         Response.Time.DateTime = DateAdd(DateInterval.Minute,
                                          CLng(CDbl(Response.Time.Value) \ 60),
-                                         Convert.ToDateTime("January 01, 2006 12:00 AM"))
+                                         New DateTime(2006, 1, 1))
         Response.Time.DateTime = DateAdd(DateInterval.Second,
                                          CDbl(Response.Time.Value Mod 60),
                                          Response.Time.DateTime)
