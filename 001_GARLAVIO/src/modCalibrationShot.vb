@@ -117,13 +117,13 @@ Module modCalibrationShot
             LogHeader.DataHeader.DataLength = ReadBinaryUInt32(ReadResponse.BlockData, Index)
 
             LogHeader.StartTime.Value = ReadBinaryUInt32(ReadResponse.BlockData, Index)
-            ' Value counts seconds from the epoch parsed here, added as whole minutes and then the
+            ' Value counts seconds from the epoch given here, added as whole minutes and then the
             ' remaining seconds. 3725 gives 62 minutes plus 5 seconds, so 1:02:05 after the epoch.
-            LogHeader.StartTime.DateTime = DateAdd(DateInterval.Minute, (LogHeader.StartTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+            LogHeader.StartTime.DateTime = DateAdd(DateInterval.Minute, (LogHeader.StartTime.Value \ 60), New DateTime(2006, 1, 1))
             LogHeader.StartTime.DateTime = DateAdd(DateInterval.Second, (LogHeader.StartTime.Value Mod 60), LogHeader.StartTime.DateTime)
 
             LogHeader.EndTime.Value = ReadBinaryUInt32(ReadResponse.BlockData, Index)
-            LogHeader.EndTime.DateTime = DateAdd(DateInterval.Minute, (LogHeader.EndTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+            LogHeader.EndTime.DateTime = DateAdd(DateInterval.Minute, (LogHeader.EndTime.Value \ 60), New DateTime(2006, 1, 1))
             LogHeader.EndTime.DateTime = DateAdd(DateInterval.Second, (LogHeader.EndTime.Value Mod 60), LogHeader.EndTime.DateTime)
 
             ' DataLength must fit in the block after the 4-byte prefix and hold at least the
