@@ -596,6 +596,10 @@ Public Class DeviceTests
             Dim sh = modAcousticShot.ReadAcousticShotHeader(10, dev.Port)
             Assert.True(sh.Completed)
             Assert.Contains(10S, modFind.GetBlocks(FFSDataType_Type.ACOUSTIC_SHOT, dev.Port).Select(Function(h) h.Value))
+            ' A note that fills its 100 characters, one of them accented, is sent as well.
+            uc.teditNotes.Text = "Puits de Québec, tubage ouvert".PadRight(100, "."c)
+            uc.sbtnGo.PerformClick()
+            Assert.Equal(11, CInt(ReadStatus(dev.Port).Shot.Last.Value))
         End Using
     End Sub
 
@@ -996,5 +1000,21 @@ Public Class DeviceTests
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = kept
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub IntensiveScheduleSpacesShotsTenMinutesAfterTheFirstHour()
+        Using dev As New Own(), d As New DialogDriver(Sub(f) Answer(f, "Yes")), w As New dxfrmCommunications(False, False)
+            Dim uc = Docked(New dxucUploadNewSchedule(dev.Port), w)
+            uc.xtcSchedule.SelectedTabPage = uc.xtpStandardScheduleIntensive
+            uc.teditUWI.Text = "102/05-06-007-08W4/00"
+            uc.teditWellName.Text = "NEW WELL"
+            uc.DateEditScheduleStartTime.DateTime = Now.Date.AddDays(1)
+            uc.DateEditScheduleEndTime.DateTime = Now.Date.AddDays(1).AddMinutes(90)
+            uc.sbtnGo.PerformClick()
+            ' Twelve shots five minutes apart in the first hour, then 60, 70, 80 and 90 minutes.
+            Dim rs = ReadStatus(dev.Port)
+            Assert.Equal(16, CInt(rs.Schedule.Header.TotalCount))
+        End Using
     End Sub
 End Class
