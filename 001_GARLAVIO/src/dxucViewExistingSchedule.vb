@@ -137,7 +137,7 @@ Public Class dxucViewExistingSchedule
         Dim ScheduleStartTime As modPackets.TimeDate_Type
         ScheduleStartTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, Index)
         ' Extract the minutes first.
-        ScheduleStartTime.DateTime = DateAdd(DateInterval.Minute, CInt(ScheduleStartTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        ScheduleStartTime.DateTime = DateAdd(DateInterval.Minute, CInt(ScheduleStartTime.Value \ 60), New DateTime(2006, 1, 1))
         ' Extract the seconds
         ScheduleStartTime.DateTime = DateAdd(DateInterval.Second, ScheduleStartTime.Value Mod 60, ScheduleStartTime.DateTime)
         teditStartTime.Text = String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", ScheduleStartTime.DateTime)
@@ -146,7 +146,7 @@ Public Class dxucViewExistingSchedule
         Dim ScheduleEndTime As modPackets.TimeDate_Type
         ScheduleEndTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, Index)
         ' Extract the minutes first.
-        ScheduleEndTime.DateTime = DateAdd(DateInterval.Minute, CInt(ScheduleEndTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        ScheduleEndTime.DateTime = DateAdd(DateInterval.Minute, CInt(ScheduleEndTime.Value \ 60), New DateTime(2006, 1, 1))
         ' Extract the seconds
         ScheduleEndTime.DateTime = DateAdd(DateInterval.Second, ScheduleEndTime.Value Mod 60, ScheduleEndTime.DateTime)
         teditEndTime.Text = String.Format("{0:yyyy-MMM-dd  HH:mm:ss}", ScheduleEndTime.DateTime)
@@ -167,11 +167,11 @@ Public Class dxucViewExistingSchedule
 
             ShotSequence = ShotSequence + 1
             Segment.StartTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, Index)
-            Segment.StartTime.DateTime = DateAdd(DateInterval.Minute, CInt(Segment.StartTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+            Segment.StartTime.DateTime = DateAdd(DateInterval.Minute, CInt(Segment.StartTime.Value \ 60), New DateTime(2006, 1, 1))
             Segment.StartTime.DateTime = DateAdd(DateInterval.Second, Segment.StartTime.Value Mod 60, Segment.StartTime.DateTime)
 
             Segment.EndTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, Index)
-            Segment.EndTime.DateTime = DateAdd(DateInterval.Minute, CInt(Segment.EndTime.Value \ 60), Convert.ToDateTime("January 01, 2006 12:00 AM"))
+            Segment.EndTime.DateTime = DateAdd(DateInterval.Minute, CInt(Segment.EndTime.Value \ 60), New DateTime(2006, 1, 1))
             Segment.EndTime.DateTime = DateAdd(DateInterval.Second, Segment.EndTime.Value Mod 60, Segment.EndTime.DateTime)
 
             Segment.Count = modBinaryFunctions.ReadBinaryUInt16(Packet, Index)
