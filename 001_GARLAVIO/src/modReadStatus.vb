@@ -83,7 +83,7 @@ Module modReadStatus
         ' The count of seconds since the fixed epoch in the code is added as whole minutes, then
         ' the remainder as seconds. A value of 3725 gives the epoch plus 62 minutes and 5 seconds.
         ' The schedule times below use the same conversion.
-        rv.Time.DateTime = DateAdd(DateInterval.Minute, rv.Time.Value \ 60, Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        rv.Time.DateTime = DateAdd(DateInterval.Minute, rv.Time.Value \ 60, New DateTime(2006, 1, 1))
         rv.Time.DateTime = DateAdd(DateInterval.Second, rv.Time.Value Mod 60, rv.Time.DateTime)
 
         rv.FirmwareVersion = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
@@ -137,18 +137,18 @@ Module modReadStatus
         rv.Schedule.Header.Well.UWI = modBinaryFunctions.ReadBinaryFixedLengthString(Packet, BinaryIndex, 32)
         rv.Schedule.Header.Well.Name = modBinaryFunctions.ReadBinaryFixedLengthString(Packet, BinaryIndex, 32)
         rv.Schedule.Header.StartTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
-        rv.Schedule.Header.StartTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Header.StartTime.Value \ 60, Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        rv.Schedule.Header.StartTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Header.StartTime.Value \ 60, New DateTime(2006, 1, 1))
         rv.Schedule.Header.StartTime.DateTime = DateAdd(DateInterval.Second, rv.Schedule.Header.StartTime.Value Mod 60, rv.Schedule.Header.StartTime.DateTime)
         rv.Schedule.Header.EndTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
-        rv.Schedule.Header.EndTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Header.EndTime.Value \ 60, Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        rv.Schedule.Header.EndTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Header.EndTime.Value \ 60, New DateTime(2006, 1, 1))
         rv.Schedule.Header.EndTime.DateTime = DateAdd(DateInterval.Second, rv.Schedule.Header.EndTime.Value Mod 60, rv.Schedule.Header.EndTime.DateTime)
         rv.Schedule.Header.TotalCount = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
 
         rv.Schedule.Segment.StartTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
-        rv.Schedule.Segment.StartTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Segment.StartTime.Value \ 60, Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        rv.Schedule.Segment.StartTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Segment.StartTime.Value \ 60, New DateTime(2006, 1, 1))
         rv.Schedule.Segment.StartTime.DateTime = DateAdd(DateInterval.Second, rv.Schedule.Segment.StartTime.Value Mod 60, rv.Schedule.Segment.StartTime.DateTime)
         rv.Schedule.Segment.EndTime.Value = modBinaryFunctions.ReadBinaryUInt32(Packet, BinaryIndex)
-        rv.Schedule.Segment.EndTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Segment.EndTime.Value \ 60, Convert.ToDateTime("January 01, 2006 12:00 AM"))
+        rv.Schedule.Segment.EndTime.DateTime = DateAdd(DateInterval.Minute, rv.Schedule.Segment.EndTime.Value \ 60, New DateTime(2006, 1, 1))
         rv.Schedule.Segment.EndTime.DateTime = DateAdd(DateInterval.Second, rv.Schedule.Segment.EndTime.Value Mod 60, rv.Schedule.Segment.EndTime.DateTime)
         rv.Schedule.Segment.Count = modBinaryFunctions.ReadBinaryUInt16(Packet, BinaryIndex)
         rv.Schedule.Segment.ShotTypeValue = modBinaryFunctions.ReadBinaryUInt16(Packet, BinaryIndex)
