@@ -62,8 +62,8 @@ Module modSetTime
             .ClockTime.DateTime = TimeToSet
             ' Seconds from the fixed epoch on this line to TimeToSet, with both taken as given and
             ' no time-zone conversion. One day after the epoch gives 86400, and earlier times give
-            ' negative values. The epoch string is parsed with the current culture.
-            .ClockTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), TimeToSet)
+            ' negative values.
+            .ClockTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), TimeToSet)
             ' 24 is the 20 header bytes plus the 4-byte clock value, with sync bytes and CRC
             ' excluded. This must run after ClockTime is set.
             .CRC = clsCRC.CalcCRC(ToBytes_SetTimeCommand(stc, False), 24)
