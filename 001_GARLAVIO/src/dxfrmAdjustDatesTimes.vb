@@ -38,14 +38,14 @@ Public Class dxfrmAdjustDatesTimes
         ' Srs 8.x database takes Julian Day Numbers (decimal) as acceptable dates-times - the smallest of these decimals is 0.0000000000 
         ' - this equates to a date of minus 4713 Jan 1st at midday or 01 January 2006 12:00 A.M. (if we are talking about non-negative dates only) - any earlier will screw up the Julian Day Numbers
         ' Search the web for discussions about Julian Day Numbers for a better understanding about why there could possibly be a problem with dates before JDN = 0.0000000000
-        MinimumAllowableDate = CDate("01 January 2006 12:00 AM") 'Srs8.x databases cannot be set to dates before this.
+        MinimumAllowableDate = New DateTime(2006, 1, 1) 'Srs8.x databases cannot be set to dates before this.
 
         ' - the largest of these is 9999999999.99999 - that's a date of Late November 31696, but due to the nature of Julian Day Numbers (to find out more
         ' do some research on the subject)) the maximum date that the Srs8.x database can store is Tuesday, December 31, 5492 09:46:39 PM for the least significant value 0.0000000000 (01 January 2006 12:00 AM)
         MaximumAllowableDate = DateAdd(DateInterval.Second, 15, MaximumAllowableDate) 'need to do this quirk to get the maximum number of seconds to np the max number of minutes
         ' The maximum is the minimum date plus a fixed number of minutes. Both bounds must be
         ' assigned before the warning text below reads them.
-        MaximumAllowableDate = DateAdd(DateInterval.Minute, 71582788, CDate("01 January 2006 12:00 AM")) 'that is, temporarily first add the maximum number of minutes before adding the seconds
+        MaximumAllowableDate = DateAdd(DateInterval.Minute, 71582788, New DateTime(2006, 1, 1)) 'that is, temporarily first add the maximum number of minutes before adding the seconds
 
 
         ' The warning text is built once here, so later changes to the bounds won't show in it.
