@@ -49,7 +49,7 @@ Public Class dxucEditCoefficients
 			.CalibrationDate = CDate(DateEditCalibrationDate.EditValue)
 			' Stored as a day count from 2006-01-01, the earliest date the editor allows. For
 			' example, 2006-01-11 gives 10.
-			.CalibrationDateValue = DateDiff(DateInterval.Day, Convert.ToDateTime("January 1, 2006"), .CalibrationDate)
+			.CalibrationDateValue = DateDiff(DateInterval.Day, New DateTime(2006, 1, 1), .CalibrationDate)
 
 			' Val reads the leading number and gives 0 for blank or non-numeric text, so an empty
 			' field uploads as 0.
@@ -305,7 +305,7 @@ ExitPoint:
 								Else
 									' A non-date falls back to the editor's minimum date, which
 									' makes CalibrationDateValue 0.
-									DateEditCalibrationDate.EditValue = Convert.ToDateTime("January 01, 2006")
+									DateEditCalibrationDate.EditValue = New DateTime(2006, 1, 1)
 								End If
 
 							Case Else
