@@ -41,7 +41,7 @@ Public Class dxucPersonalizeDevice
             If (IsDate(.PurchaseLeaseDate) And (.PurchaseLeaseDate <> CDate(Nothing))) Then
                 ' Stored as whole days since 2006-01-01; for example, 2006-03-01 gives 59. The
                 ' date editor's MinValue of 2006-01-01 keeps this from going negative.
-                .PurchaseLeaseDateValue = DateDiff(DateInterval.Day, Convert.ToDateTime("January 1, 2006"), .PurchaseLeaseDate)
+                .PurchaseLeaseDateValue = DateDiff(DateInterval.Day, New DateTime(2006, 1, 1), .PurchaseLeaseDate)
             Else
                 .PurchaseLeaseDateValue = 0
             End If
