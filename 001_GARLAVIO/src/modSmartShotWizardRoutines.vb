@@ -414,7 +414,7 @@ Module modSmartShotWizardRoutines
         Dim ShotRow As Integer = -1
         Dim ShotTime As Date
         Dim RowCount As Int16
-        ShotTime = Convert.ToDateTime("January 01, 2006")
+        ShotTime = New DateTime(2006, 1, 1)
         RowCount = gvProcessedShots.DataRowCount
         If RowCount >= 1 Then
             For RowIndex As Int16 = 0 To RowCount - 1
@@ -788,7 +788,7 @@ L0:
     Friend Function Wiz_GetClockTimeS2S(ByRef ConnectedSerialPort As SerialPort) As DateTime
         ' Returns the fixed base date when the status read fails or the gauge is not idle. Callers
         ' must treat that value as no clock reading.
-        Wiz_GetClockTimeS2S = Convert.ToDateTime("January 01, 2006")
+        Wiz_GetClockTimeS2S = New DateTime(2006, 1, 1)
         Dim strErrorMessage As String
         Dim StatusInfo As modReadStatus.ReadStatusResponse_Type
         StatusInfo = New modReadStatus.ReadStatusResponse_Type
@@ -1712,7 +1712,7 @@ L0:
                                 ' The stamp counts seconds from the fixed base time used in this
                                 ' module. It is added as whole minutes and then the remaining
                                 ' seconds. Example: 3725 gives 62 minutes plus 5 seconds.
-                                ReadDateTime.DateTime = DateAdd(DateInterval.Minute, CType(ReadDateTime.Value, Long) \ 60, CDate("January 01, 2006 12:00 AM"))
+                                ReadDateTime.DateTime = DateAdd(DateInterval.Minute, CType(ReadDateTime.Value, Long) \ 60, New DateTime(2006, 1, 1))
                                 ReadDateTime.DateTime = DateAdd(DateInterval.Second, CType((ReadDateTime.Value Mod 60), Double), ReadDateTime.DateTime)
                                 ' Pressure and then temperature follow the stamp in the same
                                 ' record. They are read in that order through the shared iByte
@@ -1784,9 +1784,9 @@ L0:
         With ScheduleSegments(0)
             .StartTime.DateTime = startTime
             ' Device times are whole seconds from the fixed base time used throughout this module.
-            .StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .StartTime.DateTime)
+            .StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .StartTime.DateTime)
             .EndTime.DateTime = endTime
-            .EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), .EndTime.DateTime)
+            .EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), .EndTime.DateTime)
             .Count = TotalShots
             .ShotTypeValue = 0  'Quick Shot or Full Shot?
             .ShotType = modPackets.FFSDataType_Type.ACOUSTIC_SHOT
@@ -1858,9 +1858,9 @@ L0:
         ScheduleHeader.Well.UWI = strUWI
         ScheduleHeader.Well.Name = strWellName
         ScheduleHeader.StartTime.DateTime = Now
-        ScheduleHeader.StartTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), ScheduleHeader.StartTime.DateTime)
+        ScheduleHeader.StartTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), ScheduleHeader.StartTime.DateTime)
         ScheduleHeader.EndTime.DateTime = Now
-        ScheduleHeader.EndTime.Value = DateDiff(DateInterval.Second, Convert.ToDateTime("January 01, 2006 12:00 AM"), ScheduleHeader.EndTime.DateTime)
+        ScheduleHeader.EndTime.Value = DateDiff(DateInterval.Second, New DateTime(2006, 1, 1), ScheduleHeader.EndTime.DateTime)
         ScheduleHeader.TotalCount = ScheduleDataLength
         ' Header layout: UWI at offset 0 and well name at 32, each padded with spaces to 32
         ' characters and UTF-8 encoded. Start time is at 64, end time at 68 and total count at 72.
