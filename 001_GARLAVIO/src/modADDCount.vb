@@ -17,7 +17,7 @@ Module modADDCount
     Friend Function GetNearestDataPointVelocitySmartShot(ByVal GridView1 As DevExpress.XtraGrid.Views.Grid.GridView, ByVal strUWI As String, ByVal strWellName As String, ByVal ShotDateTime As DateTime) As Double
         ' The search starts with 1970 as the distance to beat, so only rows nearer to the shot
         ' than that date can be picked.
-        Dim DifferenceInSeconds As DateTime = Convert.ToDateTime("January 01, 1970")
+        Dim DifferenceInSeconds As DateTime = New DateTime(1970, 1, 1)
         Dim row As DataRow
         Dim i As Integer
         Dim SmartShotCount As Double
