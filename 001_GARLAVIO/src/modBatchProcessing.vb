@@ -376,7 +376,7 @@ Module modBatchProcessing
                 If tmpRow.Item("SELECTED") = True Then
 
                     '## auto-detect all starts-of-data and fluid-kicks that are <= 0, if the calling form told us to do that...
-                    If CBool(tmpRow.Item("START OF DATA") <= 0.0) And CBool(tmpRow.Item("FLUID KICK") <= tmpRow.Item("START OF DATA")) Then
+                    If CBool(tmpRow.Item("START OF DATA") <= 0.0) Or CBool(tmpRow.Item("FLUID KICK") <= tmpRow.Item("START OF DATA")) Then
                         If CBool(tmpRow.Item("START OF DATA") <= 0.0) And boolAutoDetectStarts = True Then
                             '## let the user know what we're doing...
                             pp.lcProgressMessage.Text = String.Format("Auto-Detecting [START-OF-DATA]: {0}... {1:###,##0} of {2:###,##0}", tmpRow.Item("DATE - TIME"), intUpdateCount, intCheckedCount)
