@@ -192,7 +192,7 @@ Module modFind
             If boolSuccess Then
                 '------------------------------------------------- Parse the response packet
                 ffr = Parse_FFSFindCommand(ffr.SentPacket, ffr.ReceivedPacket, FindCommandSent.CRC, CRC_S2S, CRC_Calculated)
-                If ffr.boolOutOfRange Then
+                If ffr.boolOutOfRange AndAlso ffr.Blocks Is Nothing Then
                     KeepGoing = True
                 Else
                     If ffr.Blocks Is Nothing Then
