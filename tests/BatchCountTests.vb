@@ -86,6 +86,8 @@ Public Class BatchCountTests
                 Dim s As ShotFileInfo_type = ReadShot(files(i))
                 Assert.Equal(kick, s.AnalysisInfo.FluidKick)
                 Assert.Equal(rts(i), s.AnalysisInfo.ReturnTime, 1)
+                ' The return time is taken at the shot's own rate, 488.281 samples per second.
+                Assert.Equal((kick - m(0) + 1) / Math.Round(ShotFiles.Rate, 3), s.AnalysisInfo.ReturnTime, 3)
                 ' The fixed calliper count follows the new kick; the counts of the old kick are cleared.
                 Assert.Equal(Math.Round((kick - m(0)) / Math.Abs(m(3) - m(2)) * 10, 3), s.AnalysisInfo.FixedCalliperCount, 3)
                 Assert.Equal(0.0, s.AnalysisInfo.PeakBasedCount)
@@ -536,6 +538,59 @@ Public Class BatchCountTests
         Dim spacings() As modRollingCalliperCount.SpacingsArrayStructure = {
             New modRollingCalliperCount.SpacingsArrayStructure With {.UniqueID = 1, .StartTenCollarSpacing = 2000, .EndTenCollarSpacing = 4000}}
         Assert.Equal(100.0!, modADDCount.GetSpreadUniformity(trace, 2000, 4000, spacings, 1))
+    End Sub
+
+    ' ---- 34: a shot with a start but no kick gets its kick detected before the SmartShot count ----
+
+    <Fact>
+    Public Sub SmartShotCountsDetectTheMissingKickOfAShotWithAStart()
+        Dim files As List(Of String) = NewShots()
+        Dim m() As Integer = ShotFiles.Marks(rts(0))
+        WriteMarks(files(0), m(0), 0)
+        Global.GARLAVIO.My.Settings.KickDetect_DetectionMethod = "SKFILTER"
+        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK")))
+            Dim main As dxfrmStartup = OpenMain(files)
+            SetSelected(main, 0)
+            Dim table As DataTable = main.GridView1.GetDataRow(0).Table
+            PerformSmartShotCounts(main, table, main.GridView1, main.lcCurrentFolderPath.Text, False, True, "BP201PTS 13-21")
+            Dim s As ShotFileInfo_type = ReadShot(files(0))
+            Assert.Equal(m(0), s.AnalysisInfo.DataStart)
+            Assert.InRange(s.AnalysisInfo.FluidKick, m(1) - 5, m(1) + 5)
+            Assert.InRange(s.AnalysisInfo.AutoDetectedDepthCount, rts(0) / 0.054 - 2, rts(0) / 0.054 + 2)
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
+    End Sub
+
+    ' ---- 33: a shot with a start but no kick gets its kick detected before the peak-based count ----
+
+    <Fact>
+    Public Sub PeakBasedCountsDetectTheMissingKickOfAShotWithAStart()
+        Dim files As List(Of String) = NewShots()
+        Dim m() As Integer = ShotFiles.Marks(rts(0))
+        WriteMarks(files(0), m(0), 0)
+        Using d As New DialogDriver(Sub(f)
+                                        If TypeOf f Is dxfrmPeakBasedCountOptions Then
+                                            Dim o As dxfrmPeakBasedCountOptions = CType(f, dxfrmPeakBasedCountOptions)
+                                            o.ceditDetectFluidKick.Checked = True
+                                            f.BeginInvoke(Sub()
+                                                              o.sbtnDetectKickOptions.PerformClick()
+                                                              o.sbtnOK.PerformClick()
+                                                          End Sub)
+                                        Else
+                                            KickAnswer("SKFILTER")(f)
+                                        End If
+                                    End Sub)
+            Dim main As dxfrmStartup = OpenMain(files)
+            SetSelected(main, 0)
+            PressLink(main.nbiCalcPeakBasedCount)
+            Dim s As ShotFileInfo_type = ReadShot(files(0))
+            Assert.Equal(m(0), s.AnalysisInfo.DataStart)
+            Assert.InRange(s.AnalysisInfo.FluidKick, m(1) - 5, m(1) + 5)
+            Assert.InRange(s.AnalysisInfo.PeakBasedCount, rts(0) / 0.054 - 2, rts(0) / 0.054 + 2)
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
     End Sub
 
 End Class
