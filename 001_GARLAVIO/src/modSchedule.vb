@@ -81,8 +81,8 @@ Module modSchedule
     ''' <summary>
     ''' Hides f while the progress form is shown and makes it visible again before returning.
     ''' Returns the bytes gathered so far. boolSuccess holds the result of the last exchange only,
-    ''' so after an abort or an early end marker it can be True with fewer than DeviceBlockSize
-    ''' bytes returned.
+    ''' so after an early end marker it can be True with fewer than DeviceBlockSize bytes returned;
+    ''' after an abort it is False.
     ''' </summary>
     Public Function ReadScheduleBytes( _
                     ByVal f As Windows.Forms.Form, _
@@ -191,6 +191,7 @@ Module modSchedule
                 Application.DoEvents()
 
                 If frmP.boolAbort Then
+                    boolSuccess = False
                     Exit Do
                 End If
             Else
