@@ -1017,4 +1017,23 @@ Public Class DeviceTests
             Assert.Equal(16, CInt(rs.Schedule.Header.TotalCount))
         End Using
     End Sub
+
+    ' ---- 56: the find request counts its times from 2006 under any culture of the user ----
+
+    <Fact>
+    Public Sub FindAcousticShotsRequestCountsSecondsFrom2006UnderAnyCulture()
+        Dim kept As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim first As New DateTime(2024, 3, 1, 8, 0, 0)
+        Try
+            For Each name As String In {"ar-SA", "th-TH"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+                Dim cmd As New Global.GARLAVIO.modShotFind.ShotFindCommand_Type
+                Global.GARLAVIO.modShotFind.Init_ShotFindCommand(cmd, 0, first, first.AddHours(6))
+                Assert.Equal(CLng((first - ShotFiles.Epoch).TotalSeconds), CLng(cmd.StartTime.Value))
+                Assert.Equal(CLng((first - ShotFiles.Epoch).TotalSeconds) + 6 * 3600, CLng(cmd.EndTime.Value))
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kept
+        End Try
+    End Sub
 End Class
