@@ -1856,13 +1856,11 @@ Module modBatchProcessing
                         End If
                         ' This is a band around the well's average from
                         ' GetAverageAcousticVelocitySmartShot; variance 20 around an average of
-                        ' 0.1 gives 0.08 to 0.12. A zero or negative average skips the band. The
-                        ' band is applied only when Overall_EnforceAbsoluteAcousticVelocityLimits
-                        ' is also True; the average flag alone changes nothing.
+                        ' 0.1 gives 0.08 to 0.12. A zero or negative average skips the band.
                         If Overall_EnforceAverageAcousticVelocityLimits = True And BasicAverageVelocity > 0.0 Then
                             Dim tmpMin As Double = ((100.0 - Overall_AverageAcousticVelocityVariancePercentage) / 100.0) * BasicAverageVelocity
                             Dim tmpMax As Double = ((100.0 + Overall_AverageAcousticVelocityVariancePercentage) / 100.0) * BasicAverageVelocity
-                            If Overall_EnforceAbsoluteAcousticVelocityLimits = True Then
+                            If Overall_EnforceAverageAcousticVelocityLimits = True Then
                                 If (AverageAcousticVelocity < tmpMin) Or (AverageAcousticVelocity > tmpMax) Then
                                     boolRunBaseSpacingSearch = False
                                 End If
