@@ -369,6 +369,10 @@ Public Class DeviceTests
             Assert.Equal(0, uc.GridView1.FocusedRowHandle)
             Assert.True(uc.sbtnViewCharts.Enabled)
             Assert.Equal(CStr(uc.GridView1.GetDataRow(0).Item("BLOCK ID")), CStr(uc.sbtnViewCharts.Tag))
+            ' A good read of its data shows the charts, with no failure message.
+            uc.sbtnViewCharts.PerformClick()
+            Assert.DoesNotContain("Shot Data Retrieve Failed!", d.Seen)
+            Assert.True(uc.xtcCharts.Visible)
         End Using
     End Sub
 
@@ -490,6 +494,8 @@ Public Class DeviceTests
             uc.sbtnGo.PerformClick()
             Assert.Empty(d.Seen.Where(Function(t) t <> "GARLAVIO - Device Communications" AndAlso t <> "GARLAVIO"))
             Assert.True(uc.xtcMostRecentShot.Visible)
+            ' The gauge pressure from the device's coefficients is shown.
+            Assert.EndsWith(" kPag", uc.cfxStripChart.Titles(1).Text)
             Assert.Equal(9, CInt(Global.GARLAVIO.My.Settings.DeviceLastShotBlockID))
         End Using
     End Sub
