@@ -1,4 +1,0 @@
-Partial Class dxfrmTimeouts
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
