@@ -37,12 +37,12 @@ Partial Public Class dxfrmRollingCount
         m_firstPage = True
         ' The print chart is a binary copy of the on-screen chart, so the print styling below
         ' never changes what the user sees.
-        Dim siger As New System.IO.MemoryStream
-        cfxStripChart.Export(ChartFX.WinForms.FileFormat.Binary, siger)
-        siger.Position = 0
+        Dim mStream As New System.IO.MemoryStream
+        cfxStripChart.Export(ChartFX.WinForms.FileFormat.Binary, mStream)
+        mStream.Position = 0
         If m_chart IsNot Nothing Then m_chart.Dispose()
         m_chart = New ChartFX.WinForms.Chart
-        m_chart.Import(ChartFX.WinForms.FileFormat.Binary, siger)
+        m_chart.Import(ChartFX.WinForms.FileFormat.Binary, mStream)
 
         m_chart.Border = New ChartFX.WinForms.Adornments.ImageBorder(ChartFX.WinForms.Adornments.ImageBorderType.SingleLine, Color.Transparent)
         ' Sections alternate colours on paper because the active and inactive screen colours are
