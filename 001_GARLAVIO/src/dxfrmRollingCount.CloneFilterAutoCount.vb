@@ -296,19 +296,19 @@ Partial Public Class dxfrmRollingCount
         cfxStripChart.AxisX.GetScrollView(dblVisualX1, dblVisualX2)
 
         ' Create the filtered signals if required
-        Dim objPSrfm As New dxfrmProgress
-        objPSrfm.lcProgressMessage.Text = "Changing collar display filter..."
-        objPSrfm.lcSubMessage.Text = ""
-        objPSrfm.pbcShowProgress.Visible = False
+        Dim fProgress As New dxfrmProgress
+        fProgress.lcProgressMessage.Text = "Changing collar display filter..."
+        fProgress.lcSubMessage.Text = ""
+        fProgress.pbcShowProgress.Visible = False
         Application.DoEvents()
-        objPSrfm.Refresh()
+        fProgress.Refresh()
         ' All the work runs on the UI thread, so DoEvents is what lets the progress form paint
         ' between steps.
-        objPSrfm.Show(Me)
-        objPSrfm.Refresh()
+        fProgress.Show(Me)
+        fProgress.Refresh()
         Application.DoEvents()
 
-        objPSrfm.lcProgressMessage.Text = String.Format("Preparing collar filtered values...")
+        fProgress.lcProgressMessage.Text = String.Format("Preparing collar filtered values...")
         Application.DoEvents()
         ' AutoAveragedData must hold at least TotalDataPoints elements.
         Array.Copy(Me.SignalTrace.DataPoints, 0, Me.SignalTrace.AutoAveragedData, 0, Me.SignalTrace.TotalDataPoints)
@@ -316,15 +316,15 @@ Partial Public Class dxfrmRollingCount
                                    Me.SignalTrace.TotalDataPoints, True, True, 0, False, False, False)
 
         modViewSignals.ApplyBandPassFilter(Me.SignalTrace.AutoAveragedData, Me.SignalTrace.CollarFilteredData, Short.MaxValue, strFIRFilterVectorID)
-        objPSrfm.lcProgressMessage.Text = String.Format("Rolling averages...")
+        fProgress.lcProgressMessage.Text = String.Format("Rolling averages...")
         Application.DoEvents()
         modViewSignals.RollingAverage(Short.MaxValue, Me.SignalTrace.CollarFilteredData, Me.SignalTrace.TotalDataPoints)
-        objPSrfm.lcProgressMessage.Text = String.Format("Preparing peaks-only data...")
+        fProgress.lcProgressMessage.Text = String.Format("Preparing peaks-only data...")
         Application.DoEvents()
         modViewSignals.MakePeaksOnlyData(Me.SignalTrace.CollarFilteredData, Me.SignalTrace.PeaksOnlyData, Me.SignalTrace.TotalDataPoints, False)
 
         ' Replot the chart here!
-        objPSrfm.lcProgressMessage.Text = String.Format("Re-plotting strip chart...")
+        fProgress.lcProgressMessage.Text = String.Format("Re-plotting strip chart...")
         Application.DoEvents()
 
         ' strShotDateTime must parse as a date, or Convert.ToDateTime throws. It is passed on
@@ -341,8 +341,8 @@ Partial Public Class dxfrmRollingCount
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
 
-        objPSrfm.Close()
-        objPSrfm.Dispose()
+        fProgress.Close()
+        fProgress.Dispose()
 
     End Sub
 #End Region
