@@ -377,11 +377,11 @@ Partial Public Class dxfrmViewShot
     End Function
 
     Private Sub bbiHelp_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiHelp.ItemClick
-        Dim HelpizationDialog As New dxfrmMarkingHelp
-        HelpizationDialog.ShowDialog(Me)
+        Dim HelpForm As New dxfrmMarkingHelp
+        HelpForm.ShowDialog(Me)
 
-        HelpizationDialog.Close()
-        HelpizationDialog.Dispose()
+        HelpForm.Close()
+        HelpForm.Dispose()
         GC.Collect()
         Me.Activate()
         Me.BringToFront()
