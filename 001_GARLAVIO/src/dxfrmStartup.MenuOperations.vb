@@ -422,17 +422,17 @@ Partial Public Class dxfrmStartup
         Dim dOffset As Double
 
         Dim txt As String
-        Dim fcma As New dxfrmAddOffset
-        Dim rslt As DialogResult = fcma.ShowDialog(Me)
+        Dim fAddOffset As New dxfrmAddOffset
+        Dim rslt As DialogResult = fAddOffset.ShowDialog(Me)
         ' The offset is rounded to two decimals before it is tested. An entry of 0.004 therefore
         ' becomes 0, and no offset is applied.
-        dOffset = Math.Round(fcma.seditOffsetValue.EditValue, 2)
+        dOffset = Math.Round(fAddOffset.seditOffsetValue.EditValue, 2)
         ' In VB, comparisons bind tighter than Not and And. This reads as: dialog returned OK, and
         ' the rounded offset is not zero.
         addOffset = rslt = Windows.Forms.DialogResult.OK And Not dOffset = 0
         ' The offset is read from the dialog's editor before disposal, because the control is
         ' unusable afterwards.
-        fcma.Dispose()
+        fAddOffset.Dispose()
         GC.Collect()
         ' Only Cancel aborts. Any other non-OK result still continues to the copy prompt, with no
         ' offset added.
