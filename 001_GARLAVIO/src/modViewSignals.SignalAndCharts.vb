@@ -695,31 +695,31 @@ rollingaverage_err:
         'In this function, peaks and valleys have double coefficient values than the
         'input values
 
-        Dim PositiveScanStark, PositiveVectorEnd As Integer
+        Dim PositiveScanStart, PositiveVectorEnd As Integer
         Dim MaxPositiveValue, MaxNegativeValue As Double 'these are the highest absolute values for each vector tested
         'they are used to determine if a positive or negative data point exceeds the minimum level
         'or sometimes known as the noise level
         Dim ScanComplete As Boolean = False
         Dim FirstPeakLocation, SecondPeakLocation As Integer
 
-        PositiveScanStark = 0
+        PositiveScanStart = 0
         ' Windows run forward from 0 in steps of AdvanceSize and overlap, and the scan stops once
         ' a clamped window has fewer than two points. Example with 1000 points, 512 and 256: 0 to
         ' 511, 256 to 767, 512 to 999, 768 to 999. AdvanceSize must be positive or the loop never
         ' ends.
-        PositiveVectorEnd = PositiveScanStark + VectorSize - 1
+        PositiveVectorEnd = PositiveScanStart + VectorSize - 1
         While ScanComplete = False
-            PositiveScanStark = Math.Max(PositiveScanStark, 0)
+            PositiveScanStart = Math.Max(PositiveScanStart, 0)
             PositiveVectorEnd = Math.Min(PositiveVectorEnd, TotalDataPoints - 1)
-            If PositiveScanStark >= PositiveVectorEnd Then ScanComplete = True : Exit While
+            If PositiveScanStart >= PositiveVectorEnd Then ScanComplete = True : Exit While
 
             ' Thresholds are recomputed per window from values already changed by earlier windows.
             ' A peak qualifies at MinimumPeakPercentage of the window's positive maximum (90 by
             ' default), a valley at MinimumValleyPercentage (50).
-            MaxPositiveValue = FindDataIntervalMax(PeaksAndValleysData, PositiveScanStark, PositiveVectorEnd - PositiveScanStark + 1, 1) * (MinimumPeakPercentage / 100)
-            MaxNegativeValue = FindDataIntervalMax(PeaksAndValleysData, PositiveScanStark, PositiveVectorEnd - PositiveScanStark + 1, -1) * (MinimumValleyPercentage / 100)
+            MaxPositiveValue = FindDataIntervalMax(PeaksAndValleysData, PositiveScanStart, PositiveVectorEnd - PositiveScanStart + 1, 1) * (MinimumPeakPercentage / 100)
+            MaxNegativeValue = FindDataIntervalMax(PeaksAndValleysData, PositiveScanStart, PositiveVectorEnd - PositiveScanStart + 1, -1) * (MinimumValleyPercentage / 100)
 
-            For i = PositiveScanStark To PositiveVectorEnd
+            For i = PositiveScanStart To PositiveVectorEnd
                 Select Case PeaksAndValleysData(i)
                     Case Is > 0
                         ' The last point is excluded so FirstPeakLocation + 1 stays inside the
@@ -771,8 +771,8 @@ rollingaverage_err:
                 End Select
             Next i
 
-            PositiveScanStark = PositiveScanStark + AdvanceSize
-            PositiveVectorEnd = PositiveScanStark + VectorSize - 1
+            PositiveScanStart = PositiveScanStart + AdvanceSize
+            PositiveVectorEnd = PositiveScanStart + VectorSize - 1
         End While
 
     End Sub
