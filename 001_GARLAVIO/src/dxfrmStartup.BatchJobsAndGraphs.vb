@@ -53,7 +53,7 @@ Partial Class dxfrmStartup
             GridView1.BeginDataUpdate()
             ' Works on the shots in the current view, as the dialog title says, using the folder
             ' path shown in the label.
-            DetectStarts(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, MethodType, StartWindow, FixedLocation, SeparationDistance)
+            DetectStarts(Me, data, GridView1, lcCurrentFolderPath.Text, MethodType, StartWindow, FixedLocation, SeparationDistance)
             GridView1.EndDataUpdate()
             Me.Visible = True
         End If
@@ -128,7 +128,7 @@ Partial Class dxfrmStartup
 
                     Me.Visible = False
                     GridView1.BeginDataUpdate()
-                    DetectFluidKicksSK(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, IgnoreAfterStart_SK,
+                    DetectFluidKicksSK(Me, data, GridView1, lcCurrentFolderPath.Text, IgnoreAfterStart_SK,
                     SearchEndInSec_SK, PercentOfMax_SK, WorkBackwardsFromSearchEnd_SK, ZeroCrossingType_SK, ZeroLineElevationPercent_SK,
                        MaxSignalTolerance_SK, CheckForRepeats_SK, RepeatSearchRadiusInSeconds_SK, RepeatSensitivity_BK, LookAhead_SK)
                     GridView1.EndDataUpdate()
@@ -154,7 +154,7 @@ Partial Class dxfrmStartup
 
                     Me.Visible = False
                     GridView1.BeginDataUpdate()
-                    DetectFluidKicksAG(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, IgnoreMaxPeakBefore_AG, IgnoreMaxPeakAfter_AG, SignificantPeakPercent_AG,
+                    DetectFluidKicksAG(Me, data, GridView1, lcCurrentFolderPath.Text, IgnoreMaxPeakBefore_AG, IgnoreMaxPeakAfter_AG, SignificantPeakPercent_AG,
                         WorkBackwordsForStart_AG, SelectFirstKickType_AG, MultipleKicks_AG, SignificantKick_AG, LookAhead_AG)
                     GridView1.EndDataUpdate()
                     Me.Visible = True
@@ -567,7 +567,7 @@ Partial Class dxfrmStartup
         ' equal to the SELECTED property of the associated shot file before refreshing.
 
         If My.Settings.UpdateSELECTED_Before_Refresh Then
-            Dim ok As Boolean = UpdateStatesSELECTED(Me, GridView1, lcCurrentFolderPath.Text.ToString)
+            Dim ok As Boolean = UpdateStatesSELECTED(Me, GridView1, lcCurrentFolderPath.Text)
             If Not ok Then Exit Sub
         End If
         RefreshFileList(Me, data, GridControl1, MRU)

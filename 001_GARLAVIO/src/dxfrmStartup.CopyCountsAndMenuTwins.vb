@@ -54,7 +54,7 @@ Partial Public Class dxfrmStartup
             ' redrawn once at EndDataUpdate instead of after every row.
             Me.Visible = False
             GridView1.BeginDataUpdate()
-            PerformSmartShotCounts(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, bDetectStartOfData, bDetectFluidKick, strFilterVectorID)
+            PerformSmartShotCounts(Me, data, GridView1, lcCurrentFolderPath.Text, bDetectStartOfData, bDetectFluidKick, strFilterVectorID)
             GridView1.EndDataUpdate()
             Me.Visible = True
         End If
@@ -73,7 +73,7 @@ Partial Public Class dxfrmStartup
         dxfrmConfidenceCopy.Text = "Confidence Level-Based Copy - All SELECT-ed Shots in Current View"
         ' The options form is handed to ConfidenceLevelBasedCopy, which shows and uses it. This
         ' handler only creates it and disposes of it afterwards.
-        ConfidenceLevelBasedCopy(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, dxfrmConfidenceCopy)
+        ConfidenceLevelBasedCopy(Me, data, GridView1, lcCurrentFolderPath.Text, dxfrmConfidenceCopy)
         dxfrmConfidenceCopy.Close()
         dxfrmConfidenceCopy.Dispose()
         System.GC.Collect()
@@ -371,7 +371,7 @@ Partial Public Class dxfrmStartup
     End Sub
     Private Sub bbiUpdateSettingsSELECTED_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles bbiUpdateSettingsSELECTED.ItemClick
         Dim UpdateStateFlag As Boolean
-        UpdateStateFlag = UpdateStatesSELECTED(Me, GridView1, lcCurrentFolderPath.Text.ToString)
+        UpdateStateFlag = UpdateStatesSELECTED(Me, GridView1, lcCurrentFolderPath.Text)
     End Sub
 #End Region
 

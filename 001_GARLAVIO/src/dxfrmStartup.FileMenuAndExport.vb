@@ -21,7 +21,7 @@ Partial Class dxfrmStartup
         ' form visible and the dialog is not opened.
         If My.Settings.UpdateSELECTED_Before_Switch_To_Device_Options Then
             'make sure to have "SELECTED" state saved before switching to device testing mode
-            If UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = False Then Return
+            If UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text) = False Then Return
         End If
 
 
@@ -59,7 +59,7 @@ Partial Class dxfrmStartup
             ' saved first and only then becomes current.
             If Me.lcCurrentFolderPath.Text <> strCurrentFolderPath Then
                 'make sure to have "SELECTED" state saved before changing, if the system is set up this way
-                If (Not My.Settings.UpdateSELECTED_Before_Folder_Change) OrElse UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = True Then
+                If (Not My.Settings.UpdateSELECTED_Before_Folder_Change) OrElse UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text) = True Then
                     Me.lcCurrentFolderPath.Text = strCurrentFolderPath
 
                     RefreshFileList(Me, data, GridControl1, MRU)
@@ -115,7 +115,7 @@ Partial Class dxfrmStartup
         ' saved either.
         If My.Settings.UpdateSELECTED_Before_Exiting_Program Then
             'update the state of the "SELECTED" if system is set up this way.
-            If UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = False Then
+            If UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text) = False Then
                 e.Cancel = True
                 Exit Sub
             End If
@@ -234,7 +234,7 @@ Partial Class dxfrmStartup
                 ' is passed as the target path.
                 If My.Settings.UpdateSELECTED_Before_Folder_Change Then
                     'make sure to have "SELECTED" state saved before changing
-                    If UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text.ToString) = False Then Exit Sub
+                    If UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text) = False Then Exit Sub
                 End If
 
                 strNewFolderPath = .SelectedPath
@@ -611,7 +611,7 @@ Partial Class dxfrmStartup
             If My.Computer.FileSystem.DirectoryExists(strPath) Then
                 If My.Settings.UpdateSELECTED_Before_Folder_Change Then
                     'make sure to have "SELECTED" state saved before changing
-                    If UpdateStatesSELECTED(Me, GridView1, CStr(Me.lcCurrentFolderPath.Text.ToString)) = False Then Exit Sub
+                    If UpdateStatesSELECTED(Me, GridView1, Me.lcCurrentFolderPath.Text) = False Then Exit Sub
                 End If
 
                 Me.lcCurrentFolderPath.Text = strPath

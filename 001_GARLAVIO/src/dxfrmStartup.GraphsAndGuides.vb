@@ -79,7 +79,7 @@ Partial Public Class dxfrmStartup
         Handles nbiSmoothReturnTimes.LinkPressed
         ' The main form is hidden while smoothing runs and shown again once the call returns.
         Me.Visible = False
-        modSmoothReturnTimes.DoReturnTimeSmoothing(Me, data, GridView1, lcCurrentFolderPath.Text.ToString)
+        modSmoothReturnTimes.DoReturnTimeSmoothing(Me, data, GridView1, lcCurrentFolderPath.Text)
         Me.Visible = True
         Me.Activate()
         Me.BringToFront()

@@ -281,7 +281,7 @@ Partial Public Class dxfrmStartup
         Me.Visible = False
         ' The form stays hidden while the date-time adjustment runs. It is then re-shown and
         ' brought forward so it regains focus.
-        Call AdjustDatesTimes(Me, data, GridView1, lcCurrentFolderPath.Text.ToString)
+        Call AdjustDatesTimes(Me, data, GridView1, lcCurrentFolderPath.Text)
         Me.Visible = True
         Me.Activate()
         Me.BringToFront()
@@ -573,7 +573,7 @@ Partial Public Class dxfrmStartup
             ' counts are written.
             Me.Visible = False
             GridView1.BeginDataUpdate()
-            PerformPeakBasedCounts(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, DetectStartOfData, DetectFluidKick, FIRFilterVectorID)
+            PerformPeakBasedCounts(Me, data, GridView1, lcCurrentFolderPath.Text, DetectStartOfData, DetectFluidKick, FIRFilterVectorID)
             GridView1.EndDataUpdate()
             Me.Visible = True
         End If

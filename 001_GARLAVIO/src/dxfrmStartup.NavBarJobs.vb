@@ -149,7 +149,7 @@ Partial Public Class dxfrmStartup
             ' once after all shots are calculated rather than row by row.
             Me.Visible = False
             Me.GridView1.BeginDataUpdate()
-            Call PerformAVelCalcs(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, SpecifiedAtmosphericPressure, _
+            Call PerformAVelCalcs(Me, data, GridView1, lcCurrentFolderPath.Text, SpecifiedAtmosphericPressure, _
                                     TemperatureGradientRate, GasSpecificGravity, CriticalTemperature, CriticalPressure, _
                                     AverageJointLength, WellHeadTemperature, UseManualPressureInPlaceOfS2sPressure)
             Me.GridView1.EndDataUpdate()
@@ -191,7 +191,7 @@ Partial Public Class dxfrmStartup
             If dgrWarn = Windows.Forms.DialogResult.Yes Then
                 Me.Visible = False
                 Me.GridView1.BeginDataUpdate()
-                Call EraseMarksAndCounts(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, frm)
+                Call EraseMarksAndCounts(Me, data, GridView1, lcCurrentFolderPath.Text, frm)
                 Me.GridView1.EndDataUpdate()
 
                 Me.Visible = True
@@ -211,7 +211,7 @@ Partial Public Class dxfrmStartup
     Private Sub nbiExtrapolateJointCounts_LinkPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles nbiExtrapolateJointCounts.LinkPressed
 
         Me.Visible = False
-        Call CurveFitCounts(Me, data, GridView1, lcCurrentFolderPath.Text.ToString)
+        Call CurveFitCounts(Me, data, GridView1, lcCurrentFolderPath.Text)
         Me.Visible = True
 
         ' Allow the PRIMARY (Main) form to take the focus
@@ -537,7 +537,7 @@ Partial Public Class dxfrmStartup
 
             Me.Visible = False
             GridView1.BeginDataUpdate()
-            Call ChangeWellNamesAndUWI(Me, data, GridView1, lcCurrentFolderPath.Text.ToString, _
+            Call ChangeWellNamesAndUWI(Me, data, GridView1, lcCurrentFolderPath.Text, _
                                             sNewUWI, sNewWellName)
             Me.GridView1.EndDataUpdate()
 
@@ -558,7 +558,7 @@ Partial Public Class dxfrmStartup
     Private Sub nbiSmoothPressures_LinkPressed(ByVal sender As System.Object, ByVal e As DevExpress.XtraNavBar.NavBarLinkEventArgs) Handles nbiSmoothPressures.LinkPressed
 
         Me.Visible = False
-        Call DoPressureSmoothing(Me, data, GridView1, lcCurrentFolderPath.Text.ToString)
+        Call DoPressureSmoothing(Me, data, GridView1, lcCurrentFolderPath.Text)
 
         Me.Visible = True
 

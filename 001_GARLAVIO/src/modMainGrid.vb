@@ -315,7 +315,7 @@ Module modMainGrid
 
         'Process column value copy!
         '========================================================================================================================================================
-        CopyColumnValues(f, data, GridView1, f.lcCurrentFolderPath.Text.ToString, strSourceColumnName, strDestinationColumnName, boolAddOffset, OffsetValue)
+        CopyColumnValues(f, data, GridView1, f.lcCurrentFolderPath.Text, strSourceColumnName, strDestinationColumnName, boolAddOffset, OffsetValue)
         '========================================================================================================================================================
 
         GridView1.EndDataUpdate()
