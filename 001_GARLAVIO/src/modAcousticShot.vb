@@ -385,15 +385,15 @@ Module modAcousticShot
         ' which is 204 bytes. Version 2 adds the 4-byte ShotCount, giving 208 bytes.
         Select Case Response.DataHeader.HeaderVersion
             Case 1
-                If Response.DataHeader.HeaderLength <> 204 Then
+                If Response.DataHeader.HeaderLength <> cstVersion1DataHeaderLength Then
                     Response.boolReadSuccessful = False
                 End If
             Case 2
-                If Response.DataHeader.HeaderLength <> 208 Then
+                If Response.DataHeader.HeaderLength <> cstVersion2DataHeaderLength Then
                     Response.boolReadSuccessful = False
                 End If
             Case Else
-                If Response.DataHeader.HeaderLength < 204 Or Response.DataHeader.HeaderLength > (32 * 1024) Then
+                If Response.DataHeader.HeaderLength < cstMinimumDataHeaderLength Or Response.DataHeader.HeaderLength > cstMaximumDataHeaderLength Then
                     Response.boolReadSuccessful = False
                 End If
         End Select
