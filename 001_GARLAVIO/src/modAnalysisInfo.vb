@@ -98,7 +98,7 @@ Module modAnalysisInfo
 	''' Version 3 adds the 30-byte filter name (222 + 30 = 252 bytes); version 4 adds four doubles
 	''' (252 + 32 = 284 bytes).
 	''' </summary>
-	Friend cstAnalysisInfoBlockLength_v3 As UInt16 = cstAnalysisInfoBlockLength_v2 + 30
+	Friend cstAnalysisInfoBlockLength_v3 As UInt16 = cstAnalysisInfoBlockLength_v2 + cstFilterNameLength
 	Friend cstAnalysisInfoBlockLength_v4 As UInt16 = cstAnalysisInfoBlockLength_v3 + 4 * 8
 	''' <summary>
 	''' Always writes the full version 4 block of 284 bytes. Numbers use BitConverter's native byte
