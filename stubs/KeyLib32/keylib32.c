@@ -1,7 +1,7 @@
 /* Stand-in for the copy-protection libraries KeyLib32.dll and TrgLib32.dll (Windows DLLs, not to be
    had here; not the real libraries): a native library that REFUSES every call the program makes, so
    that its own refusal paths run instead of ending in DllNotFoundException. Written from the Declare
-   lines of 001_GARLAVIO/src/TestS2S_CopyAuthentication.vb, with only the functions that file calls
+   lines of GARLAVIO/TestS2S_CopyAuthentication.vb, with only the functions that file calls
    (it calls none of TrgLib32's). The validation test fails, no licence file opens, every call on a
    licence-file handle fails, and there is no computer number, random number, code, list or date.
    Nothing here can unlock the program. Mono finds it as libKeyLib32.so beside GARLAVIO.exe (the

@@ -1,5 +1,5 @@
-' Stand-in for DevExpress.XtraBars (not the real library), written from the calls in 001_GARLAVIO and
-' 002_QuaveDor. A BarManager turns each of its Bars into a Windows Forms MenuStrip, StatusStrip or ToolStrip
+' Stand-in for DevExpress.XtraBars (not the real library), written from the calls in GARLAVIO and
+' QuaveDor. A BarManager turns each of its Bars into a Windows Forms MenuStrip, StatusStrip or ToolStrip
 ' inside the BarDockControl on the bar's side, built from the bar's links when the manager's EndInit runs.
 ' Every strip item that shows a BarItem follows the item's Caption, Enabled, Visibility, Checked, image,
 ' hint and shortcut, and picking it raises the item's events and the manager's ItemClick.

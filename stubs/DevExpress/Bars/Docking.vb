@@ -1,4 +1,4 @@
-' Stand-in for DevExpress.XtraBars.Docking (not the real library), written from the calls in 001_GARLAVIO.
+' Stand-in for DevExpress.XtraBars.Docking (not the real library), written from the calls in GARLAVIO.
 ' A DockPanel is a Windows Forms panel docked on its side, with a caption header over its controls; a panel
 ' that holds other dock panels stacks them top to bottom. Visibility shows it (Visible), hides it (Hidden)
 ' or folds it to its header (AutoHide: a click on the header slides it out and back).

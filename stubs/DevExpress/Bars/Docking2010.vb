@@ -1,4 +1,4 @@
-' Stand-in for DevExpress.XtraBars.Docking2010 (not the real library), written from the calls in 001_GARLAVIO.
+' Stand-in for DevExpress.XtraBars.Docking2010 (not the real library), written from the calls in GARLAVIO.
 ' The WindowsUI view fills its DocumentManager's container with a page: a header (caption, Back, the
 ' content-container actions) over either the tiles of a TileContainer or the control of one document.
 ' Controller.Activate shows a tile's target, a page, a page group's first document or a tile container;

@@ -1,4 +1,4 @@
-' Stand-in for DevExpress.XtraNavBar (not the real library), written from the calls in 001_GARLAVIO.
+' Stand-in for DevExpress.XtraNavBar (not the real library), written from the calls in GARLAVIO.
 ' A NavBarControl is a Windows Forms panel that shows its visible groups as header buttons, each over its
 ' item links (flat buttons) or its control container. With the explorer-bar view (the default) every group
 ' shows its content while Expanded and a click on its header expands or collapses it; with the navigation-

@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraEditors forms, containers, labels and buttons (not the real library),
-' written from the calls in 001_GARLAVIO and 002_QuaveDor; each is the Windows Forms control of the
+' written from the calls in GARLAVIO and QuaveDor; each is the Windows Forms control of the
 ' same role (XtraForm is a Form, SimpleButton a Button, PanelControl a Panel...).
 Imports System.ComponentModel
 Imports System.Drawing

@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraEditors editors (not the real library), written from the calls in
-' 001_GARLAVIO and 002_QuaveDor. Each BaseEdit is a UserControl that hosts a Windows Forms control (TextBox,
+' GARLAVIO and QuaveDor. Each BaseEdit is a UserControl that hosts a Windows Forms control (TextBox,
 ' NumericUpDown, DateTimePicker, ComboBox...) and keeps EditValue; EditValueChanging (cancelable) and
 ' EditValueChanged are raised whenever the value changes, from code or from the user.
 Imports System.ComponentModel

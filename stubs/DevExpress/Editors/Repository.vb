@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraEditors.Repository, .Controls and .Mask (not the real library): the editors'
 ' settings ("Properties"), their buttons, items and event arguments, written from the calls in
-' 001_GARLAVIO and 002_QuaveDor. A RepositoryItem raises PropertiesChanged when a setting that an editor
+' GARLAVIO and QuaveDor. A RepositoryItem raises PropertiesChanged when a setting that an editor
 ' shows changes; CreateEditor makes a Windows Forms editor that uses the item (for bars and grids).
 Imports System.ComponentModel
 Imports System.Drawing

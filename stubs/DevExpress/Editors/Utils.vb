@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.Utils (not the real library): appearance settings, formats, image collections
-' and tool tips, written from the calls in 001_GARLAVIO and 002_QuaveDor. Built on Windows Forms.
+' and tool tips, written from the calls in GARLAVIO and QuaveDor. Built on Windows Forms.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Globalization

@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraGrid.Views.Base (not the real library): BaseView (layout save/restore) and
 ' ColumnView, which keeps a view's rows (row handle = position in the view's sort order), focus,
-' selection, sort, filter and columns over a DataTable. Written from the calls in 001_GARLAVIO and
-' 002_QuaveDor.
+' selection, sort, filter and columns over a DataTable. Written from the calls in GARLAVIO and
+' QuaveDor.
 Imports System.ComponentModel
 Imports System.Data
 Imports System.Globalization

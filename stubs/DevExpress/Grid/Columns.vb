@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraGrid.Columns (not the real library): the columns of a grid view, written
-' from the calls in 001_GARLAVIO and 002_QuaveDor.
+' from the calls in GARLAVIO and QuaveDor.
 Imports System.ComponentModel
 Imports DevExpress.Data
 Imports DevExpress.Utils

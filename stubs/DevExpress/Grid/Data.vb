@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.Data (not the real library): the sort, summary and selection types that the
-' grid stand-in uses, written from the calls in 001_GARLAVIO and 002_QuaveDor.
+' grid stand-in uses, written from the calls in GARLAVIO and QuaveDor.
 Imports System.ComponentModel
 
 Namespace DevExpress.Data

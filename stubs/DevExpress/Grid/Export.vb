@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraGrid.Export and DevExpress.XtraExport (not the real library): a grid
 ' view's visible rows and columns written through an export provider; ExportXlsProvider writes a real
-' .xls workbook with NPOI. Written from the calls in 001_GARLAVIO and 002_QuaveDor.
+' .xls workbook with NPOI. Written from the calls in GARLAVIO and QuaveDor.
 Imports System.IO
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid

@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraGrid (not the real library): GridControl shows its main view's rows in a
-' DataGridView (virtual mode: the view supplies each cell), written from the calls in 001_GARLAVIO and
-' 002_QuaveDor.
+' DataGridView (virtual mode: the view supplies each cell), written from the calls in GARLAVIO and
+' QuaveDor.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms

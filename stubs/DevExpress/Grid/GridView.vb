@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraGrid.Views.Grid (not the real library): GridView shows a ColumnView's rows
 ' in its GridControl's DataGridView (virtual mode) and turns the user's clicks, edits, sorting, column
-' drags and selections into the view's state and events. Written from the calls in 001_GARLAVIO and
-' 002_QuaveDor.
+' drags and selections into the view's state and events. Written from the calls in GARLAVIO and
+' QuaveDor.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Windows.Forms

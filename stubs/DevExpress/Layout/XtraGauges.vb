@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraGauges (not the real library): a gauge control that draws its circular
 ' gauges (scale, coloured ranges, ticks, needle at the scale's Value) and digital gauges (their Text).
-' Built on Windows Forms and GDI+. Written from the calls in 001_GARLAVIO and 002_QuaveDor.
+' Built on Windows Forms and GDI+. Written from the calls in GARLAVIO and QuaveDor.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Drawing

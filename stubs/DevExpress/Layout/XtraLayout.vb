@@ -1,6 +1,6 @@
 ' Stand-in for DevExpress.XtraLayout (not the real library): a layout control that places each control
 ' where its layout item puts it, draws the items' captions and label items, and raises their Click.
-' Built on Windows Forms. Written from the calls in 001_GARLAVIO and 002_QuaveDor.
+' Built on Windows Forms. Written from the calls in GARLAVIO and QuaveDor.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Drawing

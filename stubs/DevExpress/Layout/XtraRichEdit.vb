@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraRichEdit (not the real library): a rich text editor built on the Windows
 ' Forms RichTextBox. LoadDocument reads RTF, plain text, or the text of a Word 97-2003 .doc file
 ' (its piece table, read from the compound file); a blank or unknown document loads as empty text.
-' Written from the calls in 002_QuaveDor.
+' Written from the calls in QuaveDor.
 Imports System.Collections.Generic
 Imports System.IO
 Imports System.Text

@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraTab (not the real library): a tab control and its pages, built on the
-' Windows Forms TabControl/TabPage. Written from the calls in 001_GARLAVIO and 002_QuaveDor.
+' Windows Forms TabControl/TabPage. Written from the calls in GARLAVIO and QuaveDor.
 Imports System.Collections.ObjectModel
 Imports System.ComponentModel
 Imports System.Windows.Forms

@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraPrinting (not the real library): a printing system that keeps a document
 ' of pages drawn with GDI+ (in hundredths of an inch) and shows them in Windows Forms' PrintPreviewDialog
 ' through a PrintDocument; PrintableComponentLink prints a grid (any control holding a DataGridView) as a
-' paged table under its page header and footer. Written from the calls in 001_GARLAVIO.
+' paged table under its page header and footer. Written from the calls in GARLAVIO.
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing

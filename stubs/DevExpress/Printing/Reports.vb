@@ -1,7 +1,7 @@
 ' Stand-in for DevExpress.XtraReports.UI (not the real library): a report of bands holding controls
 ' placed in hundredths of an inch; CreateDocument lays them out on pages (page breaks, page header and
 ' footer bands) into its printing system, and ShowPreviewDialog shows those pages in Windows Forms'
-' PrintPreviewDialog. Written from the calls in 001_GARLAVIO (xrBlank*.vb and their callers).
+' PrintPreviewDialog. Written from the calls in GARLAVIO (xrBlank*.vb and their callers).
 Imports System.ComponentModel
 Imports System.Drawing
 Imports System.Drawing.Printing

@@ -1,5 +1,5 @@
 ' Stand-in for DevExpress.XtraPrinting.Drawing (not the real library): a page watermark's settings,
-' kept and copied. Written from the calls in 001_GARLAVIO (modReports.SetWatermark).
+' kept and copied. Written from the calls in GARLAVIO (modReports.SetWatermark).
 Imports System.Drawing
 
 Namespace DevExpress.XtraPrinting.Drawing
