@@ -585,13 +585,11 @@ Partial Public Class dxfrmRollingCount
                 Dim dblUnitMaxVelocity As Double = (100.0 + sngAverageVelocityVariancePercent) / 100.0 * _
                                     dblAverageAcousticVelocity
 
-                If blnEnforceAverageVelocity = True Then
-                    If dblIntervalNumCollars < dblUnitMinVelocity Or _
-                            dblIntervalNumCollars > dblUnitMaxVelocity Then
-                        ' We have failed
-                        RemoveAllSpacings()
-                        blnContinueProcessing = False
-                    End If
+                If dblIntervalNumCollars < dblUnitMinVelocity Or _
+                        dblIntervalNumCollars > dblUnitMaxVelocity Then
+                    ' We have failed
+                    RemoveAllSpacings()
+                    blnContinueProcessing = False
                 End If
             End If
 

@@ -1860,10 +1860,8 @@ Module modBatchProcessing
                         If Overall_EnforceAverageAcousticVelocityLimits = True And BasicAverageVelocity > 0.0 Then
                             Dim tmpMin As Double = ((100.0 - Overall_AverageAcousticVelocityVariancePercentage) / 100.0) * BasicAverageVelocity
                             Dim tmpMax As Double = ((100.0 + Overall_AverageAcousticVelocityVariancePercentage) / 100.0) * BasicAverageVelocity
-                            If Overall_EnforceAverageAcousticVelocityLimits = True Then
-                                If (AverageAcousticVelocity < tmpMin) Or (AverageAcousticVelocity > tmpMax) Then
-                                    boolRunBaseSpacingSearch = False
-                                End If
+                            If (AverageAcousticVelocity < tmpMin) Or (AverageAcousticVelocity > tmpMax) Then
+                                boolRunBaseSpacingSearch = False
                             End If
                         End If
 

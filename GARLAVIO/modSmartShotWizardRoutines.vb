@@ -1381,10 +1381,8 @@ L0:
             If Overall_EnforceAverageAcousticVelocityLimits And initialSpacing_AverageAcousticVelocityMinimum > 0 Then
                 min_next_AverageAcousticVelocity = ((100 - Overall_AverageAcousticVelocityVariancePercentage) / 100) * initialSpacing_AverageAcousticVelocityMinimum
                 max_next_AverageAcousticVelocity = ((100 + Overall_AverageAcousticVelocityVariancePercentage) / 100) * initialSpacing_AverageAcousticVelocityMinimum
-                If Overall_EnforceAverageAcousticVelocityLimits Then
-                    If For_Acoustic_Velocity < min_next_AverageAcousticVelocity Or For_Acoustic_Velocity > max_next_AverageAcousticVelocity Then
-                        boolContinue = False
-                    End If
+                If For_Acoustic_Velocity < min_next_AverageAcousticVelocity Or For_Acoustic_Velocity > max_next_AverageAcousticVelocity Then
+                    boolContinue = False
                 End If
             End If
             ' Quality figures are computed over all passes. GetConfidenceLevel also receives the
