@@ -214,21 +214,6 @@ Public Class dxucPersonalizeDevice
 
     End Sub
 
-    Private Function FixedWidthBytes(ByVal text As String, ByVal width As Integer) As Byte()
-        Dim slot(width - 1) As Byte
-        For i As Integer = 0 To width - 1
-            slot(i) = 32
-        Next
-        Dim encoded() As Byte = System.Text.Encoding.UTF8.GetBytes(text)
-        Dim count As Integer = Math.Min(encoded.Length, width)
-        ' A cut never falls inside a multi-byte character.
-        While count > 0 AndAlso count < encoded.Length AndAlso (encoded(count) And &HC0) = &H80
-            count -= 1
-        End While
-        Array.Copy(encoded, slot, count)
-        Return slot
-    End Function
-
     ''' <summary>
     ''' Frees every DEVICE_PERSONALIZATION block except NewBlockID. Returns False on the first block
     ''' that cannot be freed; blocks freed before that stay freed.

@@ -83,11 +83,6 @@ Module modAcousticShot
 
     End Sub
 
-    Private Sub CopyFixedWidthText(ByVal strValue As String, ByVal intWidth As Integer, ByVal packet() As Byte, ByVal intOffset As Integer)
-        Dim textBytes() As Byte = System.Text.Encoding.UTF8.GetBytes(strValue.PadRight(intWidth, " "c))
-        Array.Copy(textBytes, 0, packet, intOffset, Math.Min(textBytes.Length, intWidth))
-    End Sub
-
     Friend Function ToBytes_ManualShotCommand(ByVal msc As modAcousticShot.ManualShotCommand_Type, ByVal boolIncludeCRC As Boolean) As Byte()
 
         Dim packetLength As UShort
@@ -119,9 +114,9 @@ Module modAcousticShot
             BitConverter.GetBytes(msc.ShotLength).CopyTo(packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2)
             ' Text fields are space-padded and cut to their width in UTF-8 bytes (32, 32, 100).
             ' UWI goes before Name in the packet.
-            CopyFixedWidthText(msc.Well.UWI, 32, packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2)
-            CopyFixedWidthText(msc.Well.Name, 32, packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2 + 32)
-            CopyFixedWidthText(msc.Notes, 100, packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2 + 32 + 32)
+            modBinaryFunctions.FixedWidthBytes(msc.Well.UWI, 32).CopyTo(packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2)
+            modBinaryFunctions.FixedWidthBytes(msc.Well.Name, 32).CopyTo(packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2 + 32)
+            modBinaryFunctions.FixedWidthBytes(msc.Notes, 100).CopyTo(packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2 + 32 + 32)
 
             BitConverter.GetBytes(msc.CRC).CopyTo(packet, 0 + msc.SyncStart.Length + 8 + 8 + 2 + 2 + 2 + 2 + 32 + 32 + 100)
 
@@ -140,9 +135,9 @@ Module modAcousticShot
 
             BitConverter.GetBytes(Convert.ToUInt16(msc.ShotType)).CopyTo(packet, 0 + 8 + 8 + 2 + 2)
             BitConverter.GetBytes(msc.ShotLength).CopyTo(packet, 0 + 8 + 8 + 2 + 2 + 2)
-            CopyFixedWidthText(msc.Well.UWI, 32, packet, 0 + 8 + 8 + 2 + 2 + 2 + 2)
-            CopyFixedWidthText(msc.Well.Name, 32, packet, 0 + 8 + 8 + 2 + 2 + 2 + 2 + 32)
-            CopyFixedWidthText(msc.Notes, 100, packet, 0 + 8 + 8 + 2 + 2 + 2 + 2 + 32 + 32)
+            modBinaryFunctions.FixedWidthBytes(msc.Well.UWI, 32).CopyTo(packet, 0 + 8 + 8 + 2 + 2 + 2 + 2)
+            modBinaryFunctions.FixedWidthBytes(msc.Well.Name, 32).CopyTo(packet, 0 + 8 + 8 + 2 + 2 + 2 + 2 + 32)
+            modBinaryFunctions.FixedWidthBytes(msc.Notes, 100).CopyTo(packet, 0 + 8 + 8 + 2 + 2 + 2 + 2 + 32 + 32)
 
             Return packet
         End If
