@@ -171,7 +171,7 @@ Public Class dxfrmFindDevicesS2S
 
                             ' The loop ends at the time limit or when the dongle reports "Inquiry
                             ' Done" or "No Devices Found". DoEvents keeps the progress form
-                            ' painting and lets pending Invoke calls from DataReceived finish.
+                            ' painting and runs the memo updates that DataReceived posted.
                             Do Until bDoneScanning = True
 
                                 MyProgressForm.lcSubMessage.Text = String.Format("Elapsed Time: {0} second(s)", .ElapsedMilliseconds \ 1000)
@@ -287,15 +287,15 @@ Public Class dxfrmFindDevicesS2S
     End Sub
 
     ''' <summary>
-    ''' This handler runs on a worker thread, so the memo update is marshalled to the UI thread with
-    ''' Invoke. SerialPortData is also read by the scan loop on the UI thread. Invoke waits until
-    ''' the UI thread pumps messages, which the scan loop does through DoEvents.
+    ''' This handler runs on a worker thread, so the memo update is posted to the UI thread with
+    ''' BeginInvoke. SerialPortData is also read by the scan loop on the UI thread. BeginInvoke does
+    ''' not wait, so a Close on the UI thread that waits for this handler cannot hang the form.
     ''' </summary>
     Private Sub MySerialPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles MySerialPort.DataReceived
         Dim strData As String = MySerialPort.ReadExisting()
         SerialPortData = SerialPortData & strData
         Dim strDelegate As UpdateDataTableDelegate = New UpdateDataTableDelegate(AddressOf UpdateData)
-        Me.Invoke(strDelegate, New Object() {strData})
+        Me.BeginInvoke(strDelegate, New Object() {strData})
     End Sub
 
     Private Sub UpdateData(ByVal strNewData As String)
