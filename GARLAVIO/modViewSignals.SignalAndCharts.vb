@@ -580,12 +580,12 @@ rollingaverage_err:
         Dim StartInterval As Integer = 0
         Dim EndInterval As Integer = TotalDataPoints - 1
 
-        ' These thresholds are taken before LevelAroundZeroLine runs, so they describe the
-        ' unlevelled data while the test below runs on the levelled data. Example: a maximum of
-        ' 1000 at 50 percent gives a threshold of 500.
+        ' These thresholds are taken after LevelAroundZeroLine runs, so they describe the same
+        ' levelled data the test below runs on. Example: a maximum of 1000 at 50 percent gives a
+        ' threshold of 500.
+        If boolLevelAroundZeroLine Then LevelAroundZeroLine(PassedData, TotalDataPoints)
         MaxPositiveValue = FindDataIntervalMax(PassedData, StartInterval, EndInterval - StartInterval + 1, 1) * (MinLevelPercentage / 100)
         MaxNegativeValue = FindDataIntervalMax(PassedData, StartInterval, EndInterval - StartInterval + 1, -1) * (MinLevelPercentage / 100)
-        If boolLevelAroundZeroLine Then LevelAroundZeroLine(PassedData, TotalDataPoints)
 
         For i = StartInterval To EndInterval
             Select Case PassedData(i)

@@ -540,6 +540,16 @@ Public Class BatchCountTests
         Assert.Equal(100.0!, modADDCount.GetSpreadUniformity(trace, 2000, 4000, spacings, 1))
     End Sub
 
+    <Fact>
+    Public Sub NoiseAmplitudeFilteringKeepsAPeakAboveHalfTheLevelledMaximum()
+        ' Peaks of 1500 and 1200 on an offset of 500 level to 996.5 and 695: the 1200 peak is above
+        ' half the levelled maximum (498.25) and stays, though below half the unlevelled 1500 (750).
+        Dim trace() As Double = Enumerable.Repeat(500.0, 400).ToArray()
+        trace(200) = 1500 : trace(250) = 1200
+        modViewSignals.ReduceNoiseAmplitudeFiltering(trace, 400, True, 50)
+        Assert.Equal(695.0, trace(250), 6)
+    End Sub
+
     ' ---- 34: a shot with a start but no kick gets its kick detected before the SmartShot count ----
 
     <Fact>
