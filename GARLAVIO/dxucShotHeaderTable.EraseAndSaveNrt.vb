@@ -412,6 +412,7 @@ Partial Public Class dxucShotHeaderTable
             ' set back to read-only after the loop.
             data.Columns("SENT").ReadOnly = False
 
+            GridView1.BeginDataUpdate()
             For row As Int32 = 0 To GridView1.DataRowCount - 1
                 If GridView1.IsDataRow(row) Then
                     With GridView1.GetDataRow(row)
@@ -535,6 +536,7 @@ Partial Public Class dxucShotHeaderTable
                     End With
                 End If
             Next row
+            GridView1.EndDataUpdate()
 
             data.Columns("SENT").ReadOnly = True
 

@@ -518,6 +518,7 @@ Partial Public Class dxucShotHeaderTable
         ' Setting SelectedIndex to -1 at the end raises this event again, and this guard stops
         ' that second call.
         If Me.cbEditSelectShots.SelectedIndex < 0 Then Exit Sub
+        GridView1.BeginDataUpdate()
         ' The item text must match these strings exactly. Any other item changes no selection.
         Select Case Me.cbEditSelectShots.Properties.Items.Item(Me.cbEditSelectShots.SelectedIndex)
             Case "None"
@@ -557,6 +558,7 @@ Partial Public Class dxucShotHeaderTable
                     End If
                 Next
         End Select
+        GridView1.EndDataUpdate()
 
         Me.cbEditSelectShots.SelectedIndex = -1
     End Sub

@@ -368,6 +368,7 @@ Public Class dxucUndeleteShots
 
             ' Matches the item text, so renaming an entry in the designer's Items list needs the
             ' same change here.
+            GridView1.BeginDataUpdate()
             Select Case cbEditSelectShots.Properties.Items.Item(cbEditSelectShots.SelectedIndex)
                 Case "None"
                     ' Walks the row handles 0 to DataRowCount - 1, which are the rows currently in
@@ -412,6 +413,7 @@ Public Class dxucUndeleteShots
                     Next
 
             End Select
+            GridView1.EndDataUpdate()
 
             ' Resets to no selection so the same entry can be picked again and still raise this
             ' event. The reset raises the event once more, and the >= 0 check ignores it.
@@ -929,6 +931,7 @@ Public Class dxucUndeleteShots
                 ' table. It is unlocked only for this loop so a saved shot can be marked sent.
                 data.Columns("SENT").ReadOnly = False
 
+                GridView1.BeginDataUpdate()
                 For intLoop = 0 To GridView1.DataRowCount - 1
                     If GridView1.IsDataRow(intLoop) Then
                         currentRow = GridView1.GetDataRow(intLoop)
@@ -1039,6 +1042,7 @@ Public Class dxucUndeleteShots
                         End If
                     End If
                 Next
+                GridView1.EndDataUpdate()
 
                 data.Columns("SENT").ReadOnly = True
 

@@ -349,6 +349,40 @@ Public Class DeviceTests
         Assert.Empty(IO.Directory.GetFiles(folder, "*.nrt", IO.SearchOption.TopDirectoryOnly))
     End Sub
 
+    <Fact>
+    Public Sub ShotHeaderTableSavesEverySelectedShotWithTheTableSortedBySent()
+        Dim folder As String = ShotFiles.NewFolder()
+        IO.Directory.CreateDirectory(folder)
+        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
+        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
+        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then DialogDriver.Press(f, "OK"))
+            Dim w As New dxfrmCommunications(False, False)
+            Dim uc As dxucShotHeaderTable = ShotTable(dev.Port, w)
+            ' Sorted by SENT (a header click): each shot marked SENT as it is saved moves below the unsent ones.
+            uc.GridView1.Columns("SENT").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            uc.cbEditSelectShots.SelectedIndex = uc.cbEditSelectShots.Properties.Items.IndexOf("All Unsent Shots")
+            uc.sbtnSaveAsNRT.PerformClick()
+            ' All three unsent shots are saved, and flagged SENT on the device.
+            Assert.Equal(3, IO.Directory.GetFiles(folder, "*.nrt", IO.SearchOption.TopDirectoryOnly).Length)
+            Dim again As dxucShotHeaderTable = ShotTable(dev.Port, w)
+            Assert.True(Enumerable.Range(0, again.GridView1.DataRowCount).All(Function(i) CBool(again.GridView1.GetDataRow(i).Item("SENT"))))
+            w.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShotHeaderTableSelectsAllShotsWithTheTableSortedBySelected()
+        Using d As New DialogDriver(Sub(f) Answer(f, "OK")), w As New dxfrmCommunications(False, False)
+            Dim uc As dxucShotHeaderTable = ShotTable(Port(), w)
+            ' Sorted by SELECTED: each shot ticked moves below the unticked ones.
+            uc.GridView1.Columns("SELECTED").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            uc.cbEditSelectShots.SelectedIndex = uc.cbEditSelectShots.Properties.Items.IndexOf("All")
+            Assert.Equal(5, uc.GridView1.DataRowCount)
+            Assert.All(Column(uc.GridView1, "SELECTED"), Sub(s) Assert.True(CBool(s)))
+        End Using
+    End Sub
+
     Private Shared Function Crc32(ByVal data() As Byte) As UInteger
         Dim c As UInteger = &HFFFFFFFFUI
         For Each b As Byte In data
@@ -417,6 +451,35 @@ Public Class DeviceTests
             Dim row As Integer = Column(uc.GridView1, "BLOCK ID").FindIndex(Function(b) CInt(b) = 6)
             Assert.False(CBool(uc.GridView1.GetDataRow(row).Item("ALLOCATED")))
             Assert.Equal("100/01-02-003-04W5/00", CStr(uc.GridView1.GetDataRow(row).Item("U.W.I.")).Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DownloadPreviouslyErasedSelectsAndSavesEveryShotWithTheTableSorted()
+        Dim folder As String = ShotFiles.NewFolder()
+        IO.Directory.CreateDirectory(folder)
+        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
+        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
+        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then Answer(f, "Yes"))
+            Dim w As New dxfrmCommunications(False, False)
+            ' Blocks 7 and 8 erased as well: with the seed's block 6, three erased unsent shots.
+            Dim shots As dxucShotHeaderTable = ShotTable(dev.Port, w)
+            For Each b As Integer In {7, 8}
+                shots.GridView1.GetDataRow(Blocks(shots).IndexOf(b)).Item("SELECTED") = True
+            Next
+            shots.sbtnEraseShots.PerformClick()
+            Dim uc = Docked(New dxucUndeleteShots(dev.Port), w)
+            uc.sbtnGo.PerformClick()
+            ' Sorted by SELECTED, then SENT: each shot ticked, and each shot marked SENT as it is saved, moves down.
+            uc.GridView1.Columns("SELECTED").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            uc.GridView1.Columns("SENT").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            uc.cbEditSelectShots.SelectedIndex = uc.cbEditSelectShots.Properties.Items.IndexOf("All")
+            Assert.Equal({6, 7, 8}, Column(uc.GridView1, "BLOCK ID").Select(Function(b) CInt(b)).OrderBy(Function(b) b))
+            Assert.All(Column(uc.GridView1, "SELECTED"), Sub(s) Assert.True(CBool(s)))
+            uc.sbtnSaveAsNRT.PerformClick()
+            Assert.Equal(3, IO.Directory.GetFiles(folder, "*.nrt", IO.SearchOption.TopDirectoryOnly).Length)
+            w.Dispose()
         End Using
     End Sub
 
