@@ -1052,6 +1052,7 @@ L0:
             ' an abort.
             dtMainData.Columns("CONFIDENCE LEVEL").ReadOnly = False
             RowsDone = 0
+            GridView1.BeginDataUpdate()
             For i = 0 To GridView1.DataRowCount - 1
                 If GridView1.IsDataRow(i) = True Then
                     row = GridView1.GetDataRow(i)
@@ -1068,6 +1069,7 @@ L0:
                     If frmProgress.boolAbort = True Then Exit For
                 End If
             Next i
+            GridView1.EndDataUpdate()
             dtMainData.Columns("CONFIDENCE LEVEL").ReadOnly = True
             .Stop()
         End With

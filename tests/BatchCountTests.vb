@@ -603,4 +603,29 @@ Public Class BatchCountTests
         End Using
     End Sub
 
+    ' ---- 34: the confidence levels recalculated (Calculation and Translation Options) with the grid sorted by them ----
+
+    <Fact>
+    Public Sub ConfidenceLevelsAreRecalculatedForEveryShotWithTheGridSortedByThem()
+        Dim files As List(Of String) = NewShots()
+        Using d As New DialogDriver(Sub(f) DialogDriver.Press(f, If(TypeOf f Is dxfrmConfirmExit, "Yes, Exit", "OK")))
+            Dim main As dxfrmStartup = OpenMain(files)
+            Dim v = main.GridView1
+            Dim table As DataTable = v.GetDataRow(0).Table
+            ' Levels not yet given, and the grid sorted by them (a header click): each level written moves its row.
+            table.Columns("CONFIDENCE LEVEL").ReadOnly = False
+            For Each r As DataRow In table.Rows : r.Item("CONFIDENCE LEVEL") = "" : Next
+            table.Columns("CONFIDENCE LEVEL").ReadOnly = True
+            v.Columns("CONFIDENCE LEVEL").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            UpdateConfidenceLevels(main, table, v)
+            ' The sort would be saved with the grid's layout on closing, and met by the next window.
+            v.ClearSorting()
+            For Each r As DataRow In table.Rows
+                Assert.Equal(GetConfidenceLevel(CSng(r.Item("SPACING COVERAGE (%)")), CSng(r.Item("AVERAGE HITS (%)")), CSng(r.Item("SPREAD UNIFORMITY (%)")), CDbl(r.Item("RETURN TIME (seconds)"))), CStr(r.Item("CONFIDENCE LEVEL")))
+            Next
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
+    End Sub
+
 End Class
