@@ -77,6 +77,7 @@ Partial Public Class dxucShotHeaderTable
             ' SENT is normally read-only so the grid cannot edit it. It is opened only while this
             ' loop marks rows whose device flag was written.
             data.Columns.Item("SENT").ReadOnly = False
+            GridView1.BeginDataUpdate()
             For i = 0 To GridView1.DataRowCount - 1
                 If GridView1.IsDataRow(i) = True Then
                     drShot = GridView1.GetDataRow(i)
@@ -147,6 +148,7 @@ Partial Public Class dxucShotHeaderTable
                     If fProgress.boolAbort Then Exit For
                 End If
             Next
+            GridView1.EndDataUpdate()
             data.Columns.Item("SENT").ReadOnly = True
             watch.Stop()
             watch = Nothing
