@@ -154,8 +154,7 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
-                ' Runs whenever IsValidFileNRT returned bytes. The shot file is replaced whole
+                ' Runs only for a parsed file. The shot file is replaced whole
                 ' (append False). A failure shows a warning and returns normally, so a batch
                 ' continues with the next shot.
                 Try
@@ -178,9 +177,12 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
-                ' Shows whatever IsValidFileNRT put in strErrorMessage. Nothing in the grid or on
-                ' disk changes for this shot.
+                ' Reached only when IsValidFileNRT returns Nothing; its reason is shown. Nothing
+                ' in the grid or on disk changes for this shot.
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         End If
@@ -267,7 +269,6 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 Try
                     '===================================================================
                     '## reconstruct the lst byte array to save to disk...
@@ -288,6 +289,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -872,7 +876,6 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 Try
                     '===================================================================
                     '## reconstruct the lst byte array to save to disk...
@@ -893,6 +896,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -1138,7 +1144,6 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 Try
                     '===================================================================
                     '## reconstruct the lst byte array to save to disk...
@@ -1159,6 +1164,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -1350,7 +1358,6 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 Try
                     '===================================================================
                     '## reconstruct the lst byte array to save to disk...
@@ -1371,6 +1378,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -1501,7 +1511,6 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 Try
                     '===================================================================
                     '## reconstruct the lst byte array to save to disk...
@@ -1522,6 +1531,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
@@ -1929,10 +1941,9 @@ Module modBatchProcessing
                     '## make sure we don't lose the current "select" status of the row...
                     ShotFileInfo.AnalysisInfo.IncludeShot = tmpRow.Item("SELECTED")
                     '###################################################################
-                End If
                 '## make sure we store the name of the filter used to generate the FIXED results...
                 ShotFileInfo.AnalysisInfo.FilterName = strFIRFilterVectorID
-                ' FilterName is set just above, outside the parse check. The file is replaced
+                ' FilterName is set just above, for a parsed file only. The file is replaced
                 ' whole (append False); an error shows a warning and returns normally, so the
                 ' batch carries on with the next shot.
                 Try
@@ -1955,6 +1966,9 @@ Module modBatchProcessing
                     strErrorMessage = String.Format("Unable to update file ({0})!", ShotFileInfo.FileName) & vbNewLine & vbNewLine & ex.Message
                     DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, "Update failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End Try
+                Else
+                    DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                End If
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(strErrorMessage, String.Format("{0} - Problem opening data file!", ShotFileInfo.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If

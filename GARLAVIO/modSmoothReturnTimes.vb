@@ -388,8 +388,6 @@ Module modSmoothReturnTimes
                     ' which is True.
                     .AnalysisInfo.IncludeShot = dr("SELECTED")
 
-                End If
-
                 ' A failed write shows a message and returns normally, so the caller moves on to
                 ' the next shot.
                 Try
@@ -402,9 +400,13 @@ Module modSmoothReturnTimes
                     XtraMessageBox.Show(ErrorMessage, "Update failed!",
                                 MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End Try
+                Else
+                    XtraMessageBox.Show(ErrorMessage, String.Format("{0} - Problem opening data file!", .FileName),
+                                MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                End If
 
             Else
-                ' Shows the reason reported by IsValidFileNRT when the file could not be read.
+                ' Reached only when IsValidFileNRT returns Nothing; its reason is shown.
                 XtraMessageBox.Show(ErrorMessage, String.Format("{0} - Problem opening data file!", .FileName),
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If

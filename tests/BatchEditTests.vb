@@ -92,6 +92,41 @@ Public Class BatchEditTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ChangeWellNameAndUWIReportsADamagedShotAndLeavesItAsItWas()
+        Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
+        Using d As New DialogDriver(Sub(f)
+                                        If TypeOf f Is dxfrmChangeWellNameUWI Then
+                                            Dim w As dxfrmChangeWellNameUWI = CType(f, dxfrmChangeWellNameUWI)
+                                            w.teditUWI.Text = "102/16-36-045-22W4/00"
+                                            w.teditWellName.Text = "RENAMED WELL"
+                                            DialogDriver.Press(f, "OK")
+                                        Else
+                                            Answer(f)
+                                        End If
+                                    End Sub)
+            Dim main As dxfrmStartup = OpenMain(files)
+            SetSelected(main, 0, 2)
+            Dim wellName As String = CStr(Cell(main, 0, "WELL NAME"))
+            ' Shot 0 is damaged after the folder is read: one flipped byte fails its CRC.
+            Dim good() As Byte = IO.File.ReadAllBytes(files(0))
+            Dim bad() As Byte = CType(good.Clone(), Byte())
+            bad(500) = CByte(bad(500) Xor &HFF)
+            IO.File.WriteAllBytes(files(0), bad)
+            PressLink(main.nbiChangeWellNameAndUWI)
+            Assert.Contains(d.Seen, Function(t) t.Contains(IO.Path.GetFileName(files(0))) AndAlso t.EndsWith(" - Problem opening data file!"))
+            Assert.DoesNotContain("Update failed!", d.Seen)
+            Assert.Equal(bad, IO.File.ReadAllBytes(files(0)))
+            Assert.Equal(wellName, CStr(Cell(main, 0, "WELL NAME")))
+            ' The sound SELECTED shot is still renamed.
+            Assert.Equal("RENAMED WELL", ReadShot(files(2)).ShotHeader.Well.Name.Trim())
+            Assert.Empty(d.Errors)
+            ' Sound again, so that saving SELECTED on the way out does not stop at it.
+            IO.File.WriteAllBytes(files(0), good)
+            CloseMain(main)
+        End Using
+    End Sub
+
     ' ---- 40: Adjust Shot Dates-Times (Combined) ----
 
     <Fact>
