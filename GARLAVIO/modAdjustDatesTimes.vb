@@ -224,18 +224,21 @@ Module modAdjustDatesTimes
 					' The caller passes only rows whose SELECTED is True, so the shot is saved as
 					' included.
 					selShotFileInfo_o.AnalysisInfo.IncludeShot = dr("SELECTED")
-				End If
 
-				' The whole file is rebuilt from the parsed parts and overwritten in place.
-				bytesShotFileBinaryImage = CreateBinaryFileBytesNRT(selShotFileInfo_o.DeviceInfo,
-				  selShotFileInfo_o.Coefficients,
-				  selShotFileInfo_o.ShotHeader,
-				  selShotFileInfo_o.JustShotDataBytes,
-				  selShotFileInfo_o.DataSamples,
-				  True, selShotFileInfo_o.AnalysisInfo,
-				  True,
-				  selShotFileInfo_o.CalliperPoints)
-				My.Computer.FileSystem.WriteAllBytes(selShotFileInfo_o.FileName, bytesShotFileBinaryImage, False)
+					' The whole file is rebuilt from the parsed parts and overwritten in place.
+					bytesShotFileBinaryImage = CreateBinaryFileBytesNRT(selShotFileInfo_o.DeviceInfo,
+					  selShotFileInfo_o.Coefficients,
+					  selShotFileInfo_o.ShotHeader,
+					  selShotFileInfo_o.JustShotDataBytes,
+					  selShotFileInfo_o.DataSamples,
+					  True, selShotFileInfo_o.AnalysisInfo,
+					  True,
+					  selShotFileInfo_o.CalliperPoints)
+					My.Computer.FileSystem.WriteAllBytes(selShotFileInfo_o.FileName, bytesShotFileBinaryImage, False)
+				Else
+					XtraMessageBox.Show(strError, String.Format("{0} - Problem opening data file!",
+					  selShotFileInfo_o.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+				End If
 			Else
 				XtraMessageBox.Show(strError, String.Format("{0} - Problem opening data file!",
 				  selShotFileInfo_o.FileName), MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -166,6 +166,41 @@ Public Class BatchEditTests
         End Using
     End Sub
 
+    ''' <summary>Shifts the selected shots forward by one day, renaming their files or not; answers the rest.</summary>
+    Private Function ShiftADay(ByVal rename As Boolean) As Action(Of Form)
+        Return Sub(f)
+                   If TypeOf f Is dxfrmAdjustDatesTimes Then
+                       CType(f, dxfrmAdjustDatesTimes).seditDays.Value = 1
+                       CType(f, dxfrmAdjustDatesTimes).ceditChangeFileNames.Checked = rename
+                       DialogDriver.Press(f, "Go!")
+                   ElseIf f.Text = "Update/Save SELECTED Settings" Then
+                       ' On closing, SELECTED can't be saved into a damaged file either.
+                       DialogDriver.Press(f, "Ignore")
+                   Else
+                       Answer(f)
+                   End If
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub AdjustDatesTimesLeavesADamagedFileUnwrittenAndSaysSo()
+        Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
+        Using d As New DialogDriver(ShiftADay(False))
+            Dim main As dxfrmStartup = OpenMain(files)
+            SetSelected(main, 1)
+            ' Damaged on disk after the folder was read: one flipped byte fails the CRC.
+            Dim damaged() As Byte = IO.File.ReadAllBytes(files(1))
+            damaged(2000) = damaged(2000) Xor CByte(&HFF)
+            IO.File.WriteAllBytes(files(1), damaged)
+            PressLink(main.nbiAdjustShotDateTimes)
+            Assert.Equal(damaged, IO.File.ReadAllBytes(files(1)))
+            Assert.Contains(d.Seen, Function(t) t.EndsWith(" - Problem opening data file!"))
+            Assert.Equal(New DateTime(2024, 3, 1, 14, 0, 0), CDate(Cell(main, 1, "DATE - TIME")))
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
+    End Sub
+
     ' ---- 41: Copy PRESSURE value(s) to MEP column (Row Selections) ----
 
     <Fact>
