@@ -2,8 +2,8 @@ Imports Microsoft.VisualBasic.FileIO
 
 ''' <summary>
 ''' Shifts the recorded time of every selected shot by one user-chosen number of seconds, and can
-''' rename each file after its well ID and new time. Rows are handled in the grid's current view
-''' order.
+''' rename each file after its well ID and new time. Rows are handled with the grid's sorting
+''' cleared, so no row moves while it is changed; the saved layout puts the sort back afterwards.
 ''' </summary>
 Module modAdjustDatesTimes
 	''' <summary>
@@ -113,6 +113,10 @@ Module modAdjustDatesTimes
 		If dlgResult = DialogResult.Cancel Then
 			Exit Sub
 		End If
+		' Unsorted, each row keeps its handle while its DATE - TIME and FILE NAME are written.
+		GridView1.BeginDataUpdate()
+		GridView1.ClearSorting()
+		GridView1.EndDataUpdate()
 
 		frmProgress = New dxfrmProgress
 
@@ -168,6 +172,7 @@ Module modAdjustDatesTimes
 			data.Columns("DATE - TIME").ReadOnly = True
 			.Stop()
 		End With 'stpProgress
+		f.GridControl1.MainView.RestoreLayoutFromStream(memstreamGridLayout)
 
 		frmProgress.Close()
 		frmProgress.Dispose()

@@ -183,6 +183,26 @@ Public Class BatchEditTests
     End Function
 
     <Fact>
+    Public Sub AdjustDatesTimesOnATimeSortedGridShiftsEachShotOnceAndKeepsTheSort()
+        Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
+        Using d As New DialogDriver(ShiftADay(False))
+            Dim main As dxfrmStartup = OpenMain(files)
+            main.GridView1.Columns("DATE - TIME").SortOrder = DevExpress.Data.ColumnSortOrder.Ascending
+            SetSelected(main, 0, 1, 2)
+            PressLink(main.nbiAdjustShotDateTimes)
+            For i As Integer = 0 To 2
+                Assert.Equal(New DateTime(2024, 3, 2, 8 + 6 * i, 0, 0), ReadShot(files(i)).ShotHeader.Time.DateTime)
+                Assert.Equal(New DateTime(2024, 3, 2, 8 + 6 * i, 0, 0), CDate(main.GridView1.GetRowCellValue(i, "DATE - TIME")))
+            Next
+            Assert.Equal(DevExpress.Data.ColumnSortOrder.Ascending, main.GridView1.Columns("DATE - TIME").SortOrder)
+            Assert.Empty(d.Errors)
+            ' Unsorted again, so that the layout saved on closing leaves the other tests' grid as it was.
+            main.GridView1.ClearSorting()
+            CloseMain(main)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AdjustDatesTimesLeavesADamagedFileUnwrittenAndSaysSo()
         Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
         Using d As New DialogDriver(ShiftADay(False))
