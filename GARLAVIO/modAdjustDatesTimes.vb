@@ -257,11 +257,14 @@ AdjustDatesTimes_SingleRow_Exit:
 
 	''' <summary>
 	''' Renames one shot file to "&lt;well ID&gt; - yyyy-MMM-dd [HH_mm_ss].nrt" from the row's
-	''' current values and stores the new name in the row.
+	''' current values and stores the new name in the row. Errors are reported in a message box, not
+	''' raised to the caller.
 	''' </summary>
 	Private Sub RenameFile_SingleRow(ByRef GridView1 As DevExpress.XtraGrid.Views.Grid.GridView, _
 	  ByVal strCurrentFolderPath As String,
 	  ByVal SelectedRowHandle As Integer)
+
+		On Error GoTo RenameFile_SingleRow_Exit
 
 		If GridView1.IsDataRow(SelectedRowHandle) And GridView1.Columns.Count > 0 Then
 
@@ -306,6 +309,10 @@ AdjustDatesTimes_SingleRow_Exit:
 				dr("FILE NAME") = strNewFileName
 			End If
 		End If
+		Exit Sub
+
+RenameFile_SingleRow_Exit:
+		XtraMessageBox.Show(Err.Description, "Rename failed!", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 	End Sub
 
 

@@ -221,6 +221,29 @@ Public Class BatchEditTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AdjustDatesTimesReportsAFailedRenameAndShowsTheMainWindowAgain()
+        Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
+        Dim shifted As New DateTime(2024, 3, 2, 14, 0, 0)
+        ' A folder already has the new name of shot 1, so its file can't be moved there.
+        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(files(1)) & IO.Path.DirectorySeparatorChar & "100_01-02-003-04W5_00" & String.Format(" - {0:yyyy-MMM-dd} [{1:HH_mm_ss}]", shifted, shifted) & ".nrt")
+        Using d As New DialogDriver(ShiftADay(True))
+            Dim main As dxfrmStartup = OpenMain(files)
+            SetSelected(main, 1)
+            PressLink(main.nbiAdjustShotDateTimes)
+            Assert.Contains("Rename failed!", d.Seen)
+            Assert.True(main.Visible)
+            Assert.False(Application.OpenForms.OfType(Of dxfrmProgress)().Any())
+            Dim table As DataTable = main.GridView1.GetDataRow(0).Table
+            Assert.True(table.Columns("DATE - TIME").ReadOnly)
+            Assert.True(table.Columns("FILE NAME").ReadOnly)
+            ' The shot keeps its old name and its new time.
+            Assert.Equal(shifted, ReadShot(files(1)).ShotHeader.Time.DateTime)
+            Assert.Empty(d.Errors)
+            CloseMain(main)
+        End Using
+    End Sub
+
     ' ---- 41: Copy PRESSURE value(s) to MEP column (Row Selections) ----
 
     <Fact>
