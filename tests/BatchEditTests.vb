@@ -61,19 +61,22 @@ Public Class BatchEditTests
 
     ' ---- 39: Change Well Name and UWI (Combined) ----
 
+    ''' <summary>Gives the selected shots a new UWI and well name; answers the rest.</summary>
+    Private Sub RenameTheWell(ByVal f As Form)
+        If TypeOf f Is dxfrmChangeWellNameUWI Then
+            Dim w As dxfrmChangeWellNameUWI = CType(f, dxfrmChangeWellNameUWI)
+            w.teditUWI.Text = "102/16-36-045-22W4/00"
+            w.teditWellName.Text = "RENAMED WELL"
+            DialogDriver.Press(f, "OK")
+        Else
+            Answer(f)
+        End If
+    End Sub
+
     <Fact>
     Public Sub ChangeWellNameAndUWIRewritesSelectedShotHeaders()
         Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
-        Using d As New DialogDriver(Sub(f)
-                                        If TypeOf f Is dxfrmChangeWellNameUWI Then
-                                            Dim w As dxfrmChangeWellNameUWI = CType(f, dxfrmChangeWellNameUWI)
-                                            w.teditUWI.Text = "102/16-36-045-22W4/00"
-                                            w.teditWellName.Text = "RENAMED WELL"
-                                            DialogDriver.Press(f, "OK")
-                                        Else
-                                            Answer(f)
-                                        End If
-                                    End Sub)
+        Using d As New DialogDriver(AddressOf RenameTheWell)
             Dim main As dxfrmStartup = OpenMain(files)
             SetSelected(main, 0, 2)
             PressLink(main.nbiChangeWellNameAndUWI)
@@ -95,16 +98,7 @@ Public Class BatchEditTests
     <Fact>
     Public Sub ChangeWellNameAndUWIReportsADamagedShotAndLeavesItAsItWas()
         Dim files As List(Of String) = ShotFiles.MakeFolder(ShotFiles.NewFolder())
-        Using d As New DialogDriver(Sub(f)
-                                        If TypeOf f Is dxfrmChangeWellNameUWI Then
-                                            Dim w As dxfrmChangeWellNameUWI = CType(f, dxfrmChangeWellNameUWI)
-                                            w.teditUWI.Text = "102/16-36-045-22W4/00"
-                                            w.teditWellName.Text = "RENAMED WELL"
-                                            DialogDriver.Press(f, "OK")
-                                        Else
-                                            Answer(f)
-                                        End If
-                                    End Sub)
+        Using d As New DialogDriver(AddressOf RenameTheWell)
             Dim main As dxfrmStartup = OpenMain(files)
             SetSelected(main, 0, 2)
             Dim wellName As String = CStr(Cell(main, 0, "WELL NAME"))

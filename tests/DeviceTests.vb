@@ -99,6 +99,16 @@ Public Class DeviceTests
         End Sub
     End Class
 
+    ''' <summary>A new empty folder that .NRT files are saved to, unzipped, with two attempts a file.</summary>
+    Private Shared Function NrtSaveFolder() As String
+        Dim folder As String = ShotFiles.NewFolder()
+        IO.Directory.CreateDirectory(folder)
+        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
+        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
+        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Return folder
+    End Function
+
     ''' <summary>The Shot Header Table panel as the device window docks it, its table read.</summary>
     Private Shared Function ShotTable(ByVal p As SerialPort, ByVal w As dxfrmCommunications) As dxucShotHeaderTable
         Dim uc As dxucShotHeaderTable = Docked(New dxucShotHeaderTable(p), w)
@@ -252,11 +262,7 @@ Public Class DeviceTests
     End Sub
     <Fact>
     Public Sub ShotHeaderTableDownloadsUnsentShotsAsNrtFilesThatTheMainGridLoads()
-        Dim folder As String = ShotFiles.NewFolder()
-        IO.Directory.CreateDirectory(folder)
-        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
-        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Dim folder As String = NrtSaveFolder()
         Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then DialogDriver.Press(f, "OK"))
             Dim w As New dxfrmCommunications(False, False)
             Dim uc As dxucShotHeaderTable = ShotTable(dev.Port, w)
@@ -351,11 +357,7 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub ShotHeaderTableSavesEverySelectedShotWithTheTableSortedBySent()
-        Dim folder As String = ShotFiles.NewFolder()
-        IO.Directory.CreateDirectory(folder)
-        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
-        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Dim folder As String = NrtSaveFolder()
         Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then DialogDriver.Press(f, "OK"))
             Dim w As New dxfrmCommunications(False, False)
             Dim uc As dxucShotHeaderTable = ShotTable(dev.Port, w)
@@ -456,11 +458,7 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub DownloadPreviouslyErasedSelectsAndSavesEveryShotWithTheTableSorted()
-        Dim folder As String = ShotFiles.NewFolder()
-        IO.Directory.CreateDirectory(folder)
-        Global.GARLAVIO.My.Settings.SaveLocationNRT = folder.TrimEnd("/"c)
-        Global.GARLAVIO.My.Settings.ZipNRTFiles = False
-        Global.GARLAVIO.My.Settings.MaximumSaveAttemptsNRT = 2
+        Dim folder As String = NrtSaveFolder()
         Using dev As New Own(), d As New DialogDriver(Sub(f) If TypeOf f IsNot dxfrmCommunications Then Answer(f, "Yes"))
             Dim w As New dxfrmCommunications(False, False)
             ' Blocks 7 and 8 erased as well: with the seed's block 6, three erased unsent shots.
